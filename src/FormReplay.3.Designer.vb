@@ -1,0 +1,57 @@
+Partial Class FormReplay
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CHKBoxMarkerRE As MDSimulator12.CheckBoxNF
+    Friend WithEvents CHKBoxMarkerRS As MDSimulator12.CheckBoxNF
+    Friend WithEvents CHKBoxMarkerR As MDSimulator12.CheckBoxNF
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents CHKBoxMarkerBM As MDSimulator12.CheckBoxNF
+    Friend WithEvents CHKBoxMarkerIM As MDSimulator12.CheckBoxNF
+    Friend WithEvents CHKBoxMarkerM As MDSimulator12.CheckBoxNF
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents CBoxMoveSpeed As System.Windows.Forms.ComboBox
+    Friend WithEvents RButtonGaze7 As MDSimulator12.RadioButtonNF
+    Friend WithEvents RButtonGaze6 As MDSimulator12.RadioButtonNF
+    Friend WithEvents RButtonGaze5 As MDSimulator12.RadioButtonNF
+    Friend WithEvents RButtonGaze4 As MDSimulator12.RadioButtonNF
+    Friend WithEvents RButtonGaze3 As MDSimulator12.RadioButtonNF
+    Friend WithEvents RButtonGaze2 As MDSimulator12.RadioButtonNF
+    Friend WithEvents RButtonGaze1 As MDSimulator12.RadioButtonNF
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents CBoxMoveMode As System.Windows.Forms.ComboBox
+    Friend WithEvents TrackBarTimeSeek As MDSimulator12.TrackBarNF
+    Friend WithEvents TrackBarNF1 As MDSimulator12.TrackBarNF
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents ButtonPause As MDSimulator12.ButtonNF
+    Friend WithEvents ButtonStop As MDSimulator12.ButtonNF
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents CalcTgt As System.ComponentModel.BackgroundWorker
+    Friend WithEvents ButtonSave As MDSimulator12.ButtonNF
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents RClickMenuPntStart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip4 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 距離方位測定モード終了ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 迎撃ミサイルの位置を始点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 標的ミサイルの位置を始点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 自己レーダーの位置を始点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 外部レーダーの位置を始点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 迎撃ミサイルの発射地点を始点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 標的ミサイルの発射地点を始点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 標的ミサイルの着弾点を始点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 距離方位測定モード終了ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 迎撃ミサイルの位置を終点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 標的ミサイルの位置を終点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 自己レーダーの位置を終点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 外部レーダーの位置を終点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 迎撃ミサイルの発射地点を終点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 標的ミサイルの発射地点を終点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 標的ミサイルの着弾点を終点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,313 @@
+Imports DxLibDLL.DX
+Imports DxLibDLL
+Imports System.Math
+Partial Public Class FormStart
+    Inherits Form
+
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs)
+        DX.ProcessMessage()
+    End Sub
+    Private Sub CBoxBMPhase_SelectedIndexChanged(sender As Object, e As EventArgs)
+        ' A non-zero phase forces target type 7. Going back to phase 0 unchecks CheckBox1.
+        If Me.CBoxBMPhase.SelectedIndex <> 0 Then
+            Me.CBoxBM.SelectedIndex = 7
+        Else
+            Me.CheckBox1.Checked = False
+        End If
+    End Sub
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs)
+        ' Setting phase 1 here fires the phase handler, which sets type 7 again. NudArray(45)
+        ' stays locked while the box is checked.
+        If Me.CheckBox1.Checked Then
+            Me.CBoxBM.SelectedIndex = 7
+            Me.CBoxBMPhase.SelectedIndex = 1
+            NudArray(45L).Enabled = False
+        Else
+            NudArray(45L).enabled = True
+        End If
+    End Sub
+    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs)
+        GazeMoveMode = Me.CBoxMoveMode.SelectedIndex
+        ' Mode 0 clears the roll and resets the heading, then recomputes the gaze latitude and
+        ' longitude from PosGaze.
+        If GazeMoveMode = 0 Then
+            'レベルバンクス（機体制御）にする場合
+            AngCHCam = 0.0#
+            GazeHdg = CalcLaunchVec(PosGaze, 0.0#, 0.0#)
+            LatGaze = CalcArgForVec(PosGaze).argv * RADtoDEG
+            LonGaze = CalcArgForVec(PosGaze).argh * RADtoDEG
+        End If
+    End Sub
+    Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs)
+        ' Only click mode 3 measures distance. Leaving it turns measuring off and disables the
+        ' context menu.
+        If Me.CBoxClickMode.SelectedIndex <> 3 Then
+            ModeDistance = 0
+            Me.ContextMenuStrip1.Enabled = False
+        Else
+            ModeDistance = 1
+            Me.ContextMenuStrip1.Enabled = True
+        End If
+    End Sub
+    Private Sub FormInputControls_KeyDown(sender As Object, e As KeyEventArgs)
+        ' Only Backspace, the arrows, Delete, the top-row and keypad digits, keypad minus and
+        ' decimal, and the main minus and period keys get through. Every other key is suppressed.
+        If e.KeyValue = 8 Or (e.KeyValue >= 37 And e.KeyValue <= 40) Or (e.KeyValue = 46) Or (e.KeyValue >= 48 And e.KeyValue <= 57) Or (e.KeyValue >= 96 And e.KeyValue <= 105) Or e.KeyValue = 109 Or e.KeyValue = 110 Or e.KeyValue = 189 Or e.KeyValue = 190 Then
+            e.SuppressKeyPress = False
+        Else
+            e.SuppressKeyPress = True
+        End If
+    End Sub
+    Private Sub SetObjPosFromNUD(ByVal ObjHandle As Long)
+        Dim lat As Double
+        Dim lon As Double
+        ' Handles 0 and 2 share one position. Values other than 0 to 3 change nothing.
+        Select Case ObjHandle
+            Case 0, 2
+                'IM打上位置,IM射点
+                lat = (NudArray(1L).Value + NudArray(2L).value / 60) * DEGtoRAD
+                lon = (NudArray(3L).value + NudArray(4L).value / 60) * DEGtoRAD
+                If Me.CBoxIMLat.SelectedIndex = 1 Then
+                    lat = -lat
+                End If
+                If Me.CBoxIMLon.SelectedIndex = 1 Then
+                    lon = -lon
+                End If
+                VtxIMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244)
+                Dim Vector As VECTOR_D = GetVerticalVectorD(VtxIMIni)
+                ' VtxRDR(0) follows the interceptor, so changing the interceptor fields moves it
+                ' as well.
+                VtxRDR(0) = VRotQD(VtxIMIni, Vector, 1.5696121111474856E-06)
+            Case 1
+                'BM打上位置,BM射点
+                lat = (NudArray(30L).Value + NudArray(31L).value / 60) * DEGtoRAD
+                lon = (NudArray(32L).value + NudArray(33L).value / 60) * DEGtoRAD
+                If Me.CBoxBMLat.SelectedIndex = 1 Then
+                    lat = -lat
+                End If
+                If Me.CBoxBMLon.SelectedIndex = 1 Then
+                    lon = -lon
+                End If
+                ' Phase 0 puts the target on the surface radius. Any other phase adds NudArray(34)
+                ' scaled by 1000, e.g. 12 adds 12000.
+                If Me.CBoxBMPhase.SelectedIndex = 0 Then
+                    VtxBMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244)
+                Else
+                    VtxBMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(34L).Value)
+                End If
+            Case 3
+                'IM迎撃開始位置,IM迎撃可能範囲
+                lat = (NudArray(23L).value + NudArray(24L).value / 60) * DEGtoRAD
+                lon = (NudArray(25L).value + NudArray(26L).value / 60) * DEGtoRAD
+                If Me.CBoxRDLat.SelectedIndex = 1 Then
+                    lat = -lat
+                End If
+                If Me.CBoxRDLon.SelectedIndex = 1 Then
+                    lon = -lon
+                End If
+                VtxRDR(1) = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(27L).value)
+        End Select
+    End Sub
+    Private Sub MiniMap_Click(sender As Object, e As MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            ' A zero cursor position is skipped, so a click that resolved no map point changes
+            ' nothing.
+            If Not ((PosCursor3D.x = 0.0#) And (PosCursor3D.y = 0.0#) And (PosCursor3D.z = 0.0#)) Then
+                Dim Head = CalcArgForVec(PosCursor3D)
+                Select Case Me.CBoxClickMode.SelectedIndex
+                    Case 0
+                        NudArray(1L).value = CInt(Math.Truncate(GetAbs(Head.argv * RADtoDEG)))
+                        ' Minutes come from what is left after subtracting the whole degrees just
+                        ' written, so the degree field must be set first. Example: 35.75 gives 35
+                        ' and 45; seconds are truncated away.
+                        NudArray(2L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * RADtoDEG) - NudArray(1L).value)))
+                        ' The sign goes to the combo box (0 for non-negative, 1 for negative),
+                        ' matching how SetObjPosFromNUD negates the value when index 1 is chosen.
+                        If Head.argv >= 0.0# Then
+                            Me.CBoxIMLat.SelectedIndex = 0
+                        Else
+                            Me.CBoxIMLat.SelectedIndex = 1
+                        End If
+                        NudArray(3L).value = CInt(Math.Truncate(GetAbs(Head.argh * RADtoDEG)))
+                        NudArray(4L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * RADtoDEG) - NudArray(3L).value)))
+                        If Head.argh >= 0.0# Then
+                            Me.CBoxIMLon.SelectedIndex = 0
+                        Else
+                            Me.CBoxIMLon.SelectedIndex = 1
+                        End If
+                    Case 1
+                        NudArray(30L).value = CInt(Math.Truncate(GetAbs(Head.argv * RADtoDEG)))
+                        NudArray(31L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * RADtoDEG) - NudArray(30L).value)))
+                        If Head.argv >= 0.0# Then
+                            Me.CBoxBMLat.SelectedIndex = 0
+                        Else
+                            Me.CBoxBMLat.SelectedIndex = 1
+                        End If
+                        NudArray(32L).value = CInt(Math.Truncate(GetAbs(Head.argh * RADtoDEG)))
+                        NudArray(33L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * RADtoDEG) - NudArray(32L).value)))
+                        If Head.argh >= 0.0# Then
+                            Me.CBoxBMLon.SelectedIndex = 0
+                        Else
+                            Me.CBoxBMLon.SelectedIndex = 1
+                        End If
+                    Case 2
+                        ' The radar position is not taken from a click while interceptor control
+                        ' index 0 is selected.
+                        If Me.CBoxIMControl.SelectedIndex = 0 Then
+                            Exit Select
+                        End If
+                        NudArray(23L).value = CInt(Math.Truncate(GetAbs(Head.argv * RADtoDEG)))
+                        NudArray(24L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * RADtoDEG) - NudArray(23L).value)))
+                        If Head.argv >= 0.0# Then
+                            Me.CBoxRDLat.SelectedIndex = 0
+                        Else
+                            Me.CBoxRDLat.SelectedIndex = 1
+                        End If
+                        NudArray(25L).value = CInt(Math.Truncate(GetAbs(Head.argh * RADtoDEG)))
+                        NudArray(26L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * RADtoDEG) - NudArray(25L).value)))
+                        If Head.argh >= 0.0# Then
+                            Me.CBoxRDLon.SelectedIndex = 0
+                        Else
+                            Me.CBoxRDLon.SelectedIndex = 1
+                        End If
+                    Case 3
+                        ' ModeDistance 0 means distance mode is off, so clicks do nothing.
+                        ' Otherwise 1 sets the start, 2 sets the end, and 3 clears both and starts
+                        ' again at 1.
+                        Select Case ModeDistance
+                            Case 1 To 3
+                                '起点と終点の指定
+                                Select Case ModeDistance
+                                    Case 1
+                                        VtxMeasure(0) = PosCursor3D
+                                        ModeDistance = 2
+                                        FlagMeasureContext(0) = False
+                                    Case 2
+                                        VtxMeasure(1) = PosCursor3D
+                                        ModeDistance = 3
+                                        FlagMeasureContext(1) = False
+                                    Case 3
+                                        ModeDistance = 1
+                                        VtxMeasure(0) = VGetD(0.0#, 0.0#, 0.0#)
+                                        VtxMeasure(1) = VGetD(0.0#, 0.0#, 0.0#)
+                                        FlagMeasureContext(0) = False
+                                        FlagMeasureContext(1) = False
+                                End Select
+                        End Select
+                    Case 4
+                        Dim RotAxis As VECTOR_D
+                        Dim RotAngle As Double
+                        Dim PosOld As VECTOR_D
+                        PosOld = PosGaze
+                        ' Head angles are in radians here; LatGaze and LonGaze keep degrees.
+                        PosGaze = CalcPosFromLatLon(Head.argv, Head.argh, 6371000.789927244)
+                        LatGaze = Head.argv * RADtoDEG
+                        LonGaze = Head.argh * RADtoDEG
+                        ' The camera and heading turn by the same rotation that carries the old
+                        ' gaze point onto the new one, so the view keeps its angle to the ground.
+                        RotAxis = VCrossD(PosOld, PosGaze)
+                        RotAngle = Acos(VGetCosD(PosOld, PosGaze))
+                        PosCam = VRotQD(PosCam, RotAxis, RotAngle)
+                        GazeHdg = VNormD(VRotQD(GazeHdg, RotAxis, RotAngle))
+                    Case Else
+                End Select
+            End If
+        End If
+    End Sub
+    Private Sub ButtonDirectionReset_Click(sender As Object, e As EventArgs)
+        AngCHCam = 0.0#
+        GazeHdg = CalcLaunchVec(PosGaze, 0.0#, 0.0#)
+        ' The heading is tilted by AngCVCam about the axis across heading and gaze, then turned
+        ' half a revolution about the gaze vector, and finally placed CamDist from the gaze point.
+        PosCam = VRotQD(VRotQD(GazeHdg, VCrossD(GazeHdg, PosGaze), AngCVCam * DEGtoRAD), PosGaze, PI)
+        PosCam = VAddD(PosGaze, VScaleD(PosCam, CamDist))
+    End Sub
+    Private Function GetMousePosition() As Point
+        '座標を取得
+        GetMousePosition = MiniMap.PointToClient(Cursor.Position)
+    End Function
+    Private Sub CalcTrajectory_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+        Dim MData As MData = CType(e.Argument, MData)
+        ' This runs on the worker thread and reads only the passed MData.
+        e.Result = CalcBMCourse(MData, MData.dt)
+    End Sub
+    Private Sub CalcTrajectory_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        Dim BMResult As BMResult = CType(e.Result, BMResult)
+        ' The flag drops before the arrays are rebuilt and rises only after every result field is
+        ' set, so code that checks it never sees a half-filled trajectory.
+        FlagCalcTrajectoryFinish = False
+        ' Both arrays are sized from PosTjct, so PosSurface must hold at least as many points as
+        ' PosTjct.
+        ReDim VtxBMTrajectory(BMResult.PosTjct.Length - 1)
+        ReDim VtxBMCourse(BMResult.PosTjct.Length - 1)
+        For i = 0 To BMResult.PosTjct.Length - 1
+            VtxBMTrajectory(i).pos = CnvVecDtoF(BMResult.PosTjct(i))
+            VtxBMTrajectory(i).norm = VecNorm
+            ' The ground track uses the same colour as the path, but with alpha 160 instead of
+            ' 255.
+            VtxBMTrajectory(i).dif = GetColorU8(255, 255, 0, 255)
+
+            VtxBMCourse(i).pos = CnvVecDtoF(BMResult.PosSurface(i))
+            VtxBMCourse(i).norm = VecNorm
+            VtxBMCourse(i).dif = GetColorU8(255, 255, 0, 160)
+        Next
+        VtxTrajectTop = BMResult.PosTop
+        DownRange = BMResult.Downrange
+        FlagCMforCalc = BMResult.FlagCM
+        ' The stored flight time is a tenth of the worker's value, e.g. 1234 becomes 123.4.
+        FlightTime = BMResult.FlightTime * 0.1
+        FlagBMHit = BMResult.FlagHit
+        FlagCalcTrajectoryFinish = True
+    End Sub
+    Private Sub 迎撃ミサイルの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        ' The context menu skips the click for the start point and jumps straight to picking the
+        ' end. The context flag marks the point as taken from an object.
+        ModeDistance = 2
+        VtxMeasure(0) = VtxIMIni
+        FlagMeasureContext(0) = True
+    End Sub
+
+    Private Sub 標的ミサイルの位置を始点にするToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+        ModeDistance = 2
+        VtxMeasure(0) = VtxBMIni
+        FlagMeasureContext(0) = True
+    End Sub
+
+    Private Sub 外部レーダーの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        ModeDistance = 2
+        VtxMeasure(0) = VtxRDR(1)
+        FlagMeasureContext(0) = True
+    End Sub
+
+    Private Sub 標的ミサイルの着弾点を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        ModeDistance = 2
+        ' This needs a finished trajectory: VtxBMCourse is filled only when the worker completes,
+        ' and its last point is the ground-track end.
+        VtxMeasure(0) = CnvVecFtoD(VtxBMCourse(VtxBMCourse.Length - 1).pos)
+        FlagMeasureContext(0) = True
+    End Sub
+
+    Private Sub 迎撃ミサイルの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        ModeDistance = 3
+        VtxMeasure(1) = VtxIMIni
+        FlagMeasureContext(1) = True
+    End Sub
+
+    Private Sub 標的ミサイルの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        ModeDistance = 3
+        VtxMeasure(1) = VtxBMIni
+        FlagMeasureContext(1) = True
+    End Sub
+
+    Private Sub 外部レーダーの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        ModeDistance = 3
+        VtxMeasure(1) = VtxRDR(1)
+        FlagMeasureContext(1) = True
+    End Sub
+
+    Private Sub 標的ミサイルの着弾点を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        ModeDistance = 3
+        VtxMeasure(1) = CnvVecFtoD(VtxBMCourse(VtxBMCourse.Length - 1).pos)
+        FlagMeasureContext(1) = True
+    End Sub
+End Class

@@ -1,0 +1,287 @@
+Imports System.Threading
+Imports DxLibDLL
+
+Partial Public Class FormStart
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>設定ファイルを読み込んで設定を初期化する</summary>
+    Private Sub ButtonLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        '所定のファイルから設定を読み直す
+
+        Dim intFileNo As Integer
+        Dim SimConfigDATA As SimConfig
+        Dim SimConfigDefault As SimConfig
+
+        Dim dr As DialogResult = OpenFileDialog2.ShowDialog()
+        Dim FileName As String
+
+        ' Cancelling the dialog leaves every setting unchanged.
+        If dr = Windows.Forms.DialogResult.OK Then
+            FileName = OpenFileDialog2.FileName
+        Else
+            Exit Sub
+        End If
+
+        Try
+            intFileNo = FreeFile()
+            ' The file is opened read-only and locked against other readers and writers while it
+            ' is loaded.
+            FileOpen(intFileNo, FileName, OpenMode.Binary, OpenAccess.Read, OpenShare.LockReadWrite)
+
+            ' FileGet reads the structure in its binary layout, so the field order of SimConfig
+            ' must match the order the file was written in.
+            FileGet(intFileNo, SimConfigDATA)
+        Catch ex As Exception
+            MessageBox.Show("ファイルを開くのに失敗しました", "エラー")
+        Finally
+            'ファイルを閉じる
+            FileClose(intFileNo)
+        End Try
+
+        Try
+            NudArray(1L).value = SimConfigDATA.IMLat1 'IM着弾地点緯度
+            NudArray(2L).value = SimConfigDATA.IMLat2 'IM着弾地点緯度
+            NudArray(3L).value = SimConfigDATA.IMLon1 'IM着弾地点経度
+            NudArray(4L).value = SimConfigDATA.IMLon2 'IM着弾地点経度
+            NudArray(5L).value = SimConfigDATA.IMDia 'IM直径
+            NudArray(6L).value = SimConfigDATA.IMMass 'IM質量
+            NudArray(7L).value = SimConfigDATA.IMCd 'IM抗力係数
+            NudArray(8L).value = SimConfigDATA.IMBstG 'IM加速度
+            NudArray(9L).value = SimConfigDATA.IMBstTime 'IM加速時間
+            NudArray(10L).value = SimConfigDATA.IMNGTime '惰性飛行時間
+            NudArray(11L).value = SimConfigDATA.IMTurnG1 '旋回段階1加速度
+            NudArray(12L).value = SimConfigDATA.IMTurnG2 '旋回段階2加速度
+            NudArray(13L).value = SimConfigDATA.IMTurnG3 '旋回段階3加速度
+            NudArray(14L).value = SimConfigDATA.IMSKRange '誘導開始距離
+            NudArray(15L).value = SimConfigDATA.IMSKSight '誘導角度
+            NudArray(16L).value = SimConfigDATA.IMSKAlt '誘導高度
+            NudArray(17L).value = SimConfigDATA.IMHA 'IM発射方向方位角
+            NudArray(18L).value = SimConfigDATA.IMLA 'IM発射方向迎角
+            NudArray(19L).value = SimConfigDATA.IMCNAV '誘導補正係数
+            NudArray(20L).value = SimConfigDATA.IMDelay 'IM迎撃反応時間
+            NudArray(21L).value = SimConfigDATA.IMSmpItv '誘導変更時間
+            NudArray(22L).value = SimConfigDATA.RDRange1 'レーダー最大探知距離
+            NudArray(23L).value = SimConfigDATA.RDLat1 'レーダー設置場所緯度
+            NudArray(24L).value = SimConfigDATA.RDLat2 'レーダー設置場所緯度
+            NudArray(25L).value = SimConfigDATA.RDLon1 'レーダー設置場所経度
+            NudArray(26L).value = SimConfigDATA.RDLon2 'レーダー設置場所経度
+            NudArray(27L).value = SimConfigDATA.RDAlt 'レーダー設置場所高度
+            NudArray(28L).value = SimConfigDATA.RDRange2 'レーダー走査距離
+            NudArray(29L).value = SimConfigDATA.RDCalc 'レーダー処理時間
+            NudArray(30L).value = SimConfigDATA.BMLat1 '弾道ミサイル発射地点緯度
+            NudArray(31L).value = SimConfigDATA.BMLat2 '弾道ミサイル発射地点緯度
+            NudArray(32L).value = SimConfigDATA.BMLon1 '弾道ミサイル発射地点経度
+            NudArray(33L).value = SimConfigDATA.BMLon2 '弾道ミサイル発射地点経度
+            NudArray(34L).value = SimConfigDATA.BMAlt 'BM発射地点高度
+            NudArray(35L).value = SimConfigDATA.BMVlc 'BM発射速度（初速）
+            NudArray(36L).value = SimConfigDATA.BMDia 'BM直径
+            NudArray(37L).value = SimConfigDATA.BMMass 'BM質量
+            NudArray(38L).value = SimConfigDATA.BMCd 'BM抗力係数
+            NudArray(39L).value = SimConfigDATA.BMBstG 'BM加速度
+            NudArray(40L).value = SimConfigDATA.BMBstTime 'BM加速時間
+            NudArray(41L).value = SimConfigDATA.BMThrustGLRUD
+            NudArray(42L).value = SimConfigDATA.BMThrustForward
+            NudArray(43L).value = SimConfigDATA.BMThrustBackward
+            NudArray(44L).value = SimConfigDATA.BMHA 'BM発射方向方位角
+            NudArray(45L).value = SimConfigDATA.BMLA 'BM発射方向迎角
+            ' Index 46 is not part of the loaded settings, so it keeps its current value.
+            NudArray(47L).value = SimConfigDATA.HitThreshold '命中判定距離
+
+            ' SelectedIndex throws for an index outside the list. The catch then skips every
+            ' assignment after it, so those controls keep their current values.
+            CBoxIM.SelectedIndex = SimConfigDATA.CBoxIMSelect
+            CBoxIMLat.SelectedIndex = SimConfigDATA.CBoxIMLatSelect
+            CBoxIMLon.SelectedIndex = SimConfigDATA.CBoxIMLonSelect
+            CBoxIMLaunch.SelectedIndex = SimConfigDATA.CBoxIMFireSelect
+            CBoxIMControl.SelectedIndex = SimConfigDATA.CBoxControlModeSelect
+            CBoxRDLat.SelectedIndex = SimConfigDATA.CBoxRDLatSelect
+            CBoxRDLon.SelectedIndex = SimConfigDATA.CBoxRDLonSelect
+            CBoxBM.SelectedIndex = SimConfigDATA.CBoxBMSelect
+            CBoxBMLat.SelectedIndex = SimConfigDATA.CBoxBMLatSelect
+            CBoxBMLon.SelectedIndex = SimConfigDATA.CBoxBMLonSelect
+            CBoxBMPhase.SelectedIndex = SimConfigDATA.CBoxBMPhaseSelect
+            If SimConfigDATA.CHKBoxCMMode = True Then
+                Me.CheckBox1.Checked = True
+            Else
+                Me.CheckBox1.Checked = False
+            End If
+            If SimConfigDATA.CHKBoxAeroBrake = True Then
+                Me.CheckBox2.Checked = True
+            Else
+                Me.CheckBox2.Checked = False
+            End If
+            If SimConfigDATA.CHKBoxEarthRot = True Then
+                Me.CheckBox3.Checked = True
+            Else
+                Me.CheckBox3.Checked = False
+            End If
+        Catch ex As Exception
+            MessageBox.Show("不正な設定ファイルのため、初期設定を完了できません", "エラー")
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' シミュレーションを再生する
+    ''' </summary>
+    Private Sub ButtonReplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'リプレイモードでシミュレーションを実行する
+        Dim fr As New FormReplay
+        Dim tmpPosGaze As DxLibDLL.DX.VECTOR_D
+        Dim tmpGazeHDG As DxLibDLL.DX.VECTOR_D
+        Dim tmpAngCVCam, tmpAngCHCam, tmpCamDist As Double
+        Dim tmpGazeMoveMode As Long
+
+        ' The camera and gaze state are copied here so the same view can be put back after the
+        ' replay closes and DxLib is restarted.
+        tmpPosGaze = PosGaze
+        tmpGazeHDG = GazeHdg
+        tmpAngCVCam = AngCVCam
+        tmpAngCHCam = AngCHCam
+        tmpCamDist = CamDist
+        tmpGazeMoveMode = GazeMoveMode
+
+        ModeDistance = 1
+        ' The timers are stopped before DxLib is torn down, so no tick runs while the library is
+        ' between ending and restarting.
+        Timer1.Enabled = False
+        Timer2.Enabled = False
+        ' This loop waits until the trajectory worker has finished, so it is not running when
+        ' DxLib is ended. The UI thread is blocked for as long as the worker runs.
+        Do
+            If CalcTrajectory.IsBusy = False Then
+                Exit Do
+            End If
+        Loop
+        DX.SetDxLibEndPostQuitMessageFlag(DX.FALSE)
+        DX.DxLib_End()
+
+        '使用ファイルの指定
+        Dim dr As DialogResult = OpenFileDialog1.ShowDialog()
+        If dr = Windows.Forms.DialogResult.OK Then
+            ' Exceptions from the replay are swallowed, so the view below is always rebuilt.
+            Try
+                ReplayFileName = OpenFileDialog1.FileName
+                fr.ShowDialog()
+                fr.Dispose()
+            Catch ex As Exception
+            End Try
+        End If
+
+        FlagFormLoad = False
+
+        ChkBoxArray.Clear()
+
+        '早く表示ができるように、スケールを小さくする
+        ModeDistance = 1
+        ' These are four clip bounds spaced evenly on a log scale, with each one about 464 times
+        ' the next. For example, i=0 gives 1e8, i=1 gives about 215443, i=2 gives about 464, and
+        ' i=3 gives 1.
+        ReDim ClipDist(3)
+        For i As Long = 0 To 3
+            ClipDist(i) = 10 ^ (8 * (3 - i) / 3)
+        Next
+
+        CamDist = tmpCamDist
+        AngCVCam = tmpAngCVCam
+        AngCHCam = tmpAngCHCam
+        PosGaze = tmpPosGaze
+        ' Converts radians to degrees. For example, an argh of π/2 gives a longitude of 90.
+        LonGaze = CalcArgForVec(PosGaze).argh * (180 / Math.PI)
+        LatGaze = CalcArgForVec(PosGaze).argv * (180 / Math.PI)
+        GazeHdg = tmpGazeHDG
+        ' The globe model is placed at the origin, so the normalized gaze position is the local
+        ' vertical there.
+        CamUpVec = VNormD(PosGaze)
+        ' The camera sits CamDist away from the gaze point, along the vector CalcLaunchVec gives
+        ' for azimuth π and the vertical camera angle converted to radians.
+        PosCam = VAddD(PosGaze, VScaleD(CalcLaunchVec(PosGaze, Math.PI, AngCVCam * (Math.PI / 180)), CamDist))
+        GazeMoveMode = tmpGazeMoveMode
+        CBoxMoveMode.SelectedIndex = GazeMoveMode
+
+        '表示の再構成
+        PictHandle = MiniMap.Handle
+        ' DxLib only applies these settings if they are made before DxLib_Init, so they must stay
+        ' ahead of that call.
+        DX.SetGraphMode(MiniMap.Size.Width, MiniMap.Size.Height, 32)
+        DX.SetZBufferBitDepth(24)
+        ' Rendering goes into the MiniMap picture box rather than into a separate DxLib window.
+        DX.SetUserWindow(PictHandle)
+        DX.SetUseDirectInputFlag(DX.FALSE)
+        ' This keeps Direct3D from lowering FPU precision, which the Double math in the simulation
+        ' depends on.
+        DX.SetUseFPUPreserveFlag(DX.TRUE)
+        DX.SetBackgroundColor(0, 0, 0)
+        If DX.DxLib_Init() = -1 Then
+            Me.Close()
+        End If
+        DX.SetDxLibEndPostQuitMessageFlag(DX.TRUE)
+        DX.SetDrawScreen(DX.DX_SCREEN_BACK)
+        ' Drawing continues even when the form is not the active window.
+        DX.SetAlwaysRunFlag(1)
+        ' This relative path is resolved against the current working directory.
+        ModelEarth = DX.MV1LoadModel("data/earthmodel.mv1")
+        DX.MV1SetPosition(ModelEarth, DX.VGet(0, 0, 0))
+        DX.MV1SetRotationXYZ(ModelEarth, DX.VGet(0, DX.DX_PI / 2, 0))
+        ' A frame index of -1 builds collision data for the whole model.
+        DX.MV1SetupCollInfo(ModelEarth, -1, 100, 100)
+        DX.SetUseZBuffer3D(DX.TRUE)
+        DX.SetWriteZBuffer3D(DX.TRUE)
+        DX.SetUseLighting(DX.FALSE)
+        Font1 = DX.CreateFontToHandle("MS UI Gothic", 12, 1)
+        Font2 = DX.CreateFontToHandle("MS Gothic", 11, 4)
+        ScreenHandle = DX.MakeScreen(MiniMap.Size.Width, MiniMap.Size.Height, DX.TRUE)
+
+
+        ' The timers are restarted only after DxLib and its resources have been created again.
+        Timer1.Enabled = True
+        Timer2.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' シミュレーション設定を初期化する
+    ''' </summary>
+    Private Sub ButtonReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        '初期化
+        CBoxIM.SelectedIndex = 0
+        CBoxIMLat.SelectedIndex = 0
+        CBoxIMLon.SelectedIndex = 0
+        ' Only the launch, radar, target and hit-threshold fields are reset here. Indices 5 to 16,
+        ' 19 to 21 and 36 to 43 keep their current values.
+        NudArray(1L).value = 33 'IM着弾地点緯度
+        NudArray(2L).value = 0 'IM着弾地点緯度
+        NudArray(3L).value = 136 'IM着弾地点経度
+        NudArray(4L).value = 0 'IM着弾地点経度
+        NudArray(17L).value = 0 'IM発射方向方位角
+        NudArray(18L).value = 90 'IM発射方向迎角
+        CBoxIMLaunch.SelectedIndex = 0
+        CBoxIMControl.SelectedIndex = 0
+        NudArray(22L).value = 1000 'レーダー最大探知距離
+        CBoxRDLat.SelectedIndex = 0
+        CBoxRDLon.SelectedIndex = 0
+        NudArray(23L).value = 31 'レーダー設置場所緯度
+        NudArray(24L).value = 42 'レーダー設置場所緯度
+        NudArray(25L).value = 129 'レーダー設置場所経度
+        NudArray(26L).value = 43 'レーダー設置場所経度
+        NudArray(27L).value = 0.6 'レーダー設置場所高度
+        NudArray(28L).value = 2000 'レーダー走査距離
+        NudArray(29L).value = 60 'レーダー処理時間
+        CBoxBM.SelectedIndex = 2
+        CBoxBMLat.SelectedIndex = 0
+        CBoxBMLon.SelectedIndex = 0
+        NudArray(30L).value = 40 'BM発射地点緯度
+        NudArray(31L).value = 0 'BM発射地点緯度
+        NudArray(32L).value = 126 'BM発射地点経度
+        NudArray(33L).value = 0 'BM発射地点経度
+        NudArray(34L).value = 100.0 'BM発射地点高度
+        NudArray(35L).value = 3000 'BM発射速度
+        NudArray(44L).value = 105.6 'BM発射方向方位角
+        NudArray(45L).value = 6.9 'BM発射方向迎角
+        CBoxBMPhase.SelectedIndex = 0
+        CheckBox1.Checked = False
+        CheckBox2.Checked = True
+        CheckBox3.Checked = True
+        NudArray(47L).value = 1.0 '命中判定距離
+    End Sub
+
+End Class
