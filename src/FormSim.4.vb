@@ -5,6 +5,14 @@ Imports DxLibDLL.DX
 Partial Public Class FormSim
     Inherits System.Windows.Forms.Form
 
+    ' State of the run that CalcMissile_DoWork carries over from one call to the next.
+    Private m_FlagSKON, FlagIMLaunchable, flagLockON2 As Boolean
+    Private TgEngPnt, VecIn, VecGBM, VecCentri, VecCoriolis, VecABM, VecBstH, VecBstS, VecBstU, PosVec As VECTOR_D
+    Private MaxTurnIM, DistNearest, AngularV, cFGroot As Double
+    Private TimeLaunchIM, TimePlus, Timebstend As Long
+    ''' <summary>The status number, an index of MD.SimStat's texts.</summary>
+    Private SimStat As Long
+
     Private Sub CalcMissile_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles CalcMissile.DoWork
         '#Region "DoWork_VariableDeclaration"
         Static FlagFound(1) As Boolean
@@ -17,8 +25,8 @@ Partial Public Class FormSim
         Dim RecordResult As SimResult
         Dim dtmp As Double
         Dim timecount As Long
-        Dim i As Integer, j As Long, k As Double, vtmp As Double
-        Dim idx As Long
+        Dim i As Integer, j As Integer, k As Double, vtmp As Double
+        Dim idx As Integer
         Dim kFGint As Double, vFGroot As Double
         Dim L2 As Long
         Dim kDllFG As Double, cDllFG As Double, vSqToDivide As Double, kAngV As Double

@@ -9,13 +9,13 @@ Partial Public Class FormStart
     ''' must already hold at least 5 x 17 (IMIniSetting) and 7 x 8 (BMIniSetting) slots before the
     ''' form loads, or the first write throws.
     ''' </summary>
-    Public Shared IMIniSetting As Double(,)
+    Public Shared IMIniSetting As Double(,) = New Double(4, 16) {}
     ''' <summary>
     ''' Elements are Object, so these literals are stored boxed as Integer (88, 5900) or Double
     ''' (0.1, 4.0). A reader has to convert them with CDbl or CType, because a DirectCast to Double
     ''' fails on the boxed Integers.
     ''' </summary>
-    Public Shared BMIniSetting As Object(,)
+    Public Shared BMIniSetting As Object(,) = New Object(6, 7) {}
 
     ''' <summary>
     ''' Runs once when the form loads. It fills the preset tables and control defaults, builds the

@@ -34,8 +34,8 @@ Partial Public Class FormStart
             'レベルバンクス（機体制御）にする場合
             AngCHCam = 0.0#
             GazeHdg = CalcLaunchVec(PosGaze, 0.0#, 0.0#)
-            LatGaze = CalcArgForVec(PosGaze).argv * RADtoDEG
-            LonGaze = CalcArgForVec(PosGaze).argh * RADtoDEG
+            LatGaze = CalcArgForVec(PosGaze).argv * R2D
+            LonGaze = CalcArgForVec(PosGaze).argh * R2D
         End If
     End Sub
     Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs)
@@ -65,8 +65,8 @@ Partial Public Class FormStart
         Select Case ObjHandle
             Case 0, 2
                 'IM打上位置,IM射点
-                lat = (NudArray(1L).Value + NudArray(2L).value / 60) * DEGtoRAD
-                lon = (NudArray(3L).value + NudArray(4L).value / 60) * DEGtoRAD
+                lat = (NudArray(1L).Value + NudArray(2L).value / 60) * D2R
+                lon = (NudArray(3L).value + NudArray(4L).value / 60) * D2R
                 If Me.CBoxIMLat.SelectedIndex = 1 Then
                     lat = -lat
                 End If
@@ -80,8 +80,8 @@ Partial Public Class FormStart
                 VtxRDR(0) = VRotQD(VtxIMIni, Vector, 1.5696121111474856E-06)
             Case 1
                 'BM打上位置,BM射点
-                lat = (NudArray(30L).Value + NudArray(31L).value / 60) * DEGtoRAD
-                lon = (NudArray(32L).value + NudArray(33L).value / 60) * DEGtoRAD
+                lat = (NudArray(30L).Value + NudArray(31L).value / 60) * D2R
+                lon = (NudArray(32L).value + NudArray(33L).value / 60) * D2R
                 If Me.CBoxBMLat.SelectedIndex = 1 Then
                     lat = -lat
                 End If
@@ -97,8 +97,8 @@ Partial Public Class FormStart
                 End If
             Case 3
                 'IM迎撃開始位置,IM迎撃可能範囲
-                lat = (NudArray(23L).value + NudArray(24L).value / 60) * DEGtoRAD
-                lon = (NudArray(25L).value + NudArray(26L).value / 60) * DEGtoRAD
+                lat = (NudArray(23L).value + NudArray(24L).value / 60) * D2R
+                lon = (NudArray(25L).value + NudArray(26L).value / 60) * D2R
                 If Me.CBoxRDLat.SelectedIndex = 1 Then
                     lat = -lat
                 End If
@@ -116,11 +116,11 @@ Partial Public Class FormStart
                 Dim Head = CalcArgForVec(PosCursor3D)
                 Select Case Me.CBoxClickMode.SelectedIndex
                     Case 0
-                        NudArray(1L).value = CInt(Math.Truncate(GetAbs(Head.argv * RADtoDEG)))
+                        NudArray(1L).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
                         ' Minutes come from what is left after subtracting the whole degrees just
                         ' written, so the degree field must be set first. Example: 35.75 gives 35
                         ' and 45; seconds are truncated away.
-                        NudArray(2L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * RADtoDEG) - NudArray(1L).value)))
+                        NudArray(2L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(1L).value)))
                         ' The sign goes to the combo box (0 for non-negative, 1 for negative),
                         ' matching how SetObjPosFromNUD negates the value when index 1 is chosen.
                         If Head.argv >= 0.0# Then
@@ -128,23 +128,23 @@ Partial Public Class FormStart
                         Else
                             Me.CBoxIMLat.SelectedIndex = 1
                         End If
-                        NudArray(3L).value = CInt(Math.Truncate(GetAbs(Head.argh * RADtoDEG)))
-                        NudArray(4L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * RADtoDEG) - NudArray(3L).value)))
+                        NudArray(3L).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
+                        NudArray(4L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(3L).value)))
                         If Head.argh >= 0.0# Then
                             Me.CBoxIMLon.SelectedIndex = 0
                         Else
                             Me.CBoxIMLon.SelectedIndex = 1
                         End If
                     Case 1
-                        NudArray(30L).value = CInt(Math.Truncate(GetAbs(Head.argv * RADtoDEG)))
-                        NudArray(31L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * RADtoDEG) - NudArray(30L).value)))
+                        NudArray(30L).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
+                        NudArray(31L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(30L).value)))
                         If Head.argv >= 0.0# Then
                             Me.CBoxBMLat.SelectedIndex = 0
                         Else
                             Me.CBoxBMLat.SelectedIndex = 1
                         End If
-                        NudArray(32L).value = CInt(Math.Truncate(GetAbs(Head.argh * RADtoDEG)))
-                        NudArray(33L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * RADtoDEG) - NudArray(32L).value)))
+                        NudArray(32L).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
+                        NudArray(33L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(32L).value)))
                         If Head.argh >= 0.0# Then
                             Me.CBoxBMLon.SelectedIndex = 0
                         Else
@@ -156,15 +156,15 @@ Partial Public Class FormStart
                         If Me.CBoxIMControl.SelectedIndex = 0 Then
                             Exit Select
                         End If
-                        NudArray(23L).value = CInt(Math.Truncate(GetAbs(Head.argv * RADtoDEG)))
-                        NudArray(24L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * RADtoDEG) - NudArray(23L).value)))
+                        NudArray(23L).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
+                        NudArray(24L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(23L).value)))
                         If Head.argv >= 0.0# Then
                             Me.CBoxRDLat.SelectedIndex = 0
                         Else
                             Me.CBoxRDLat.SelectedIndex = 1
                         End If
-                        NudArray(25L).value = CInt(Math.Truncate(GetAbs(Head.argh * RADtoDEG)))
-                        NudArray(26L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * RADtoDEG) - NudArray(25L).value)))
+                        NudArray(25L).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
+                        NudArray(26L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(25L).value)))
                         If Head.argh >= 0.0# Then
                             Me.CBoxRDLon.SelectedIndex = 0
                         Else
@@ -201,8 +201,8 @@ Partial Public Class FormStart
                         PosOld = PosGaze
                         ' Head angles are in radians here; LatGaze and LonGaze keep degrees.
                         PosGaze = CalcPosFromLatLon(Head.argv, Head.argh, 6371000.789927244)
-                        LatGaze = Head.argv * RADtoDEG
-                        LonGaze = Head.argh * RADtoDEG
+                        LatGaze = Head.argv * R2D
+                        LonGaze = Head.argh * R2D
                         ' The camera and heading turn by the same rotation that carries the old
                         ' gaze point onto the new one, so the view keeps its angle to the ground.
                         RotAxis = VCrossD(PosOld, PosGaze)
@@ -219,7 +219,7 @@ Partial Public Class FormStart
         GazeHdg = CalcLaunchVec(PosGaze, 0.0#, 0.0#)
         ' The heading is tilted by AngCVCam about the axis across heading and gaze, then turned
         ' half a revolution about the gaze vector, and finally placed CamDist from the gaze point.
-        PosCam = VRotQD(VRotQD(GazeHdg, VCrossD(GazeHdg, PosGaze), AngCVCam * DEGtoRAD), PosGaze, PI)
+        PosCam = VRotQD(VRotQD(GazeHdg, VCrossD(GazeHdg, PosGaze), AngCVCam * D2R), PosGaze, PI)
         PosCam = VAddD(PosGaze, VScaleD(PosCam, CamDist))
     End Sub
     Private Function GetMousePosition() As Point

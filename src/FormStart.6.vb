@@ -65,7 +65,7 @@ Partial Public Class FormStart
 
         With CalcArgForVec(VtxMeasure(1))
             'NUDコントロールにセット
-            If CBoxIMControl.SelectedIndex <> ENUM_RADAR_CONTROLTYPE.RDR_ORGANIC Then
+            If CBoxIMControl.SelectedIndex <> CONTROLMODE_DIRECT Then
                 NudArray(23L).Value = CInt(Truncate(GetAbs(.argv * (180 / PI))))
                 NudArray(24L).Value = CInt(Truncate(60 * (GetAbs(.argv * (180 / PI)) - NudArray(23L).Value)))
                 If .argv >= 0 Then
