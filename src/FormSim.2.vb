@@ -353,78 +353,7 @@ Partial Public Class FormSim
         AngCVGaze = 0
 
         'セーブデータ用変数にシミュレーション開始時の設定データを記録
-        SimSetting.IMLat1 = NudArray(1).value
-        SimSetting.IMLat2 = NudArray(2).value
-        SimSetting.IMLon1 = NudArray(3).value
-        SimSetting.IMLon2 = NudArray(4).value
-        SimSetting.IMDia = NudArray(5).value
-        SimSetting.IMMass = NudArray(6).value
-        SimSetting.IMCd = NudArray(7).value
-        SimSetting.IMBstG = NudArray(8).value
-        SimSetting.IMBstTime = NudArray(9).value
-        SimSetting.IMNGTime = NudArray(10).value
-        SimSetting.IMTurnG1 = NudArray(11).value
-        SimSetting.IMTurnG2 = NudArray(12).value
-        SimSetting.IMTurnG3 = NudArray(13).value
-        SimSetting.IMSKRange = NudArray(14).value
-        SimSetting.IMSKSight = NudArray(15).value
-        SimSetting.IMSKAlt = NudArray(16).value
-        SimSetting.IMHA = NudArray(17).value
-        SimSetting.IMLA = NudArray(18).value
-        SimSetting.IMCNAV = NudArray(19).value
-        SimSetting.IMDelay = NudArray(20).value
-        SimSetting.IMSmpItv = NudArray(21).value
-        SimSetting.RDRange1 = NudArray(22).value
-        SimSetting.RDLat1 = NudArray(23).value
-        SimSetting.RDLat2 = NudArray(24).value
-        SimSetting.RDLon1 = NudArray(25).value
-        SimSetting.RDLon2 = NudArray(26).value
-        SimSetting.RDAlt = NudArray(27).value
-        SimSetting.RDRange2 = NudArray(28).value
-        SimSetting.RDCalc = NudArray(29).value
-        SimSetting.BMLat1 = NudArray(30).value
-        SimSetting.BMLat2 = NudArray(31).value
-        SimSetting.BMLon1 = NudArray(32).value
-        SimSetting.BMLon2 = NudArray(33).value
-        SimSetting.BMAlt = NudArray(34).value
-        SimSetting.BMVlc = NudArray(35).value
-        SimSetting.BMDia = NudArray(36).value
-        SimSetting.BMMass = NudArray(37).value
-        SimSetting.BMCd = NudArray(38).value
-        SimSetting.BMBstG = NudArray(39).value
-        SimSetting.BMBstTime = NudArray(40).value
-        SimSetting.BMThrustGLRUD = NudArray(41).value
-        SimSetting.BMThrustForward = NudArray(42).value
-        SimSetting.BMThrustBackward = NudArray(43).value
-        SimSetting.BMHA = NudArray(44).value
-        SimSetting.BMLA = NudArray(45).value
-        SimSetting.HitThreshold = NudArray(47).value
-        SimSetting.CBoxIMSelect = FormStart.CBoxIM.SelectedIndex
-        SimSetting.CBoxIMLatSelect = FormStart.CBoxIMLat.SelectedIndex
-        SimSetting.CBoxIMLonSelect = FormStart.CBoxIMLon.SelectedIndex
-        SimSetting.CBoxIMFireSelect = FormStart.CBoxIMLaunch.SelectedIndex
-        SimSetting.CBoxControlModeSelect = FormStart.CBoxIMControl.SelectedIndex
-        SimSetting.CBoxRDLatSelect = FormStart.CBoxRDLat.SelectedIndex
-        SimSetting.CBoxRDLonSelect = FormStart.CBoxRDLon.SelectedIndex
-        SimSetting.CBoxBMSelect = FormStart.CBoxBM.SelectedIndex
-        SimSetting.CBoxBMLatSelect = FormStart.CBoxBMLat.SelectedIndex
-        SimSetting.CBoxBMLonSelect = FormStart.CBoxBMLon.SelectedIndex
-        SimSetting.CBoxBMPhaseSelect = FormStart.CBoxBMPhase.SelectedIndex
-        If CalcParam.FlagCM = True Then
-            SimSetting.CHKBoxCMMode = True
-        Else
-            SimSetting.CHKBoxCMMode = False
-        End If
-        If CalcParam.FlagAeroBrake = True Then
-            SimSetting.CHKBoxAeroBrake = True
-        Else
-            SimSetting.CHKBoxAeroBrake = False
-        End If
-        If CalcParam.FlagEarthRot = True Then
-            SimSetting.CHKBoxEarthRot = True
-        Else
-            SimSetting.CHKBoxEarthRot = False
-        End If
+        SimSetting = FormStart.GetSimConfig()
         If CalcParam.ControlMode = 0 Then
             ' ノーズカメラの場合は、外部レーダーを設置できないので非アクティブとする
 

@@ -9,7 +9,7 @@ Partial Public Class FormStart
     ''' Per-tick update: syncs the inputs, rebuilds the radar shells, starts the trajectory worker,
     ''' then draws and flips the frame.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As System.EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As System.EventArgs) Handles Timer1.Tick
 
         Const ToRad As Double = System.Math.PI / 180
         Const ToDeg As Double = 180 / System.Math.PI

@@ -4,10 +4,10 @@ Imports System.Math
 Partial Public Class FormStart
     Inherits Form
 
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         DX.ProcessMessage()
     End Sub
-    Private Sub CBoxBMPhase_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CBoxBMPhase_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxBMPhase.SelectedIndexChanged
         ' A non-zero phase forces target type 7. Going back to phase 0 unchecks CheckBox1.
         If Me.CBoxBMPhase.SelectedIndex <> 0 Then
             Me.CBoxBM.SelectedIndex = 7
@@ -15,7 +15,7 @@ Partial Public Class FormStart
             Me.CheckBox1.Checked = False
         End If
     End Sub
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         ' Setting phase 1 here fires the phase handler, which sets type 7 again. NudArray(45)
         ' stays locked while the box is checked.
         If Me.CheckBox1.Checked Then
@@ -26,7 +26,7 @@ Partial Public Class FormStart
             NudArray(45L).enabled = True
         End If
     End Sub
-    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxMoveMode.SelectedIndexChanged
         GazeMoveMode = Me.CBoxMoveMode.SelectedIndex
         ' Mode 0 clears the roll and resets the heading, then recomputes the gaze latitude and
         ' longitude from PosGaze.
@@ -38,7 +38,7 @@ Partial Public Class FormStart
             LonGaze = CalcArgForVec(PosGaze).argh * R2D
         End If
     End Sub
-    Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxClickMode.SelectedIndexChanged
         ' Only click mode 3 measures distance. Leaving it turns measuring off and disables the
         ' context menu.
         If Me.CBoxClickMode.SelectedIndex <> 3 Then
@@ -49,7 +49,14 @@ Partial Public Class FormStart
             Me.ContextMenuStrip1.Enabled = True
         End If
     End Sub
-    Private Sub FormInputControls_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub FormInputControls_KeyDown(sender As Object, e As KeyEventArgs) Handles NudIMLat1.KeyDown, NudIMLat2.KeyDown, NudIMLon1.KeyDown, NudIMLon2.KeyDown, NudIMDiameter.KeyDown, NudIMMass.KeyDown,
+            NudIMCd.KeyDown, NudIMBstG.KeyDown, NudIMBstTime.KeyDown, NudNGTime.KeyDown, NudMaxGB.KeyDown, NudMaxGN.KeyDown,
+            NudIMSThrustG.KeyDown, NudSKRange.KeyDown, NudMaxSight.KeyDown, NudSKAlt.KeyDown, NudHAIM.KeyDown, NudLAIM.KeyDown,
+            NudNConst.KeyDown, NudIMDelay.KeyDown, NudIMSmpItv.KeyDown, NudRRangeSelf.KeyDown, NudRDLat1.KeyDown, NudRDLat2.KeyDown,
+            NudRDLon1.KeyDown, NudRDLon2.KeyDown, NudZR.KeyDown, NudRRangeExt.KeyDown, NudCalcTime.KeyDown, NudBMLat1.KeyDown,
+            NudBMLat2.KeyDown, NudBMLon1.KeyDown, NudBMLon2.KeyDown, NudBMAlt.KeyDown, NudVIBM.KeyDown, NudBMDiameter.KeyDown,
+            NudBMMass.KeyDown, NudBMCd.KeyDown, NudBMBstG.KeyDown, NudBMBstTime.KeyDown, NudBMSThrustG.KeyDown, NudThrustBM.KeyDown,
+            NudThrustBMRetro.KeyDown, NudHABM.KeyDown, NudLABM.KeyDown, NudTrackLength.KeyDown, NudHitThresh.KeyDown
         ' Only Backspace, the arrows, Delete, the top-row and keypad digits, keypad minus and
         ' decimal, and the main minus and period keys get through. Every other key is suppressed.
         If e.KeyValue = 8 Or (e.KeyValue >= 37 And e.KeyValue <= 40) Or (e.KeyValue = 46) Or (e.KeyValue >= 48 And e.KeyValue <= 57) Or (e.KeyValue >= 96 And e.KeyValue <= 105) Or e.KeyValue = 109 Or e.KeyValue = 110 Or e.KeyValue = 189 Or e.KeyValue = 190 Then
@@ -108,7 +115,7 @@ Partial Public Class FormStart
                 VtxRDR(1) = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(27L).value)
         End Select
     End Sub
-    Private Sub MiniMap_Click(sender As Object, e As MouseEventArgs)
+    Private Sub MiniMap_Click(sender As Object, e As MouseEventArgs) Handles MiniMap.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' A zero cursor position is skipped, so a click that resolved no map point changes
             ' nothing.
@@ -214,7 +221,7 @@ Partial Public Class FormStart
             End If
         End If
     End Sub
-    Private Sub ButtonDirectionReset_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonDirectionReset_Click(sender As Object, e As EventArgs) Handles ButtonDirectionReset.Click
         AngCHCam = 0.0#
         GazeHdg = CalcLaunchVec(PosGaze, 0.0#, 0.0#)
         ' The heading is tilted by AngCVCam about the axis across heading and gaze, then turned
@@ -226,12 +233,12 @@ Partial Public Class FormStart
         '座標を取得
         GetMousePosition = MiniMap.PointToClient(Cursor.Position)
     End Function
-    Private Sub CalcTrajectory_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub CalcTrajectory_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles CalcTrajectory.DoWork
         Dim MData As MData = CType(e.Argument, MData)
         ' This runs on the worker thread and reads only the passed MData.
         e.Result = CalcBMCourse(MData, MData.dt)
     End Sub
-    Private Sub CalcTrajectory_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub CalcTrajectory_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles CalcTrajectory.RunWorkerCompleted
         Dim BMResult As BMResult = CType(e.Result, BMResult)
         ' The flag drops before the arrays are rebuilt and rises only after every result field is
         ' set, so code that checks it never sees a half-filled trajectory.
@@ -259,7 +266,7 @@ Partial Public Class FormStart
         FlagBMHit = BMResult.FlagHit
         FlagCalcTrajectoryFinish = True
     End Sub
-    Private Sub 迎撃ミサイルの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 迎撃ミサイルの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 迎撃ミサイルの位置を始点にするToolStripMenuItem.Click
         ' The context menu skips the click for the start point and jumps straight to picking the
         ' end. The context flag marks the point as taken from an object.
         ModeDistance = 2
@@ -267,19 +274,19 @@ Partial Public Class FormStart
         FlagMeasureContext(0) = True
     End Sub
 
-    Private Sub 標的ミサイルの位置を始点にするToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub 標的ミサイルの位置を始点にするToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの位置を始点にするToolStripMenuItem.Click
         ModeDistance = 2
         VtxMeasure(0) = VtxBMIni
         FlagMeasureContext(0) = True
     End Sub
 
-    Private Sub 外部レーダーの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 外部レーダーの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 外部レーダーの位置を始点にするToolStripMenuItem.Click
         ModeDistance = 2
         VtxMeasure(0) = VtxRDR(1)
         FlagMeasureContext(0) = True
     End Sub
 
-    Private Sub 標的ミサイルの着弾点を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 標的ミサイルの着弾点を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの着弾点を始点にするToolStripMenuItem.Click
         ModeDistance = 2
         ' This needs a finished trajectory: VtxBMCourse is filled only when the worker completes,
         ' and its last point is the ground-track end.
@@ -287,25 +294,25 @@ Partial Public Class FormStart
         FlagMeasureContext(0) = True
     End Sub
 
-    Private Sub 迎撃ミサイルの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 迎撃ミサイルの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 迎撃ミサイルの位置を終点にするToolStripMenuItem.Click
         ModeDistance = 3
         VtxMeasure(1) = VtxIMIni
         FlagMeasureContext(1) = True
     End Sub
 
-    Private Sub 標的ミサイルの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 標的ミサイルの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの位置を終点にするToolStripMenuItem.Click
         ModeDistance = 3
         VtxMeasure(1) = VtxBMIni
         FlagMeasureContext(1) = True
     End Sub
 
-    Private Sub 外部レーダーの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 外部レーダーの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 外部レーダーの位置を終点にするToolStripMenuItem.Click
         ModeDistance = 3
         VtxMeasure(1) = VtxRDR(1)
         FlagMeasureContext(1) = True
     End Sub
 
-    Private Sub 標的ミサイルの着弾点を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 標的ミサイルの着弾点を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの着弾点を終点にするToolStripMenuItem.Click
         ModeDistance = 3
         VtxMeasure(1) = CnvVecFtoD(VtxBMCourse(VtxBMCourse.Length - 1).pos)
         FlagMeasureContext(1) = True

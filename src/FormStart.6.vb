@@ -6,7 +6,7 @@ Partial Public Class FormStart
 
 #Region "設定関連操作"
     Private Sub 終点に迎撃ミサイルを配置ToolStripMenuItem_Click( _
-            ByVal sender As System.Object, ByVal e As System.EventArgs)
+            ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終点に迎撃ミサイルを配置ToolStripMenuItem.Click
         ' The sign of each angle goes to the hemisphere box (index 0 for zero or above) and the
         ' magnitude goes to the numeric fields.
         With CalcArgForVec(VtxMeasure(1))
@@ -35,7 +35,7 @@ Partial Public Class FormStart
         ModeDistance = 1
     End Sub
     Private Sub 終点に標的ミサイルを配置ToolStripMenuItem_Click( _
-            ByVal sender As System.Object, ByVal e As System.EventArgs)
+            ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終点に標的ミサイルを配置ToolStripMenuItem.Click
 
         With CalcArgForVec(VtxMeasure(1))
             'NUDコントロールにセット
@@ -61,7 +61,7 @@ Partial Public Class FormStart
         ModeDistance = 1
     End Sub
     Private Sub 終点に外部レーダーを配置ToolStripMenuItem_Click( _
-            ByVal sender As System.Object, ByVal e As System.EventArgs)
+            ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終点に外部レーダーを配置ToolStripMenuItem.Click
 
         With CalcArgForVec(VtxMeasure(1))
             'NUDコントロールにセット
@@ -90,7 +90,7 @@ Partial Public Class FormStart
     End Sub
 
 #End Region
-    Private Sub ButtonStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStart.Click
         Dim f As New FormSim
         ' The gaze and camera state is copied here and restored after FormSim closes, so the map
         ' returns with the same view.
@@ -174,7 +174,7 @@ Partial Public Class FormStart
         Timer1.Enabled = True
         Timer2.Enabled = True
     End Sub
-    Private Sub NudTrackLength_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NudTrackLength_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NudTrackLength.ValueChanged
         ' This rounds down to a multiple of 100, so 250 becomes 200. The new value raises this
         ' event again, but it then passes the check and stops.
         If NudTrackLength.Value Mod 100 <> 0 Then

@@ -5,7 +5,7 @@ Partial Public Class FormStart
     Inherits System.Windows.Forms.Form
 
     ''' <summary>設定ファイルを読み込んで設定を初期化する</summary>
-    Private Sub ButtonLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLoad.Click
         '所定のファイルから設定を読み直す
 
         Dim intFileNo As Integer
@@ -121,10 +121,109 @@ Partial Public Class FormStart
 
     End Sub
 
+    ''' <summary>The current settings, as a run and a settings file keep them.</summary>
+    Friend Function GetSimConfig() As SimConfig
+        Dim SimSetting As SimConfig
+        SimSetting.IMLat1 = NudArray(1).value
+        SimSetting.IMLat2 = NudArray(2).value
+        SimSetting.IMLon1 = NudArray(3).value
+        SimSetting.IMLon2 = NudArray(4).value
+        SimSetting.IMDia = NudArray(5).value
+        SimSetting.IMMass = NudArray(6).value
+        SimSetting.IMCd = NudArray(7).value
+        SimSetting.IMBstG = NudArray(8).value
+        SimSetting.IMBstTime = NudArray(9).value
+        SimSetting.IMNGTime = NudArray(10).value
+        SimSetting.IMTurnG1 = NudArray(11).value
+        SimSetting.IMTurnG2 = NudArray(12).value
+        SimSetting.IMTurnG3 = NudArray(13).value
+        SimSetting.IMSKRange = NudArray(14).value
+        SimSetting.IMSKSight = NudArray(15).value
+        SimSetting.IMSKAlt = NudArray(16).value
+        SimSetting.IMHA = NudArray(17).value
+        SimSetting.IMLA = NudArray(18).value
+        SimSetting.IMCNAV = NudArray(19).value
+        SimSetting.IMDelay = NudArray(20).value
+        SimSetting.IMSmpItv = NudArray(21).value
+        SimSetting.RDRange1 = NudArray(22).value
+        SimSetting.RDLat1 = NudArray(23).value
+        SimSetting.RDLat2 = NudArray(24).value
+        SimSetting.RDLon1 = NudArray(25).value
+        SimSetting.RDLon2 = NudArray(26).value
+        SimSetting.RDAlt = NudArray(27).value
+        SimSetting.RDRange2 = NudArray(28).value
+        SimSetting.RDCalc = NudArray(29).value
+        SimSetting.BMLat1 = NudArray(30).value
+        SimSetting.BMLat2 = NudArray(31).value
+        SimSetting.BMLon1 = NudArray(32).value
+        SimSetting.BMLon2 = NudArray(33).value
+        SimSetting.BMAlt = NudArray(34).value
+        SimSetting.BMVlc = NudArray(35).value
+        SimSetting.BMDia = NudArray(36).value
+        SimSetting.BMMass = NudArray(37).value
+        SimSetting.BMCd = NudArray(38).value
+        SimSetting.BMBstG = NudArray(39).value
+        SimSetting.BMBstTime = NudArray(40).value
+        SimSetting.BMThrustGLRUD = NudArray(41).value
+        SimSetting.BMThrustForward = NudArray(42).value
+        SimSetting.BMThrustBackward = NudArray(43).value
+        SimSetting.BMHA = NudArray(44).value
+        SimSetting.BMLA = NudArray(45).value
+        SimSetting.HitThreshold = NudArray(47).value
+        SimSetting.CBoxIMSelect = CBoxIM.SelectedIndex
+        SimSetting.CBoxIMLatSelect = CBoxIMLat.SelectedIndex
+        SimSetting.CBoxIMLonSelect = CBoxIMLon.SelectedIndex
+        SimSetting.CBoxIMFireSelect = CBoxIMLaunch.SelectedIndex
+        SimSetting.CBoxControlModeSelect = CBoxIMControl.SelectedIndex
+        SimSetting.CBoxRDLatSelect = CBoxRDLat.SelectedIndex
+        SimSetting.CBoxRDLonSelect = CBoxRDLon.SelectedIndex
+        SimSetting.CBoxBMSelect = CBoxBM.SelectedIndex
+        SimSetting.CBoxBMLatSelect = CBoxBMLat.SelectedIndex
+        SimSetting.CBoxBMLonSelect = CBoxBMLon.SelectedIndex
+        SimSetting.CBoxBMPhaseSelect = CBoxBMPhase.SelectedIndex
+        If CheckBox1.Checked = True Then
+            SimSetting.CHKBoxCMMode = True
+        Else
+            SimSetting.CHKBoxCMMode = False
+        End If
+        If CheckBox2.Checked = True Then
+            SimSetting.CHKBoxAeroBrake = True
+        Else
+            SimSetting.CHKBoxAeroBrake = False
+        End If
+        If CheckBox3.Checked = True Then
+            SimSetting.CHKBoxEarthRot = True
+        Else
+            SimSetting.CHKBoxEarthRot = False
+        End If
+        Return SimSetting
+    End Function
+
+    ''' <summary>現在の設定を設定ファイル(*.mscon)に保存する</summary>
+    Private Sub ButtonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
+        Dim intFileNo As Integer
+
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
+
+        Try
+            If IO.File.Exists(SaveFileDialog1.FileName) Then IO.File.Delete(SaveFileDialog1.FileName)
+            intFileNo = FreeFile()
+            FileOpen(intFileNo, SaveFileDialog1.FileName, OpenMode.Binary, OpenAccess.Write, OpenShare.LockReadWrite)
+            ' The same binary layout that ButtonLoad_Click reads with FileGet.
+            FilePut(intFileNo, GetSimConfig())
+        Catch ex As Exception
+            MessageBox.Show("ファイルの保存に失敗しました", "エラー")
+        Finally
+            FileClose(intFileNo)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' シミュレーションを再生する
     ''' </summary>
-    Private Sub ButtonReplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReplay.Click
         'リプレイモードでシミュレーションを実行する
         Dim fr As New FormReplay
         Dim tmpPosGaze As DxLibDLL.DX.VECTOR_D
@@ -241,7 +340,7 @@ Partial Public Class FormStart
     ''' <summary>
     ''' シミュレーション設定を初期化する
     ''' </summary>
-    Private Sub ButtonReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReset.Click
         '初期化
         CBoxIM.SelectedIndex = 0
         CBoxIMLat.SelectedIndex = 0

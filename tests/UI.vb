@@ -47,6 +47,8 @@ Public Module UI
 
     ''' <summary>The start form as the program's start creates it: the application framework's main form.</summary>
     Public Function StartForm() As FormStart
+        ' A new program run: the start form fills MD's input list afresh.
+        NudArray.Clear()
         Dim AppType = GetType(FormStart).Assembly.GetType("MDSimulator12.My.MyApplication")
         Dim App = Activator.CreateInstance(AppType, True)
         AppType.GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(App, Nothing)
@@ -68,5 +70,46 @@ Public Module UI
     ''' <summary>Calls a private member of a form, as its event would.</summary>
     Public Function Invoke(ByVal Target As Object, ByVal Name As String, ParamArray Args() As Object) As Object
         Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Target, Args)
+    End Function
+End Module
+
+Public Module Modal
+    ''' <summary>Holds a key down or lets it go, as the window's WM_KEYDOWN and WM_KEYUP do.</summary>
+    Public Sub Key(ByVal KeyCode As Keys, ByVal Down As Boolean)
+        Dim m = Message.Create(IntPtr.Zero, If(Down, &H100, &H101), New IntPtr(CInt(KeyCode)), IntPtr.Zero)
+        Application.FilterMessage(m)
+    End Sub
+
+    ''' <summary>Once a modal window of the named type is up, hands it to Answer (on the UI thread).</summary>
+    Public Sub OnModal(ByVal TypeName As String, ByVal Answer As Action(Of Form))
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim Found = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = TypeName)
+                               If Found Is Nothing Then Exit Sub
+                               t.Stop()
+                               t.Dispose()
+                               Answer(Found)
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>Types Path into the file dialog when it opens and presses its open/save button.</summary>
+    Public Sub AnswerFileDialog(ByVal Dialog As FileDialog, ByVal Path As String)
+        OnModal("DialogForm", Sub(f)
+                    Dim Field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Dialog)
+                    CType(Field("fileNameComboBox"), Control).Text = Path
+                    CType(Field("openSaveButton"), Button).PerformClick()
+                End Sub)
+    End Sub
+
+    ''' <summary>Closes the next Count message boxes as they open; returns a box that then holds their texts.</summary>
+    Public Function AnswerMessageBox(Optional ByVal Count As Integer = 1, Optional ByVal Said As Text.StringBuilder = Nothing) As Text.StringBuilder
+        If Said Is Nothing Then Said = New Text.StringBuilder
+        OnModal("MessageBoxForm", Sub(f)
+                                      Said.Append(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)).Append(vbLf)
+                                      f.Close()
+                                      If Count > 1 Then AnswerMessageBox(Count - 1, Said)
+                                  End Sub)
+        Return Said
     End Function
 End Module
