@@ -279,6 +279,7 @@ Partial Public Class FormSim
         GraphParam.VtxCity = VtxCity
         GraphParam.NameCity = CityName
         ReDim GraphParam.FlagDraw(46)
+        ReDim GraphParam.VtxMeasure(1)
 
         '計算状態変数
         FlagCalcMissileFinish = True

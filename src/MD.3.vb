@@ -343,4 +343,71 @@ Partial Public Class MD
         End If
     End Function
 
+    ''' <summary>
+    ''' Builds the radar range shells VtxRDSphere, and their ring counts Nvtl, around VtxRDR(0) and
+    ''' VtxRDR(1) for the ranges in VtxTmpR_IM (metres; 0 draws no shell).
+    ''' </summary>
+    Public Shared Sub CalcRDSphere(ByVal VtxTmpR_IM() As Double)
+        Const ToRad As Double = System.Math.PI / 180
+        Const ToDeg As Double = 180 / System.Math.PI
+        Const EarthRadius As Double = 6371000.789927244
+        Dim VtxTmpmag As Double, VtxTmpR As Double
+        Dim VtxIM1 As Double
+        Dim K As Long
+        Dim I As Integer, J As Integer
+        For I = 0 To 1
+            ' VtxTmpmag is |VtxRDR(I)|² minus a fixed squared length. It is clamped at zero so
+            ' Sqrt never gets a negative argument when the radar is at or inside that distance
+            ' from the origin.
+            VtxTmpmag = VSquareSizeD(VtxRDR(I)) - 4.058965106525357E+13
+            If VtxTmpmag <= 0.0# Then VtxTmpmag = 0.0#
+            VtxTmpR = System.Math.Sqrt(VtxTmpmag)
+            ' A shell whose radius is within VtxTmpR is built as a full sphere. A larger one is
+            ' cut off below the radar at the direction tangent to the EarthRadius sphere.
+            If VtxTmpR_IM(I) <= VtxTmpR Then
+                Nvtl(I) = 10
+                ' And binds tighter than Or, so this reads I = 0 Or (I = 1 And Nvtl(1) > Nvtl(0)).
+                ' Radar 0 sets the size and radar 1 may only grow it, so after the loop the array
+                ' fits both shells. ReDim Preserve can only change the last dimension, which is
+                ' why the ring count sits last.
+                If I = 0 Or I = 1 And (Nvtl(1) > Nvtl(0)) Then ReDim Preserve VtxRDSphere(1, 20, Nvtl(I))  '配列を拡張するのは条件に当てはまる時のみ
+                ' The second index is azimuth: 21 points at 18° steps, so point 20 repeats point 0
+                ' and closes the ring. The third index is the ring, from elevation 90° at 0 down
+                ' to -90° at 10. The else branch swaps the loop variable names but fills the same
+                ' layout.
+                For J = 0 To Nvtl(I)
+                    For K = 0 To 20
+                        VtxRDSphere(I, K, J) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), K * 18.0# * ToRad, (90.0# - J * 18.0#) * ToRad), VtxTmpR_IM(I)))
+                    Next
+                Next
+            Else     '条件に当てはまらない場合
+                ' This gives the angle in degrees from straight up to the line tangent to the
+                ' EarthRadius sphere. The ratio is capped at 1 so Acos stays defined when the
+                ' radar is inside that sphere. Example: a radar on the surface gives 90; at twice
+                ' EarthRadius, Acos(0.5) = 60, giving 150.
+                VtxIM1 = EarthRadius / VSizeD(VtxRDR(I))
+                If VtxIM1 > 1 Then VtxIM1 = 1
+                VtxIM1 = 90 + System.Math.Acos(VtxIM1) * ToDeg
+                ' The result ranges from 6 to 11 because VtxIM1 lies in 90..180. For 150:
+                ' Ceiling(8.33) + 1 = 10. Regular rings 0..8 reach -54°, ring 9 is at the tangent
+                ' elevation -60°, and ring 10 repeats that direction at the shorter length
+                ' VtxTmpR. Because of Ceiling, the last regular ring always lies strictly above
+                ' the tangent direction.
+                Nvtl(I) = CLng(System.Math.Ceiling(VtxIM1 / 18) + 1)
+                If I = 0 Or I = 1 And (Nvtl(1) > Nvtl(0)) Then ReDim Preserve VtxRDSphere(1, 20, Nvtl(I))
+                For J = 0 To 20
+                    For K = 0 To Nvtl(I)
+                        If K < Nvtl(I) - 1 Then
+                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * ToRad, (90.0# - K * 18.0#) * ToRad), VtxTmpR_IM(I)))
+                        ElseIf K = Nvtl(I) - 1 Then
+                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * ToRad, System.Math.PI / 2 - VtxIM1 * ToRad), VtxTmpR_IM(I)))
+                        Else
+                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * ToRad, System.Math.PI / 2 - VtxIM1 * ToRad), VtxTmpR))
+                        End If
+                    Next
+                Next
+            End If
+        Next
+    End Sub
+
 End Class

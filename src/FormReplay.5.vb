@@ -1,0 +1,137 @@
+Imports DxLibDLL.DX
+
+Partial Public Class FormReplay
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Reads MD.ReplayFileName, prepares MD.GraphParam from the replay's own settings as FormSim_Load
+    ''' does from the start screen, then starts DxLib on DispWindow and Timer1, paused at the start.
+    ''' </summary>
+    Private Sub FormReplay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim FileNo As Integer = FreeFile()
+        Dim Records As New List(Of MD.SimRecord)
+        Dim Record As MD.SimRecord
+
+        ' The layout FormSim's ButtonSave_Click writes: the settings, the interceptor's launch
+        ' step, then the records to the end of the file.
+        FileOpen(FileNo, MD.ReplayFileName, OpenMode.Binary, OpenAccess.Read, OpenShare.LockWrite)
+        Try
+            FileGet(FileNo, ReplaySetting)
+            FileGet(FileNo, TimeCountIMF)
+            Do While Loc(FileNo) < LOF(FileNo)
+                FileGet(FileNo, Record)
+                Records.Add(Record)
+            Loop
+        Finally
+            FileClose(FileNo)
+        End Try
+        ReplayRecord = Records.ToArray()
+        FlagFirstTimerEvent = True
+
+        ' 航跡の長さ is in seconds and records are 0.1 s apart; auto-adjust spans the whole run.
+        If FormStart.CheckBox4.Checked Then
+            TrailLength = ReplayRecord.Length
+        Else
+            TrailLength = FormStart.NudTrackLength.Value * 10
+        End If
+        Triangle2 = {New Point(4, 3), New Point(4, 14), New Point(13, 8)}
+
+        MD.ChkBoxArray.Clear()
+        For Each Box As CheckBox In {CHKBoxMarkerIM, CHKBoxMarkerBM, CHKBoxMarkerRS, CHKBoxMarkerRE,
+                CHKBoxTrailIM, CHKBoxTrailBM, CHKBoxRouteIM, CHKBoxRouteBM,
+                CHKBoxRSphereS, CHKBoxRSphereE, CHKBoxSymbolIM, CHKBoxSymbolBM,
+                CHKBoxSymbolEng, CHKBoxSymbolTgt, CHKBoxSymbolGaze, CHKBoxAltIM,
+                CHKBoxAltBM, CHKBoxAltRE, CHKBoxAltStartBM, CHKBoxAltEng,
+                CHKBoxDistanceIM, CHKBoxDistanceBM, CHKBoxDistanceRS, CHKBoxDistanceRE,
+                CHKBoxDistanceEng, CHKBoxDistanceTgt, CHKBoxDistanceStartIM, CHKBoxDistanceStartBM,
+                CHKBoxLosRBM, CHKBoxLosRIM, CHKBoxLosIMBM, CHKBoxAccelGravity,
+                CHKBoxAccelBst, CHKBoxAccelCoriolis, CHKBoxAccelThrustFB, CHKBoxAccelABrake,
+                CHKBoxAccelThrustLR, CHKBoxAccelCentri, CHKBoxAccelThrustUD, CHKBoxHUD,
+                CHKBoxGuide, CHKBoxCity, CHKBoxSky, CHKBoxCursorPos,
+                CHKBoxAxis, CHKBoxEquator}
+            MD.ChkBoxArray.Add(Box)
+        Next
+        MD.ModeDistance = 0
+
+        With MD.GraphParam
+            .IdxIM = ReplaySetting.CBoxIMSelect
+            .IdxTypeIM = MD.IMType(ReplaySetting.CBoxIMSelect)
+            .IdxBM = ReplaySetting.CBoxBMSelect
+            .Phase = ReplaySetting.CBoxBMPhaseSelect
+            .FlagCM = ReplaySetting.CHKBoxCMMode
+            .FlagAB = ReplaySetting.CHKBoxAeroBrake
+            .FlagEarthRot = ReplaySetting.CHKBoxEarthRot
+            .ControlMode = ReplaySetting.CBoxControlModeSelect
+            .FlagAutoFire = (ReplaySetting.CBoxIMFireSelect = 1)
+            .CNav = ReplaySetting.IMCNAV
+            .HitThreshSq = ReplaySetting.HitThreshold ^ 2
+            .VtxIMIni = ReplayRecord(0).StatIM.pos
+            .VtxBMIni = ReplayRecord(0).StatBM.pos
+            ReDim .FlagDraw(46)
+            ReDim .FlagFound(1)
+            ReDim .FlagDLK(1)
+            ReDim .VtxMeasure(1)
+            .VtxCity = MD.VtxCity
+            .NameCity = MD.CityName
+
+            ' The radars as the start screen places them: the own radar beside the interceptor,
+            ' the external one at its set point and height; the shells by CalcRDSphere.
+            Dim Lat As Double = (ReplaySetting.RDLat1 + ReplaySetting.RDLat2 / 60) * MD.D2R
+            Dim Lon As Double = (ReplaySetting.RDLon1 + ReplaySetting.RDLon2 / 60) * MD.D2R
+            If ReplaySetting.CBoxRDLatSelect = 1 Then Lat = -Lat
+            If ReplaySetting.CBoxRDLonSelect = 1 Then Lon = -Lon
+            MD.VtxRDR(0) = MD.VRotQD(.VtxIMIni, MD.GetVerticalVectorD(.VtxIMIni), 1.5696121111474856E-06)
+            MD.VtxRDR(1) = MD.CalcPosFromLatLon(Lat, Lon, 6371000.889927244 + 1000 * ReplaySetting.RDAlt)
+            .RDRange = {1000.0 * ReplaySetting.RDRange1, If(.ControlMode <> 0, 1000.0 * ReplaySetting.RDRange2, 0)}
+            MD.CalcRDSphere(.RDRange)
+            .VtxRDR = MD.VtxRDR
+            .VtxRDSphere = MD.VtxRDSphere
+            .Nvtl = MD.Nvtl
+
+            ReDim .VtxBMTraject(1000)
+            ReDim .VtxBMTjctSur(1000)
+            ReDim .VtxIMTraject(1000)
+            ReDim .VtxIMTjctSur(1000)
+            For j As Long = 0 To 1000
+                .VtxBMTraject(j).dif = GetColorU8(255, 255, 0, 255)
+                .VtxIMTraject(j).dif = GetColorU8(0, 255, 255, 255)
+                .VtxBMTjctSur(j).dif = GetColorU8(255, 255, 0, 160)
+                .VtxIMTjctSur(j).dif = GetColorU8(0, 255, 255, 160)
+            Next
+        End With
+
+        CBoxMoveMode.SelectedIndex = 0
+        MD.GazeMoveMode = 0
+        CBoxDRStd.SelectedIndex = 0
+        CBoxDRStd.Enabled = False
+        CBoxMoveSpeed.SelectedIndex = 2
+
+        ' DxLib on DispWindow, as FormSim_Load sets it up.
+        MD.PictHandle = DispWindow.Handle
+        SetOutApplicationLogValidFlag(0)
+        SetGraphMode(DispWindow.Size.Width, DispWindow.Size.Height, 32)
+        SetUserWindow(MD.PictHandle)
+        SetZBufferBitDepth(24)
+        SetUseDirectInputFlag(0)
+        SetUseLarge3DPositionSupport(1)
+        If DxLib_Init() = -1 Then
+            Me.Close()
+        End If
+        MD.ModelEarth = MV1LoadModel("data/earthmodel.mv1")
+        MD.GraphParam.ModelID = MD.ModelEarth
+        MV1SetPositionD(MD.ModelEarth, VGetD(0, 0, 0))
+        MV1SetRotationXYZ(MD.ModelEarth, VGet(0, Math.PI / 2, 0))
+        MV1SetupCollInfo(MD.ModelEarth, -1, 100, 100)
+        SetUseZBuffer3D(1)
+        SetWriteZBuffer3D(1)
+        SetUseLighting(0)
+        MD.ScreenHandle = MakeScreen(DispWindow.Size.Width, DispWindow.Size.Height, 1)
+        MD.Font1 = CreateFontToHandle("MS UI Gothic", 12, 1)
+        MD.Font2 = CreateFontToHandle("MS Gothic", 11, 4)
+
+        ButtonStop_Click(ButtonStop, EventArgs.Empty)
+        Timer1.Interval = 100
+        Timer1.Enabled = True
+    End Sub
+
+End Class
