@@ -81,21 +81,21 @@ Public Module Modal
     End Sub
 
     ''' <summary>Once a modal window of the named type is up, hands it to Answer (on the UI thread).</summary>
-    Public Sub OnModal(ByVal TypeName As String, ByVal Answer As Action(Of Form))
+    Public Sub OnModal(Of TForm As Form)(ByVal TypeName As String, ByVal Answer As Action(Of TForm))
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                Dim Found = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = TypeName)
                                If Found Is Nothing Then Exit Sub
                                t.Stop()
                                t.Dispose()
-                               Answer(Found)
+                               Answer(CType(Found, TForm))
                            End Sub
         t.Start()
     End Sub
 
     ''' <summary>Types Path into the file dialog when it opens and presses its open/save button.</summary>
     Public Sub AnswerFileDialog(ByVal Dialog As FileDialog, ByVal Path As String)
-        OnModal("DialogForm", Sub(f)
+        OnModal("DialogForm", Sub(f As Form)
                     Dim Field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Dialog)
                     CType(Field("fileNameComboBox"), Control).Text = Path
                     CType(Field("openSaveButton"), Button).PerformClick()
@@ -105,7 +105,7 @@ Public Module Modal
     ''' <summary>Closes the next Count message boxes as they open; returns a box that then holds their texts.</summary>
     Public Function AnswerMessageBox(Optional ByVal Count As Integer = 1, Optional ByVal Said As Text.StringBuilder = Nothing) As Text.StringBuilder
         If Said Is Nothing Then Said = New Text.StringBuilder
-        OnModal("MessageBoxForm", Sub(f)
+        OnModal("MessageBoxForm", Sub(f As Form)
                                       Said.Append(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)).Append(vbLf)
                                       f.Close()
                                       If Count > 1 Then AnswerMessageBox(Count - 1, Said)
