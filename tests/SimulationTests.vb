@@ -1,9 +1,5 @@
 Public Class SimulationTests
 
-    Private Shared Function Field(ByVal f As Object, ByVal Name As String) As Object
-        Return f.GetType().GetField(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
-    End Function
-
     ''' <summary>シミュレーション開始 opens the simulation paused; once it closes, the mini-map runs again.</summary>
     <Fact>
     Public Sub StartButtonHandsOverToTheSimulationAndBack()
@@ -13,7 +9,7 @@ Public Class SimulationTests
                    Modal.OnModal("FormSim", Sub(s As FormSim)
                                                 Opened = True
                                                 UI.Pump(300)
-                                                Assert.True(Field(s, "CalcParam").FlagPause)
+                                                Assert.True(UI.Field(s, "CalcParam").FlagPause)
                                                 Assert.NotNull(s.DispWindow.Image)
                                                 s.Close()
                                             End Sub)

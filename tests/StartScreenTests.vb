@@ -2,16 +2,12 @@ Imports System.IO
 
 Public Class StartScreenTests
 
-    Private Shared Function Field(ByVal f As Object, ByVal Name As String) As Object
-        Return f.GetType().GetField(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
-    End Function
-
     <Fact>
     Public Sub MiniMapShowsTheGlobeAndTheTrajectoryPanel()
         UI.Run(Sub()
                    Dim f = UI.StartForm()
                    UI.Pump(1000)
-                   Assert.True(Field(f, "FlagCalcTrajectoryFinish"))
+                   Assert.True(UI.Field(f, "FlagCalcTrajectoryFinish"))
                    Dim Frame As Bitmap = f.MiniMap.Image
                    Assert.NotNull(Frame)
                    ' The text panel's grey at the bottom, drawn over the black sky.
@@ -50,13 +46,13 @@ Public Class StartScreenTests
         UI.Run(Sub()
                    Dim f = UI.StartForm()
                    UI.Pump(800)
-                   Assert.True(Field(f, "FlagBMHit"))
-                   Dim Range As Double = Field(f, "DownRange")
+                   Assert.True(UI.Field(f, "FlagBMHit"))
+                   Dim Range As Double = UI.Field(f, "DownRange")
                    Assert.InRange(Range, 100000.0, 5000000.0)
-                   Assert.True(Field(f, "FlightTime") > 0)
+                   Assert.True(UI.Field(f, "FlightTime") > 0)
                    NudArray(45L).Value = 30
                    UI.Pump(800)
-                   Assert.NotEqual(Range, Field(f, "DownRange"))
+                   Assert.NotEqual(Range, UI.Field(f, "DownRange"))
                End Sub)
     End Sub
 

@@ -67,6 +67,11 @@ Public Module UI
         Loop While DateTime.Now < Until
     End Sub
 
+    ''' <summary>Reads a private field of a form.</summary>
+    Public Function Field(ByVal Target As Object, ByVal Name As String) As Object
+        Return Target.GetType().GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Target)
+    End Function
+
     ''' <summary>Calls a private member of a form, as its event would.</summary>
     Public Function Invoke(ByVal Target As Object, ByVal Name As String, ParamArray Args() As Object) As Object
         Return Target.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Target, Args)
