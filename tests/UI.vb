@@ -85,11 +85,11 @@ Public Module Modal
         Application.FilterMessage(m)
     End Sub
 
-    ''' <summary>Once a modal window of the named type is up, hands it to Answer (on the UI thread).</summary>
-    Public Sub OnModal(Of TForm As Form)(ByVal TypeName As String, ByVal Answer As Action(Of TForm))
+    ''' <summary>Once a shown window of the named type (or the given window) is up, hands it to Answer (on the UI thread).</summary>
+    Public Sub OnModal(Of TForm As Form)(ByVal Wanted As Object, ByVal Answer As Action(Of TForm))
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               Dim Found = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = TypeName)
+                               Dim Found = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso (f Is Wanted OrElse f.GetType().Name.Equals(Wanted)))
                                If Found Is Nothing Then Exit Sub
                                t.Stop()
                                t.Dispose()
@@ -100,11 +100,11 @@ Public Module Modal
 
     ''' <summary>Types Path into the file dialog when it opens and presses its open/save button.</summary>
     Public Sub AnswerFileDialog(ByVal Dialog As FileDialog, ByVal Path As String)
-        OnModal("DialogForm", Sub(f As Form)
-                    Dim Field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Dialog)
-                    CType(Field("fileNameComboBox"), Control).Text = Path
-                    CType(Field("openSaveButton"), Button).PerformClick()
-                End Sub)
+        Dim Field = Function(Owner As Type, n As String) Owner.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Dialog)
+        OnModal(Field(GetType(CommonDialog), "form"), Sub(f As Form)
+                                                           CType(Field(GetType(FileDialog), "fileNameComboBox"), Control).Text = Path
+                                                           UI.Invoke(Field(GetType(FileDialog), "openSaveButton"), "OnClick", EventArgs.Empty)
+                                                       End Sub)
     End Sub
 
     ''' <summary>Closes the next Count message boxes as they open; returns a box that then holds their texts.</summary>
