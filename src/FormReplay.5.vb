@@ -22,6 +22,11 @@ Partial Public Class FormReplay
                 FileGet(FileNo, Record)
                 Records.Add(Record)
             Loop
+        Catch ex As Exception
+            ' Not a replay file: back to the start screen. Under Mono an exception from Load goes
+            ' to the application's unhandled-exception path, not to ButtonReplay_Click's Catch.
+            Me.Close()
+            Exit Sub
         Finally
             FileClose(FileNo)
         End Try

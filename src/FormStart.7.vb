@@ -251,6 +251,7 @@ Partial Public Class FormStart
             If CalcTrajectory.IsBusy = False Then
                 Exit Do
             End If
+            Application.DoEvents()
         Loop
         DX.SetDxLibEndPostQuitMessageFlag(DX.FALSE)
         DX.DxLib_End()

@@ -1,0 +1,90 @@
+Imports System.IO
+
+Public Class ReplayTests
+
+    ''' <summary>リプレイ開始 with the given file; Play runs inside the replay window.</summary>
+    Private Shared Sub Replay(ByVal FileName As String, ByVal Play As Action(Of FormReplay))
+        UI.Run(Sub()
+                   Dim f = UI.StartForm()
+                   Modal.AnswerFileDialog(f.OpenFileDialog1, FileName)
+                   Modal.OnModal("FormReplay", Sub(r As FormReplay)
+                                                   Try
+                                                       Play(r)
+                                                   Finally
+                                                       r.Close()
+                                                   End Try
+                                               End Sub)
+                   f.ButtonReplay.PerformClick()
+                   UI.Pump(500)
+                   Assert.True(f.Timer1.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReplayReadsTheSavedRunAndPlaysSeeksAndRewinds()
+        SimulationTests.Run.Ensure()
+        Replay(SimulationTests.Run.Replay,
+               Sub(r)
+                   Assert.Equal(SimulationTests.Run.Records, FormReplay.ReplayRecord.Length)
+                   Assert.Equal(1, FormReplay.ReplaySetting.CBoxIMFireSelect)
+                   Assert.True(r.TimeCountIMF > 0)
+                   Assert.True(UI.Field(r, "FlagPause"))
+                   r.TrackBarNF1.Value = r.TrackBarNF1.Maximum
+                   UI.Invoke(r.ButtonPause, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+                   UI.Pump(600)
+                   Dim Now As Long = UI.Field(r, "TimeCountNow")
+                   Assert.True(Now > 0)
+                   Assert.Equal(FormReplay.ReplayRecord(Now).SimStat, GraphParam.SimStat)
+                   Assert.StartsWith("時刻：", r.Label13.Text)
+
+                   r.TrackBarTimeSeek.Value = r.TrackBarTimeSeek.Maximum
+                   UI.Invoke(r.TrackBarTimeSeek, "OnScroll", EventArgs.Empty)
+                   UI.Pump(300)
+                   Assert.Equal(FormReplay.ReplayRecord.Length - 1, UI.Field(r, "TimeCountNow"))
+                   Assert.Equal(STATUS_SUCCESS, GraphParam.SimStat)
+
+                   UI.Invoke(r.ButtonStop, "OnClick", EventArgs.Empty)
+                   Assert.Equal(0, UI.Field(r, "TimeCountNow"))
+                   Assert.True(UI.Field(r, "FlagPause"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReplayExportsCsvShowsItsSettingsAndHelp()
+        SimulationTests.Run.Ensure()
+        Dim Csv = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".csv")
+        Replay(SimulationTests.Run.Replay,
+               Sub(r)
+                   Modal.AnswerFileDialog(r.SaveFileDialog1, Csv)
+                   UI.Invoke(r.ButtonSave, "OnClick", EventArgs.Empty)
+                   Assert.StartsWith("""ミサイルの名称"",""ノドン""", File.ReadAllLines(Csv)(0))
+
+                   Dim Shown As String = Nothing
+                   Modal.OnModal("FormDispConfig", Sub(d As FormDispConfig)
+                                                       Shown = d.LabelIMName.Text
+                                                       d.Close()
+                                                   End Sub)
+                   UI.Invoke(r.ButtonDisp, "OnClick", EventArgs.Empty)
+                   Assert.Equal(IMName(FormReplay.ReplaySetting.CBoxIMSelect), Shown)
+
+                   UI.Invoke(r.ButtonHelp, "OnClick", EventArgs.Empty)
+                   Assert.True(Application.OpenForms.OfType(Of FormHelpReplay)().Single().Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFileThatIsNoReplayEndsInTheStartScreen()
+        Dim NotReplay = Path.GetTempFileName()
+        File.WriteAllBytes(NotReplay, New Byte() {1, 2, 3})
+        UI.Run(Sub()
+                   Dim f = UI.StartForm()
+                   Modal.AnswerFileDialog(f.OpenFileDialog1, NotReplay)
+                   f.ButtonReplay.PerformClick()
+                   UI.Pump(500)
+                   Assert.Empty(Application.OpenForms.OfType(Of FormReplay)())
+                   Assert.True(f.Timer1.Enabled)
+                   Assert.NotNull(f.MiniMap.Image)
+               End Sub)
+    End Sub
+
+End Class
