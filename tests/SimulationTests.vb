@@ -96,4 +96,108 @@ Public Class SimulationTests
         Assert.True(Lines.Length > 100)
     End Sub
 
+
+    ''' <summary>Opens the simulation from the start screen and runs View in it.</summary>
+    Private Shared Sub Simulate(ByVal Setup As Action(Of FormStart), ByVal View As Action(Of FormSim))
+        UI.Run(Sub()
+                   Dim f = UI.StartForm()
+                   Setup(f)
+                   Modal.OnModal("FormSim", Sub(s As FormSim)
+                                                Try
+                                                    UI.Pump(300)
+                                                    View(s)
+                                                Finally
+                                                    s.Close()
+                                                End Try
+                                            End Sub)
+                   f.ButtonStart.PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>Runs the simulation at the highest speed until Done holds.</summary>
+    Private Shared Sub RunUntil(ByVal s As FormSim, ByVal Done As Func(Of Boolean))
+        s.TrackBarNF1.Value = s.TrackBarNF1.Maximum
+        If UI.Field(s, "CalcParam").FlagPause Then UI.Invoke(s.ButtonPause, "OnClick", EventArgs.Empty)
+        Dim Until = DateTime.Now.AddSeconds(120)
+        Do
+            UI.Pump(50)
+        Loop Until Done() OrElse DateTime.Now > Until
+    End Sub
+
+    <Fact>
+    Public Sub ManualLaunchOnSpaceSteeringKeysAndImpactPrediction()
+        Simulate(Sub(f)
+                     f.CBoxBM.SelectedIndex = BMINDEX_CST
+                     f.CBoxBMPhase.SelectedIndex = 0
+                     NudArray(41L).Value = 1
+                     NudArray(42L).Value = 1
+                 End Sub,
+                 Sub(s)
+                     ' After the boost: the arrow keys and B push the target, and its impact is predicted.
+                     RunUntil(s, Function() GraphParam.TimeCount > 1250000)
+                     Assert.False(GraphParam.VtxBMTgt.x = 0 And GraphParam.VtxBMTgt.y = 0 And GraphParam.VtxBMTgt.z = 0)
+                     Modal.Key(Keys.Up, True)
+                     Modal.Key(Keys.B, True)
+                     UI.Pump(400)
+                     Assert.True(VSizeD(GraphParam.VecBstU) > 0)
+                     Assert.True(VSizeD(GraphParam.VecBstH) > 0)
+                     Modal.Key(Keys.Up, False)
+                     Modal.Key(Keys.B, False)
+                     UI.Pump(400)
+                     Assert.Equal(0.0, VSizeD(GraphParam.VecBstU))
+
+                     ' Manual launch: launchable waits for Space.
+                     RunUntil(s, Function() GraphParam.SimStat = STATUS_POSSIBLE)
+                     UI.Pump(1000)
+                     Assert.Equal(STATUS_POSSIBLE, GraphParam.SimStat)
+                     Assert.False(GraphParam.StatIM.flaglaunch)
+                     Modal.Key(Keys.Space, True)
+                     UI.Pump(400)
+                     Modal.Key(Keys.Space, False)
+                     UI.Pump(400)
+                     Assert.True(GraphParam.StatIM.flaglaunch)
+                     Assert.Equal(STATUS_ENGAGING, GraphParam.SimStat)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CamerasDisplayBoxesMeasuringAndHelp()
+        Simulate(Sub(f)
+                 End Sub,
+                 Sub(s)
+                     s.RButtonCam2.Checked = True
+                     UI.Pump(300)
+                     Assert.Equal(1, GraphParam.CamMode)
+                     Assert.False(s.TrackBarNF2.Enabled)
+                     s.RButtonCam1.Checked = True
+                     UI.Pump(300)
+                     Assert.Equal(0, GraphParam.CamMode)
+
+                     UI.Invoke(s.ButtonNF2, "OnClick", EventArgs.Empty)
+                     UI.Pump(300)
+                     Assert.DoesNotContain(True, GraphParam.FlagDraw.Skip(1))
+                     UI.Invoke(s.ButtonNF1, "OnClick", EventArgs.Empty)
+                     UI.Pump(300)
+                     Assert.True(GraphParam.FlagDraw(CHKINDEX_EQUATOR))
+                     s.CHKBoxMarkerM.Checked = False
+                     Assert.False(s.CHKBoxMarkerIM.Checked Or s.CHKBoxMarkerBM.Checked)
+
+                     ' Measuring: start by a click on the globe, end at the target by the menu.
+                     s.RClickMenuPntStart.PerformClick()
+                     Dim p As New Point((s.DispWindow.Width - WIDTH_INFOAREA_SIM) \ 2, (s.DispWindow.Height - HEIGHT_INFOAREA_SIM) \ 2)
+                     Cursor.Position = s.DispWindow.PointToScreen(p)
+                     UI.Pump(300)
+                     UI.Invoke(s.DispWindow, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
+                     Assert.Equal(2, ModeDistance)
+                     s.標的ミサイルの位置を終点にするToolStripMenuItem.PerformClick()
+                     UI.Pump(300)
+                     Assert.Equal(3, ModeDistance)
+                     Assert.Equal(GraphParam.StatBM.pos, GraphParam.VtxMeasure(1))
+                     Assert.True(GetDownrangeBetween2Pnt(GraphParam.VtxMeasure(0), GraphParam.VtxMeasure(1)) > 0)
+
+                     UI.Invoke(s.ButtonHelp, "OnClick", EventArgs.Empty)
+                     Assert.True(Application.OpenForms.OfType(Of FormHelpSIM)().Single().Visible)
+                 End Sub)
+    End Sub
+
 End Class
