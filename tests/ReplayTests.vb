@@ -87,4 +87,39 @@ Public Class ReplayTests
                End Sub)
     End Sub
 
+
+    <Fact>
+    Public Sub ReplayCamerasDisplayBoxesAndMeasuring()
+        SimulationTests.Run.Ensure()
+        Replay(SimulationTests.Run.Replay,
+               Sub(r)
+                   UI.Pump(300)
+                   r.RButtonCam3.Checked = True
+                   UI.Pump(300)
+                   Assert.Equal(2, GraphParam.CamMode)
+                   Assert.Equal(GraphParam.StatBM.pos, PosCam)
+                   r.RButtonCam1.Checked = True
+                   UI.Pump(300)
+                   Assert.Equal(0, GraphParam.CamMode)
+
+                   UI.Invoke(r.ButtonNF2, "OnClick", EventArgs.Empty)
+                   UI.Pump(300)
+                   Assert.DoesNotContain(True, GraphParam.FlagDraw.Skip(1))
+                   UI.Invoke(r.ButtonNF1, "OnClick", EventArgs.Empty)
+                   UI.Pump(300)
+                   Assert.True(GraphParam.FlagDraw(CHKINDEX_EQUATOR))
+
+                   r.RClickMenuPntStart.PerformClick()
+                   Dim p As New Point((r.DispWindow.Width - WIDTH_INFOAREA_SIM) \ 2, (r.DispWindow.Height - HEIGHT_INFOAREA_SIM) \ 2)
+                   Cursor.Position = r.DispWindow.PointToScreen(p)
+                   UI.Pump(300)
+                   UI.Invoke(r.DispWindow, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
+                   Assert.Equal(2, ModeDistance)
+                   r.標的ミサイルの位置を終点にするToolStripMenuItem.PerformClick()
+                   UI.Pump(300)
+                   Assert.Equal(3, ModeDistance)
+                   Assert.Equal(GraphParam.StatBM.pos, GraphParam.VtxMeasure(1))
+               End Sub)
+    End Sub
+
 End Class
