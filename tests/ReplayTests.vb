@@ -122,4 +122,23 @@ Public Class ReplayTests
                End Sub)
     End Sub
 
+
+    <Fact>
+    Public Sub TrailSpansTheTrailLengthOrTheWholeRun()
+        SimulationTests.Run.Ensure()
+        For Each Auto In {True, False}
+            UI.Run(Sub()
+                       Dim f = UI.StartForm()
+                       f.CheckBox4.Checked = Auto
+                       f.NudTrackLength.Value = 300
+                       Modal.AnswerFileDialog(f.OpenFileDialog1, SimulationTests.Run.Replay)
+                       Modal.OnModal("FormReplay", Sub(r As FormReplay)
+                                                       Assert.Equal(If(Auto, FormReplay.ReplayRecord.Length, 3000), UI.Field(r, "TrailLength"))
+                                                       r.Close()
+                                                   End Sub)
+                       f.ButtonReplay.PerformClick()
+                   End Sub)
+        Next
+    End Sub
+
 End Class

@@ -200,4 +200,17 @@ Public Class SimulationTests
                  End Sub)
     End Sub
 
+
+    <Fact>
+    Public Sub WithoutALaunchTheTargetImpacts()
+        Simulate(Sub(f)
+                 End Sub,
+                 Sub(s)
+                     RunUntil(s, Function() UI.Field(s, "CalcResult").FlagSimEnd)
+                     UI.Pump(300)
+                     Assert.False(GraphParam.StatIM.flaglaunch)
+                     Assert.Equal(STATUS_BM_CRASH, GraphParam.SimStat)
+                 End Sub)
+    End Sub
+
 End Class
