@@ -102,23 +102,7 @@ Public Class ReplayTests
                    UI.Pump(300)
                    Assert.Equal(0, GraphParam.CamMode)
 
-                   UI.Invoke(r.ButtonNF2, "OnClick", EventArgs.Empty)
-                   UI.Pump(300)
-                   Assert.DoesNotContain(True, GraphParam.FlagDraw.Skip(1))
-                   UI.Invoke(r.ButtonNF1, "OnClick", EventArgs.Empty)
-                   UI.Pump(300)
-                   Assert.True(GraphParam.FlagDraw(CHKINDEX_EQUATOR))
-
-                   r.RClickMenuPntStart.PerformClick()
-                   Dim p As New Point((r.DispWindow.Width - WIDTH_INFOAREA_SIM) \ 2, (r.DispWindow.Height - HEIGHT_INFOAREA_SIM) \ 2)
-                   Cursor.Position = r.DispWindow.PointToScreen(p)
-                   UI.Pump(300)
-                   UI.Invoke(r.DispWindow, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
-                   Assert.Equal(2, ModeDistance)
-                   r.標的ミサイルの位置を終点にするToolStripMenuItem.PerformClick()
-                   UI.Pump(300)
-                   Assert.Equal(3, ModeDistance)
-                   Assert.Equal(GraphParam.StatBM.pos, GraphParam.VtxMeasure(1))
+                   Views.CheckBoxesAndMeasuring(r.ButtonNF1, r.ButtonNF2, r.RClickMenuPntStart, r.DispWindow, r.標的ミサイルの位置を終点にするToolStripMenuItem)
                End Sub)
     End Sub
 

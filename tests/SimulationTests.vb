@@ -173,27 +173,9 @@ Public Class SimulationTests
                      UI.Pump(300)
                      Assert.Equal(0, GraphParam.CamMode)
 
-                     UI.Invoke(s.ButtonNF2, "OnClick", EventArgs.Empty)
-                     UI.Pump(300)
-                     Assert.DoesNotContain(True, GraphParam.FlagDraw.Skip(1))
-                     UI.Invoke(s.ButtonNF1, "OnClick", EventArgs.Empty)
-                     UI.Pump(300)
-                     Assert.True(GraphParam.FlagDraw(CHKINDEX_EQUATOR))
                      s.CHKBoxMarkerM.Checked = False
                      Assert.False(s.CHKBoxMarkerIM.Checked Or s.CHKBoxMarkerBM.Checked)
-
-                     ' Measuring: start by a click on the globe, end at the target by the menu.
-                     s.RClickMenuPntStart.PerformClick()
-                     Dim p As New Point((s.DispWindow.Width - WIDTH_INFOAREA_SIM) \ 2, (s.DispWindow.Height - HEIGHT_INFOAREA_SIM) \ 2)
-                     Cursor.Position = s.DispWindow.PointToScreen(p)
-                     UI.Pump(300)
-                     UI.Invoke(s.DispWindow, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
-                     Assert.Equal(2, ModeDistance)
-                     s.標的ミサイルの位置を終点にするToolStripMenuItem.PerformClick()
-                     UI.Pump(300)
-                     Assert.Equal(3, ModeDistance)
-                     Assert.Equal(GraphParam.StatBM.pos, GraphParam.VtxMeasure(1))
-                     Assert.True(GetDownrangeBetween2Pnt(GraphParam.VtxMeasure(0), GraphParam.VtxMeasure(1)) > 0)
+                     Views.CheckBoxesAndMeasuring(s.ButtonNF1, s.ButtonNF2, s.RClickMenuPntStart, s.DispWindow, s.標的ミサイルの位置を終点にするToolStripMenuItem)
 
                      UI.Invoke(s.ButtonHelp, "OnClick", EventArgs.Empty)
                      Assert.True(Application.OpenForms.OfType(Of FormHelpSIM)().Single().Visible)

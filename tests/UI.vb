@@ -118,3 +118,30 @@ Public Module Modal
         Return Said
     End Function
 End Module
+
+''' <summary>
+''' The display boxes and measuring of a 3D view, the simulation's or the replay's: all off, all on;
+''' a measure started from the menu, its start clicked on the globe, its end put at the target.
+''' </summary>
+Public Module Views
+    Public Sub CheckBoxesAndMeasuring(ByVal AllOn As Control, ByVal AllOff As Control, ByVal StartItem As ToolStripItem, ByVal View As PictureBox, ByVal EndAtTarget As ToolStripItem)
+        UI.Invoke(AllOff, "OnClick", EventArgs.Empty)
+        UI.Pump(300)
+        Assert.DoesNotContain(True, GraphParam.FlagDraw.Skip(1))
+        UI.Invoke(AllOn, "OnClick", EventArgs.Empty)
+        UI.Pump(300)
+        Assert.True(GraphParam.FlagDraw(CHKINDEX_EQUATOR))
+
+        StartItem.PerformClick()
+        Dim p As New Point((View.Width - WIDTH_INFOAREA_SIM) \ 2, (View.Height - HEIGHT_INFOAREA_SIM) \ 2)
+        Cursor.Position = View.PointToScreen(p)
+        UI.Pump(300)
+        UI.Invoke(View, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
+        Assert.Equal(2, ModeDistance)
+        EndAtTarget.PerformClick()
+        UI.Pump(300)
+        Assert.Equal(3, ModeDistance)
+        Assert.Equal(GraphParam.StatBM.pos, GraphParam.VtxMeasure(1))
+        Assert.True(GetDownrangeBetween2Pnt(GraphParam.VtxMeasure(0), GraphParam.VtxMeasure(1)) > 0)
+    End Sub
+End Module
