@@ -42,6 +42,8 @@ Public Class ReplayTests
                    UI.Pump(300)
                    Assert.Equal(FormReplay.ReplayRecord.Length - 1, UI.Field(r, "TimeCountNow"))
                    Assert.Equal(STATUS_SUCCESS, GraphParam.SimStat)
+                   ' Played to its end, the replay pauses there.
+                   Assert.True(UI.Field(r, "FlagPause"))
 
                    UI.Invoke(r.ButtonStop, "OnClick", EventArgs.Empty)
                    Assert.Equal(0, UI.Field(r, "TimeCountNow"))
@@ -57,7 +59,13 @@ Public Class ReplayTests
                Sub(r)
                    Modal.AnswerFileDialog(r.SaveFileDialog1, Csv)
                    UI.Invoke(r.ButtonSave, "OnClick", EventArgs.Empty)
-                   Assert.StartsWith("""ミサイルの名称"",""ノドン""", File.ReadAllLines(Csv)(0))
+                   Dim Rows = File.ReadAllLines(Csv)
+                   Assert.StartsWith("""ミサイルの名称"",""ノドン""", Rows(0))
+                   ' A row every CSV interval: ten times the interval, about a tenth of the rows.
+                   r.NudCSVItv.Value = 1D
+                   Modal.AnswerFileDialog(r.SaveFileDialog1, Csv & ".csv")
+                   UI.Invoke(r.ButtonSave, "OnClick", EventArgs.Empty)
+                   Assert.InRange(File.ReadAllLines(Csv & ".csv").Length, 1, Rows.Length \ 5)
 
                    Dim Shown As String = Nothing
                    Modal.OnModal("FormDispConfig", Sub(d As FormDispConfig)
