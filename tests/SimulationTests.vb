@@ -93,7 +93,10 @@ Public Class SimulationTests
         Run.Ensure()
         Dim Lines = File.ReadAllLines(Run.Csv)
         Assert.StartsWith("""ミサイルの名称"",""ノドン""", Lines(0))
-        Assert.True(Lines.Length > 100)
+        Dim Header = Array.FindIndex(Lines, Function(l) l.StartsWith("""時刻(秒)"""))
+        Assert.Equal(17, Lines(Header).Split(","c).Length)
+        Assert.Equal(17, Lines(Header + 1).Split(","c).Length)
+        Assert.True(Lines.Length - Header > 100)
     End Sub
 
 
