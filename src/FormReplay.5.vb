@@ -1,5 +1,3 @@
-Imports DxLibDLL.DX
-
 Partial Public Class FormReplay
     Inherits System.Windows.Forms.Form
 
@@ -98,10 +96,10 @@ Partial Public Class FormReplay
             ReDim .VtxIMTraject(1000)
             ReDim .VtxIMTjctSur(1000)
             For j As Long = 0 To 1000
-                .VtxBMTraject(j).dif = GetColorU8(255, 255, 0, 255)
-                .VtxIMTraject(j).dif = GetColorU8(0, 255, 255, 255)
-                .VtxBMTjctSur(j).dif = GetColorU8(255, 255, 0, 160)
-                .VtxIMTjctSur(j).dif = GetColorU8(0, 255, 255, 160)
+                .VtxBMTraject(j).dif = DX.GetColorU8(255, 255, 0, 255)
+                .VtxIMTraject(j).dif = DX.GetColorU8(0, 255, 255, 255)
+                .VtxBMTjctSur(j).dif = DX.GetColorU8(255, 255, 0, 160)
+                .VtxIMTjctSur(j).dif = DX.GetColorU8(0, 255, 255, 160)
             Next
         End With
 
@@ -113,26 +111,26 @@ Partial Public Class FormReplay
 
         ' DxLib on DispWindow, as FormSim_Load sets it up.
         MD.PictHandle = DispWindow.Handle
-        SetOutApplicationLogValidFlag(0)
-        SetGraphMode(DispWindow.Size.Width, DispWindow.Size.Height, 32)
-        SetUserWindow(MD.PictHandle)
-        SetZBufferBitDepth(24)
-        SetUseDirectInputFlag(0)
-        SetUseLarge3DPositionSupport(1)
-        If DxLib_Init() = -1 Then
+        DX.SetOutApplicationLogValidFlag(0)
+        DX.SetGraphMode(DispWindow.Size.Width, DispWindow.Size.Height, 32)
+        DX.SetUserWindow(MD.PictHandle)
+        DX.SetZBufferBitDepth(24)
+        DX.SetUseDirectInputFlag(0)
+        DX.SetUseLarge3DPositionSupport(1)
+        If DX.DxLib_Init() = -1 Then
             Me.Close()
         End If
-        MD.ModelEarth = MV1LoadModel("data/earthmodel.mv1")
+        MD.ModelEarth = DX.MV1LoadModel("data/earthmodel.mv1")
         MD.GraphParam.ModelID = MD.ModelEarth
-        MV1SetPositionD(MD.ModelEarth, VGetD(0, 0, 0))
-        MV1SetRotationXYZ(MD.ModelEarth, VGet(0, Math.PI / 2, 0))
-        MV1SetupCollInfo(MD.ModelEarth, -1, 100, 100)
-        SetUseZBuffer3D(1)
-        SetWriteZBuffer3D(1)
-        SetUseLighting(0)
-        MD.ScreenHandle = MakeScreen(DispWindow.Size.Width, DispWindow.Size.Height, 1)
-        MD.Font1 = CreateFontToHandle("MS UI Gothic", 12, 1)
-        MD.Font2 = CreateFontToHandle("MS Gothic", 11, 4)
+        DX.MV1SetPositionD(MD.ModelEarth, DX.VGetD(0, 0, 0))
+        DX.MV1SetRotationXYZ(MD.ModelEarth, DX.VGet(0, Math.PI / 2, 0))
+        DX.MV1SetupCollInfo(MD.ModelEarth, -1, 100, 100)
+        DX.SetUseZBuffer3D(1)
+        DX.SetWriteZBuffer3D(1)
+        DX.SetUseLighting(0)
+        MD.ScreenHandle = DX.MakeScreen(DispWindow.Size.Width, DispWindow.Size.Height, 1)
+        MD.Font1 = DX.CreateFontToHandle("MS UI Gothic", 12, 1)
+        MD.Font2 = DX.CreateFontToHandle("MS Gothic", 11, 4)
 
         ButtonStop_Click(ButtonStop, EventArgs.Empty)
         Timer1.Interval = 100

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class ReplayTests
 
     ''' <summary>リプレイ開始 with the given file; Play runs inside the replay window.</summary>
@@ -95,7 +93,6 @@ Public Class ReplayTests
                End Sub)
     End Sub
 
-
     <Fact>
     Public Sub ReplayCamerasDisplayBoxesAndMeasuring()
         SimulationTests.Run.Ensure()
@@ -113,7 +110,6 @@ Public Class ReplayTests
                    Views.CheckBoxesAndMeasuring(r.ButtonNF1, r.ButtonNF2, r.RClickMenuPntStart, r.DispWindow, r.標的ミサイルの位置を終点にするToolStripMenuItem)
                End Sub)
     End Sub
-
 
     <Fact>
     Public Sub TrailSpansTheTrailLengthOrTheWholeRun()

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class SimulationTests
 
     ''' <summary>シミュレーション開始 opens the simulation paused; once it closes, the mini-map runs again.</summary>
@@ -99,7 +97,6 @@ Public Class SimulationTests
         Assert.True(Lines.Length - Header > 100)
     End Sub
 
-
     ''' <summary>Opens the simulation from the start screen and runs View in it.</summary>
     Private Shared Sub Simulate(ByVal Setup As Action(Of FormStart), ByVal View As Action(Of FormSim))
         UI.Run(Sub()
@@ -184,7 +181,6 @@ Public Class SimulationTests
                      Assert.True(Application.OpenForms.OfType(Of FormHelpSIM)().Single().Visible)
                  End Sub)
     End Sub
-
 
     <Fact>
     Public Sub WithoutALaunchTheTargetImpacts()

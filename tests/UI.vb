@@ -1,7 +1,3 @@
-Imports System.Collections.Concurrent
-Imports System.Reflection
-Imports System.Threading
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

@@ -1,8 +1,4 @@
 ' Stand-in for DxLib (see DX.vb): screens, 2D drawing, the camera and the earth model.
-Imports System.Collections.Generic
-Imports System.Drawing
-Imports System.Drawing.Drawing2D
-Imports System.Windows.Forms
 
 Namespace DxLibDLL
     Partial Public Class DX

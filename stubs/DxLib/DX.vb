@@ -2,9 +2,6 @@
 ' be had here. It holds only the members the program calls, written from their callers: vectors,
 ' colours, a perspective camera, the earth model as a sphere, keys, and plain 2D drawing with
 ' System.Drawing into the window given to SetUserWindow. No textures, lighting or depth buffer.
-Imports System.Collections.Generic
-Imports System.Drawing
-Imports System.Windows.Forms
 
 Namespace DxLibDLL
     Partial Public Class DX
