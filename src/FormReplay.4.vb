@@ -128,6 +128,7 @@ Partial Public Class FormReplay
                         CSVVtc = MD.VAddD(CSVVtc, ReplayRecord(enc).VecCentri)
                         CSVVtc = MD.VAddD(CSVVtc, ReplayRecord(enc).VecCoriolis)
                         CSVVtc = MD.VAddD(CSVVtc, ReplayRecord(enc).VecGBM)
+                        CSVVtc = MD.VAddD(CSVVtc, ReplayRecord(enc).StatBM.hdgthrust)
                         ' These are the summed accelerations acting on the missile. Each magnitude
                         ' is multiplied by 10000 and divided by standard gravity (9.80665), and
                         ' every acceleration column uses this same scaling.

@@ -329,8 +329,8 @@ Partial Public Class FormSim
         If CalcParam.ControlMode = 0 Then
             RButtonCam5.Enabled = False
             RButtonGaze6.Enabled = False
-            ' ChkBoxArray indices follow the order of the Add calls: 4 is CHKBoxTrailIM, 10
-            ' CHKBoxSymbolIM, 18 CHKBoxAltStartBM, 24 CHKBoxDistanceEng. Reordering the Adds
+            ' ChkBoxArray is a 1-based Collection in the order of the Add calls: 4 is CHKBoxMarkerRE,
+            ' 10 CHKBoxRSphereE, 18 CHKBoxAltRE, 24 CHKBoxDistanceRE. Reordering the Adds
             ' changes which boxes these lines clear.
             ChkBoxArray(4).checked = False
             ChkBoxArray(10).checked = False

@@ -33,6 +33,7 @@ Partial Public Class FormStart
             FileGet(intFileNo, SimConfigDATA)
         Catch ex As Exception
             MessageBox.Show("ファイルを開くのに失敗しました", "エラー")
+            Exit Sub
         Finally
             'ファイルを閉じる
             FileClose(intFileNo)

@@ -59,6 +59,9 @@ Public Class ReplayTests
                    UI.Invoke(r.ButtonSave, "OnClick", EventArgs.Empty)
                    Dim Rows = File.ReadAllLines(Csv)
                    Assert.StartsWith("""ミサイルの名称"",""ノドン""", Rows(0))
+                   ' The total acceleration at 0 s, the target's thrust included, as the simulation's CSV has it.
+                   Dim Total = Function(Lines As String()) Lines(Array.FindIndex(Lines, Function(l) l.StartsWith("""時刻(秒)""")) + 1).Split(","c)(Array.IndexOf(CSVItem, "加速度(全体)(G)"))
+                   Assert.Equal(Total(File.ReadAllLines(SimulationTests.Run.Csv)), Total(Rows))
                    ' A row every CSV interval: ten times the interval, about a tenth of the rows.
                    r.NudCSVItv.Value = 1D
                    Modal.AnswerFileDialog(r.SaveFileDialog1, Csv & ".csv")
@@ -80,17 +83,26 @@ Public Class ReplayTests
 
     <Fact>
     Public Sub AFileThatIsNoReplayEndsInTheStartScreen()
-        Dim NotReplay = Path.GetTempFileName()
-        File.WriteAllBytes(NotReplay, New Byte() {1, 2, 3})
-        UI.Run(Sub()
-                   Dim f = UI.StartForm()
-                   Modal.AnswerFileDialog(f.OpenFileDialog1, NotReplay)
-                   f.ButtonReplay.PerformClick()
-                   UI.Pump(500)
-                   Assert.Empty(Application.OpenForms.OfType(Of FormReplay)())
-                   Assert.True(f.Timer1.Enabled)
-                   Assert.NotNull(f.MiniMap.Image)
-               End Sub)
+        Dim TooShort = Path.GetTempFileName()
+        File.WriteAllBytes(TooShort, New Byte() {1, 2, 3})
+        ' Reads through the replay layout, but holds the settings and launch step and no records.
+        Dim NoRecords = Path.GetTempFileName()
+        Dim FileNo = FreeFile()
+        FileOpen(FileNo, NoRecords, OpenMode.Binary)
+        FilePut(FileNo, New SimConfig)
+        FilePut(FileNo, 0L)
+        FileClose(FileNo)
+        For Each NotReplay In {TooShort, NoRecords}
+            UI.Run(Sub()
+                       Dim f = UI.StartForm()
+                       Modal.AnswerFileDialog(f.OpenFileDialog1, NotReplay)
+                       f.ButtonReplay.PerformClick()
+                       UI.Pump(500)
+                       Assert.Empty(Application.OpenForms.OfType(Of FormReplay)())
+                       Assert.True(f.Timer1.Enabled)
+                       Assert.NotNull(f.MiniMap.Image)
+                   End Sub)
+        Next
     End Sub
 
     <Fact>
@@ -99,6 +111,10 @@ Public Class ReplayTests
         Replay(SimulationTests.Run.Replay,
                Sub(r)
                    UI.Pump(300)
+                   ' The run was in direct control with no thrusters: no external radar, no thruster acceleration.
+                   Assert.Equal(0, FormReplay.ReplaySetting.CBoxControlModeSelect)
+                   Assert.False(r.RButtonCam5.Enabled Or r.RButtonGaze6.Enabled Or r.CHKBoxMarkerRE.Enabled Or r.CHKBoxAccelThrustFB.Enabled)
+                   Assert.False(r.CHKBoxMarkerRE.Checked Or r.CHKBoxAccelThrustFB.Checked)
                    r.RButtonCam3.Checked = True
                    UI.Pump(300)
                    Assert.Equal(2, GraphParam.CamMode)

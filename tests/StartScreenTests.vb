@@ -143,12 +143,15 @@ Public Class StartScreenTests
                    Assert.Equal(IMINDEX_CSTT, f.CBoxIM.SelectedIndex)
                    Assert.False(f.CheckBox3.Checked)
 
-                   ' A file that does not hold settings: its message, and the inputs it could not read stay.
+                   ' A file too short to hold settings: its message, and the inputs stay as they were.
+                   Dim Diameter = NudArray(NUDINDEX_IMDIA).Value
                    File.WriteAllBytes(Path, New Byte() {1, 2, 3})
                    Modal.AnswerFileDialog(f.OpenFileDialog2, Path)
-                   Dim Said = Modal.AnswerMessageBox(2)
+                   Dim Said = Modal.AnswerMessageBox()
                    f.ButtonLoad.PerformClick()
-                   Assert.Equal("ファイルを開くのに失敗しました" & vbLf & "不正な設定ファイルのため、初期設定を完了できません", Said.ToString().Trim())
+                   Assert.Equal("ファイルを開くのに失敗しました", Said.ToString().Trim())
+                   Assert.Equal(12, NudArray(NUDINDEX_IMLAT1).Value)
+                   Assert.Equal(Diameter, NudArray(NUDINDEX_IMDIA).Value)
                    Assert.Equal(3.5D, NudArray(47L).Value)
                End Sub)
     End Sub

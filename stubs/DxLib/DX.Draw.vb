@@ -76,8 +76,12 @@ Namespace DxLibDLL
 
         Public Shared Function DrawStringToHandle(ByVal x As Integer, ByVal y As Integer, ByVal Text As String, ByVal Color As Integer, ByVal FontHandle As Integer) As Integer
             If Target Is Nothing OrElse FontHandle < 0 OrElse FontHandle >= Fonts.Count Then Return -1
+            ' DxLib puts the text in a cell as high as the font's size, from y down. libgdiplus lays
+            ' it out in a taller line with its leading above the text, so that line's bottom is
+            ' set at the cell's bottom.
+            Dim Line As SizeF = Target.MeasureString(Text, Fonts(FontHandle), PointF.Empty, StringFormat.GenericTypographic)
             Using b As New SolidBrush(ToColor(Color))
-                Target.DrawString(Text, Fonts(FontHandle), b, x, y)
+                Target.DrawString(Text, Fonts(FontHandle), b, x, y + Fonts(FontHandle).Size - Line.Height, StringFormat.GenericTypographic)
             End Using
             Return 0
         End Function
