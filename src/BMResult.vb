@@ -201,7 +201,8 @@ Partial Public Class MD
                 End If
 
             Else
-                ' FlightTime 0 means PosIni was already at or below RADIUS.
+                ' FlightTime 0 means PosIni was already at or below RADIUS: it is the impact point.
+                VTgt = BMParam.PosIni
                 CalcBMCourse.FlagHit = True
             End If
         Else

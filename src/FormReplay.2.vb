@@ -35,9 +35,11 @@ Partial Public Class FormReplay
             Label14.Text = "リプレイ速度：" + CStr(SpeedR) + "倍速"
         End If
 
-        If DX.CheckHitKey(DX.KEY_INPUT_P) = 1 Then 'Pキー押されたら
+        Dim KeyP As Boolean = (DX.CheckHitKey(DX.KEY_INPUT_P) = 1)
+        If KeyP And Not FlagKeyP Then 'Pキー押されたら(押し続けている間は1回だけ)
             ButtonPause_MouseClick(ButtonPause, New System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.None, 1, ButtonPause.Location.X, ButtonPause.Location.Y, 0)) 'ボタン1クリック扱い
         End If
+        FlagKeyP = KeyP
 
         If TimeCountNow < ReplayRecord.Length - 1 Then
             For i = TimeCountNow To TimeCountNow + SpeedR - 1
@@ -255,7 +257,7 @@ Partial Public Class FormReplay
         DxLibDLL.DX.SetDrawScreen(DX.DX_SCREEN_BACK) '裏画面描画
         DxLibDLL.DX.ClearDrawScreen() '画面クリア
         '視線方向更新 カメラ位置指定カメラのみ
-        DxLibDLL.DX.SetCameraPositionAndTargetAndUpVecD(MD.GraphParam.PosCam, MD.GraphParam.PosGaze, MD.GraphParam.CamUpVec)
+        DxLibDLL.DX.SetCameraPositionAndTargetAndUpVecD(MD.PosCam, MD.PosGaze, MD.CamUpVec)
         ' SetCameraNearFar takes near then far, so ClipDist holds the far distance at index 0 and
         ' the near distance at its last index.
         DxLibDLL.DX.SetCameraNearFar(MD.ClipDist(UBound(MD.ClipDist)), MD.ClipDist(0)) 'クリップ面更新

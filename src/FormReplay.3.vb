@@ -107,7 +107,7 @@ Partial Public Class FormReplay
             RButtonGaze7.Enabled = True
             '  無効となった視線方向が選択されていれば切替
             If (RButtonGaze1.Checked = True) Or (RButtonGaze4.Checked = True) _
-                Or (RButtonCam6.Checked = True) Then
+                Or (RButtonGaze6.Checked = True) Then
                 RButtonGaze3.Checked = True
             End If
         Else

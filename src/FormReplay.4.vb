@@ -342,6 +342,7 @@ Partial Public Class FormReplay
             g.FillPolygon(Brushes.Black, Triangle2)
             ButtonSave.Enabled = True
             ButtonDisp.Enabled = True
+            g.Dispose()
         End With
     End Sub
 

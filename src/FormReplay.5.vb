@@ -98,6 +98,7 @@ Partial Public Class FormReplay
             ' Not a replay file, or one whose settings and records make no run: back to the start
             ' screen. Under Mono an exception from Load goes to the application's
             ' unhandled-exception path, not to ButtonReplay_Click's Catch.
+            MessageBox.Show("ファイルを開くのに失敗しました", "エラー")
             Me.Close()
             Exit Sub
         Finally

@@ -30,6 +30,8 @@ Partial Public Class FormReplay
 
     Private FlagFirstTimerEvent As Boolean
     Private FlagPause As Boolean
+    ''' <summary>P was held at the last tick, so a held key pauses or resumes only once.</summary>
+    Private FlagKeyP As Boolean
     Private TimeCountNow As Long
     Private TrailLength As Long
     ''' <summary>

@@ -376,6 +376,7 @@ Partial Public Class FormSim
 
         If DxLib_Init() = -1 Then
             Me.Close()
+            Exit Sub
         End If
 
         '地球モデル

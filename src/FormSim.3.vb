@@ -63,9 +63,9 @@ Partial Public Class FormSim
             CalcParam.FlagFireIM = False
         End If
 
-        ' This reads whether P is held, not a key press, so P flips the pause state on every tick
-        ' it stays down.
-        If CheckHitKey(KEY_INPUT_P) = 1 Then
+        ' P flips the pause state once a press: a key still held from the last tick is passed over.
+        Dim KeyP As Boolean = (CheckHitKey(KEY_INPUT_P) = 1)
+        If KeyP And Not FlagKeyP Then
             If CalcParam.FlagPause = True Then
                 CalcParam.FlagPause = False
             Else
@@ -73,6 +73,7 @@ Partial Public Class FormSim
             End If
 
         End If
+        FlagKeyP = KeyP
 
         ' The caption changes only while a run is in progress. Once the run ends, the button keeps
         ' its last text.

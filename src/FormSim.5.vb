@@ -240,7 +240,7 @@ Partial Public Class FormSim
             RButtonGaze7.Enabled = True
             If RButtonGaze1.Checked = True Or
             RButtonGaze4.Checked = True Or
-            RButtonCam6.Checked = True Then
+            RButtonGaze6.Checked = True Then
                 RButtonGaze3.Checked = True
             End If
         Else

@@ -83,6 +83,11 @@ Partial Public Class FormSim
     ''</summary>
     ''<remarks></remarks>
     Private FlagFirstTimerEvent As Boolean
+    ''<summary>
+    ''前のタイマーイベントでPキーが押されていたことを表すフラグ
+    ''</summary>
+    ''<remarks></remarks>
+    Private FlagKeyP As Boolean
 
 
     ''<summary>

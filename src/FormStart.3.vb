@@ -133,7 +133,7 @@ Partial Public Class FormStart
         BMIniSetting(1, 4) = 77
         BMIniSetting(1, 5) = 0.0
         BMIniSetting(1, 6) = 0.0
-        BMIniSetting(0, 7) = 0.0
+        BMIniSetting(1, 7) = 0.0
 
         'ノドン
         BMIniSetting(2, 0) = 135
@@ -471,6 +471,7 @@ Partial Public Class FormStart
         SetUseFPUPreserveFlag(1)
         If (DxLib_Init() = -1) Then
             Me.Close()
+            Exit Sub
         End If
         SetDxLibEndPostQuitMessageFlag(1)
 

@@ -155,6 +155,7 @@ Partial Public Class FormStart
 
         If DxLib_Init() = -1 Then
             Me.Close()
+            Exit Sub
         End If
 
         SetDxLibEndPostQuitMessageFlag(1)

@@ -247,7 +247,7 @@ Partial Public Class FormStart
         Timer1.Enabled = False
         Timer2.Enabled = False
         ' This loop waits until the trajectory worker has finished, so it is not running when
-        ' DxLib is ended. The UI thread is blocked for as long as the worker runs.
+        ' DxLib is ended. It pumps messages, so the worker's completion event can run.
         Do
             If CalcTrajectory.IsBusy = False Then
                 Exit Do
@@ -264,8 +264,9 @@ Partial Public Class FormStart
             Try
                 ReplayFileName = OpenFileDialog1.FileName
                 fr.ShowDialog()
-                fr.Dispose()
             Catch ex As Exception
+            Finally
+                fr.Dispose()
             End Try
         End If
 
@@ -315,6 +316,7 @@ Partial Public Class FormStart
         DX.SetBackgroundColor(0, 0, 0)
         If DX.DxLib_Init() = -1 Then
             Me.Close()
+            Exit Sub
         End If
         DX.SetDxLibEndPostQuitMessageFlag(DX.TRUE)
         DX.SetDrawScreen(DX.DX_SCREEN_BACK)

@@ -219,8 +219,8 @@ Partial Public Class MD
 
     ''' <summary>
     ''' Returns the latitude-like argv = asin(y) and the longitude-like argh in (-PI, PI] of a
-    ''' direction, the inverse of CalcPosFromLatLon. At the poles x and z are both zero, so the
-    ''' division gives NaN for argh.
+    ''' direction, the inverse of CalcPosFromLatLon. At the poles x and z are both zero, and argh
+    ''' is 0.
     ''' </summary>
     Public Shared Function CalcArgForVec(ByVal InV As DX.VECTOR_D) As HEADING
         Dim VecMinimized As DX.VECTOR_D
@@ -231,7 +231,7 @@ Partial Public Class MD
 
         CalcArgForVec.argv = Math.Asin(VecMinimized.y)
 
-        If VecMinimized.x = 0 And VecMinimized.y = 0 Then
+        If VecMinimized.x = 0 And VecMinimized.z = 0 Then
             CalcArgForVec.argh = 0
         ElseIf VecMinimized.z >= 0 Then
             CalcArgForVec.argh = Math.Acos(VecMinimized.x / reduection)

@@ -46,6 +46,7 @@ Public Class ReplayTests
                    UI.Invoke(r.ButtonStop, "OnClick", EventArgs.Empty)
                    Assert.Equal(0, UI.Field(r, "TimeCountNow"))
                    Assert.True(UI.Field(r, "FlagPause"))
+                   Modal.HoldPauseKey(Function() UI.Field(r, "FlagPause"))
                End Sub)
     End Sub
 
@@ -96,8 +97,10 @@ Public Class ReplayTests
             UI.Run(Sub()
                        Dim f = UI.StartForm()
                        Modal.AnswerFileDialog(f.OpenFileDialog1, NotReplay)
+                       Dim Said = Modal.AnswerMessageBox()
                        f.ButtonReplay.PerformClick()
                        UI.Pump(500)
+                       Assert.Equal("ファイルを開くのに失敗しました", Said.ToString().Trim())
                        Assert.Empty(Application.OpenForms.OfType(Of FormReplay)())
                        Assert.True(f.Timer1.Enabled)
                        Assert.NotNull(f.MiniMap.Image)
@@ -124,6 +127,28 @@ Public Class ReplayTests
                    Assert.Equal(0, GraphParam.CamMode)
 
                    Views.CheckBoxesAndMeasuring(r.ButtonNF1, r.ButtonNF2, r.RClickMenuPntStart, r.DispWindow, r.標的ミサイルの位置を終点にするToolStripMenuItem)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExternalRadarCameraLeavesTheExternalRadarGaze()
+        SimulationTests.Run.Ensure()
+        ' The saved run, as a run with an external radar (LOR).
+        Dim Lor = Path.ChangeExtension(SimulationTests.Run.Replay, ".lor.ms12")
+        File.Copy(SimulationTests.Run.Replay, Lor, True)
+        Dim Setting As SimConfig
+        Dim FileNo = FreeFile()
+        FileOpen(FileNo, Lor, OpenMode.Binary)
+        FileGet(FileNo, Setting, 1)
+        Setting.CBoxControlModeSelect = 1
+        FilePut(FileNo, Setting, 1)
+        FileClose(FileNo)
+        Replay(Lor,
+               Sub(r)
+                   r.RButtonGaze6.Checked = True
+                   r.RButtonCam5.Checked = True
+                   Assert.False(r.RButtonGaze6.Checked)
+                   Assert.True(r.RButtonGaze3.Checked)
                End Sub)
     End Sub
 

@@ -11,6 +11,7 @@ Public Class SimulationTests
                                                 UI.Pump(300)
                                                 Assert.True(UI.Field(s, "CalcParam").FlagPause)
                                                 Assert.NotNull(s.DispWindow.Image)
+                                                Modal.HoldPauseKey(Function() UI.Field(s, "CalcParam").FlagPause)
                                                 s.Close()
                                             End Sub)
                    f.ButtonStart.PerformClick()
@@ -163,8 +164,14 @@ Public Class SimulationTests
     <Fact>
     Public Sub CamerasDisplayBoxesMeasuringAndHelp()
         Simulate(Sub(f)
+                     f.CBoxIMControl.SelectedIndex = 1
                  End Sub,
                  Sub(s)
+                     ' The external radar's camera cannot look at the external radar: the gaze moves to the target.
+                     s.RButtonGaze6.Checked = True
+                     s.RButtonCam5.Checked = True
+                     Assert.False(s.RButtonGaze6.Checked)
+                     Assert.True(s.RButtonGaze3.Checked)
                      s.RButtonCam2.Checked = True
                      UI.Pump(300)
                      Assert.Equal(1, GraphParam.CamMode)

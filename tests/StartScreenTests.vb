@@ -106,6 +106,9 @@ Public Class StartScreenTests
                    f.標的ミサイルの位置を終点にするToolStripMenuItem.PerformClick()
                    Assert.Equal(3, ModeDistance)
                    Assert.True(GetDownrangeBetween2Pnt(VtxMeasure(0), VtxMeasure(1)) > 0)
+                   ' Bearings rest on CalcArgForVec: on the equator a quarter turn from x the longitude is 90 degrees, at a pole 0.
+                   Assert.Equal(90.0, CalcArgForVec(VGetD(0, 0, RADIUS)).argh * R2D, 9)
+                   Assert.Equal(0.0, CalcArgForVec(VGetD(0, RADIUS, 0)).argh)
                    UI.Pump(300)
                    f.終点に迎撃ミサイルを配置ToolStripMenuItem.PerformClick()
                    Assert.Equal(NudArray(30L).Value, NudArray(NUDINDEX_IMLAT1).Value)

@@ -26,7 +26,9 @@ Public Module UI
         Work.Add(Sub()
                      Try
                          IO.Directory.SetCurrentDirectory(IO.Path.GetDirectoryName(GetType(FormStart).Assembly.Location))
+                         Modal.Answered = Nothing
                          Test()
+                         If Modal.Answered IsNot Nothing Then Throw Modal.Answered
                      Catch ex As Exception
                          Failure = ex
                      Finally
@@ -75,10 +77,28 @@ Public Module UI
 End Module
 
 Public Module Modal
+    ''' <summary>What an answer to a window threw; UI.Run throws it once the test is through.</summary>
+    Friend Answered As Exception
+
     ''' <summary>Holds a key down or lets it go, as the window's WM_KEYDOWN and WM_KEYUP do.</summary>
     Public Sub Key(ByVal KeyCode As Keys, ByVal Down As Boolean)
         Dim m = Message.Create(IntPtr.Zero, If(Down, &H100, &H101), New IntPtr(CInt(KeyCode)), IntPtr.Zero)
         Application.FilterMessage(m)
+    End Sub
+
+    ''' <summary>Holds P over several timer ticks: Paused must read the one flip of the pause all along.</summary>
+    Public Sub HoldPauseKey(ByVal Paused As Func(Of Boolean))
+        Dim Before = Paused()
+        Key(Keys.P, True)
+        Try
+            UI.Pump(300)
+            For n = 1 To 5
+                Assert.NotEqual(Before, Paused())
+                UI.Pump(130)
+            Next
+        Finally
+            Key(Keys.P, False)
+        End Try
     End Sub
 
     ''' <summary>Once a shown window of the named type (or the given window) is up, hands it to Answer (on the UI thread).</summary>
@@ -89,7 +109,13 @@ Public Module Modal
                                If Found Is Nothing Then Exit Sub
                                t.Stop()
                                t.Dispose()
-                               Answer(CType(Found, TForm))
+                               Try
+                                   Answer(CType(Found, TForm))
+                               Catch ex As Exception
+                                   ' The window's caller may swallow it, or leave the window open: close it and fail the test.
+                                   If Answered Is Nothing Then Answered = ex
+                                   If Found.Visible Then Found.Close()
+                               End Try
                            End Sub
         t.Start()
     End Sub
