@@ -135,7 +135,7 @@ Partial Public Class FormReplay
     ''' It is enabled only for that camera with one of those two gazes, and disabled for every other
     ''' combination.
     ''' </summary>
-    Private Sub RButtonCam1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub CBoxDRStdEnable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles RButtonCam1.CheckedChanged, RButtonGaze2.CheckedChanged, RButtonGaze3.CheckedChanged
 
         If RButtonCam1.Checked = True And _
@@ -459,7 +459,7 @@ Partial Public Class FormReplay
     ''' In CM mode CHKBoxAccelBM is left as it is, so its sub-options keep their current enabled and
     ''' checked state.
     ''' </summary>
-    Private Sub ButtonNF1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNF1.Click
+    Private Sub ButtonCheckAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCheckAll.Click
         'CMモードでない場合はBM加速度の表示をON
         If ReplaySetting.CHKBoxCMMode = False Then
             CHKBoxAccelBM.Checked = True
@@ -493,7 +493,7 @@ Partial Public Class FormReplay
         Next
     End Sub
 
-    Private Sub ButtonNF2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNF2.Click
+    Private Sub ButtonClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClearAll.Click
         'チェックボックス配列の項目をすべてOFF
         Dim i As Int64
         ' Indices 1 to 46 are cleared regardless of Enabled. The parents below then disable their
@@ -522,7 +522,7 @@ Partial Public Class FormReplay
         CHKBoxTrail.Checked = False
     End Sub
 
-    Private Sub ButtonNF3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNF3.Click
+    Private Sub ButtonCamReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCamReset.Click
         'カメラ・視線とも慣性系の場合、カメラ位置を再計算する。
         If (MD.GraphParam.CamMode = 0 And MD.GraphParam.GazeMode = 0) Then
             ' The computation below uses only the vertical angle AngCVCam, so the horizontal angle

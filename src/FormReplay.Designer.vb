@@ -11,8 +11,8 @@ Partial Class FormReplay
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Label28 = New System.Windows.Forms.Label
         Me.CBoxDRStd = New System.Windows.Forms.ComboBox
-        Me.TrackBarNF2 = New TrackBarNF
-        Me.ButtonNF3 = New ButtonNF
+        Me.TrackBarZoom = New TrackBarNF
+        Me.ButtonCamReset = New ButtonNF
         Me.Label27 = New System.Windows.Forms.Label
         Me.Label26 = New System.Windows.Forms.Label
         Me.Label25 = New System.Windows.Forms.Label
@@ -34,8 +34,8 @@ Partial Class FormReplay
         Me.Label2 = New System.Windows.Forms.Label
         Me.Panel3 = New System.Windows.Forms.Panel
         Me.CHKBoxSymbolGaze = New CheckBoxNF
-        Me.ButtonNF2 = New ButtonNF
-        Me.ButtonNF1 = New ButtonNF
+        Me.ButtonClearAll = New ButtonNF
+        Me.ButtonCheckAll = New ButtonNF
         Me.CHKBoxGuide = New CheckBoxNF
         Me.CHKBoxAccelThrustUD = New CheckBoxNF
         Me.CHKBoxAccelThrustLR = New CheckBoxNF
@@ -147,13 +147,13 @@ Partial Class FormReplay
         Me.ButtonSave = New ButtonNF
         Me.ButtonStop = New ButtonNF
         Me.ButtonPause = New ButtonNF
-        Me.TrackBarNF1 = New TrackBarNF
+        Me.TrackBarSpeed = New TrackBarNF
         Me.TrackBarTimeSeek = New TrackBarNF
         Me.NudCSVItv = New NumericUpDownNK
         Me.Label35 = New System.Windows.Forms.Label
         CType(Me.DispWindow, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
-        CType(Me.TrackBarNF2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarZoom, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel5.SuspendLayout()
         Me.Panel3.SuspendLayout()
         Me.Panel2.SuspendLayout()
@@ -161,7 +161,7 @@ Partial Class FormReplay
         Me.ContextMenuStrip4.SuspendLayout()
         Me.ContextMenuStrip2.SuspendLayout()
         Me.ContextMenuStrip3.SuspendLayout()
-        CType(Me.TrackBarNF1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarSpeed, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TrackBarTimeSeek, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NudCSVItv, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -180,8 +180,8 @@ Partial Class FormReplay
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Controls.Add(Me.Label28)
         Me.Panel1.Controls.Add(Me.CBoxDRStd)
-        Me.Panel1.Controls.Add(Me.TrackBarNF2)
-        Me.Panel1.Controls.Add(Me.ButtonNF3)
+        Me.Panel1.Controls.Add(Me.TrackBarZoom)
+        Me.Panel1.Controls.Add(Me.ButtonCamReset)
         Me.Panel1.Controls.Add(Me.Label27)
         Me.Panel1.Controls.Add(Me.Label26)
         Me.Panel1.Controls.Add(Me.Label25)
@@ -225,26 +225,26 @@ Partial Class FormReplay
         Me.CBoxDRStd.TabIndex = 635
         Me.CBoxDRStd.TabStop = False
         '
-        'TrackBarNF2
+        'TrackBarZoom
         '
-        Me.TrackBarNF2.Location = New System.Drawing.Point(251, 30)
-        Me.TrackBarNF2.Maximum = 19
-        Me.TrackBarNF2.Minimum = 1
-        Me.TrackBarNF2.Name = "TrackBarNF2"
-        Me.TrackBarNF2.Size = New System.Drawing.Size(126, 45)
-        Me.TrackBarNF2.TabIndex = 645
-        Me.TrackBarNF2.TabStop = False
-        Me.TrackBarNF2.Value = 10
+        Me.TrackBarZoom.Location = New System.Drawing.Point(251, 30)
+        Me.TrackBarZoom.Maximum = 19
+        Me.TrackBarZoom.Minimum = 1
+        Me.TrackBarZoom.Name = "TrackBarZoom"
+        Me.TrackBarZoom.Size = New System.Drawing.Size(126, 45)
+        Me.TrackBarZoom.TabIndex = 645
+        Me.TrackBarZoom.TabStop = False
+        Me.TrackBarZoom.Value = 10
         '
-        'ButtonNF3
+        'ButtonCamReset
         '
-        Me.ButtonNF3.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ButtonNF3.Location = New System.Drawing.Point(43, 69)
-        Me.ButtonNF3.Name = "ButtonNF3"
-        Me.ButtonNF3.Size = New System.Drawing.Size(111, 19)
-        Me.ButtonNF3.TabIndex = 860
-        Me.ButtonNF3.Text = "カメラの向きをリセット"
-        Me.ButtonNF3.UseVisualStyleBackColor = True
+        Me.ButtonCamReset.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ButtonCamReset.Location = New System.Drawing.Point(43, 69)
+        Me.ButtonCamReset.Name = "ButtonCamReset"
+        Me.ButtonCamReset.Size = New System.Drawing.Size(111, 19)
+        Me.ButtonCamReset.TabIndex = 860
+        Me.ButtonCamReset.Text = "カメラの向きをリセット"
+        Me.ButtonCamReset.UseVisualStyleBackColor = True
         '
         'Label27
         '
@@ -436,8 +436,8 @@ Partial Class FormReplay
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel3.Controls.Add(Me.CHKBoxSymbolGaze)
-        Me.Panel3.Controls.Add(Me.ButtonNF2)
-        Me.Panel3.Controls.Add(Me.ButtonNF1)
+        Me.Panel3.Controls.Add(Me.ButtonClearAll)
+        Me.Panel3.Controls.Add(Me.ButtonCheckAll)
         Me.Panel3.Controls.Add(Me.CHKBoxGuide)
         Me.Panel3.Controls.Add(Me.CHKBoxAccelThrustUD)
         Me.Panel3.Controls.Add(Me.CHKBoxAccelThrustLR)
@@ -521,25 +521,25 @@ Partial Class FormReplay
         Me.CHKBoxSymbolGaze.Text = "注視点"
         Me.CHKBoxSymbolGaze.UseVisualStyleBackColor = True
         '
-        'ButtonNF2
+        'ButtonClearAll
         '
-        Me.ButtonNF2.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ButtonNF2.Location = New System.Drawing.Point(291, 1)
-        Me.ButtonNF2.Name = "ButtonNF2"
-        Me.ButtonNF2.Size = New System.Drawing.Size(75, 17)
-        Me.ButtonNF2.TabIndex = 691
-        Me.ButtonNF2.Text = "全てクリア"
-        Me.ButtonNF2.UseVisualStyleBackColor = True
+        Me.ButtonClearAll.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ButtonClearAll.Location = New System.Drawing.Point(291, 1)
+        Me.ButtonClearAll.Name = "ButtonClearAll"
+        Me.ButtonClearAll.Size = New System.Drawing.Size(75, 17)
+        Me.ButtonClearAll.TabIndex = 691
+        Me.ButtonClearAll.Text = "全てクリア"
+        Me.ButtonClearAll.UseVisualStyleBackColor = True
         '
-        'ButtonNF1
+        'ButtonCheckAll
         '
-        Me.ButtonNF1.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ButtonNF1.Location = New System.Drawing.Point(214, 1)
-        Me.ButtonNF1.Name = "ButtonNF1"
-        Me.ButtonNF1.Size = New System.Drawing.Size(75, 17)
-        Me.ButtonNF1.TabIndex = 690
-        Me.ButtonNF1.Text = "全てチェック"
-        Me.ButtonNF1.UseVisualStyleBackColor = True
+        Me.ButtonCheckAll.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ButtonCheckAll.Location = New System.Drawing.Point(214, 1)
+        Me.ButtonCheckAll.Name = "ButtonCheckAll"
+        Me.ButtonCheckAll.Size = New System.Drawing.Size(75, 17)
+        Me.ButtonCheckAll.TabIndex = 690
+        Me.ButtonCheckAll.Text = "全てチェック"
+        Me.ButtonCheckAll.UseVisualStyleBackColor = True
         '
         'CHKBoxGuide
         '
@@ -1660,15 +1660,15 @@ Partial Class FormReplay
         Me.ButtonPause.TabIndex = 647
         Me.ButtonPause.UseVisualStyleBackColor = True
         '
-        'TrackBarNF1
+        'TrackBarSpeed
         '
-        Me.TrackBarNF1.Location = New System.Drawing.Point(0, 667)
-        Me.TrackBarNF1.Maximum = 20
-        Me.TrackBarNF1.Minimum = 1
-        Me.TrackBarNF1.Name = "TrackBarNF1"
-        Me.TrackBarNF1.Size = New System.Drawing.Size(163, 45)
-        Me.TrackBarNF1.TabIndex = 646
-        Me.TrackBarNF1.Value = 1
+        Me.TrackBarSpeed.Location = New System.Drawing.Point(0, 667)
+        Me.TrackBarSpeed.Maximum = 20
+        Me.TrackBarSpeed.Minimum = 1
+        Me.TrackBarSpeed.Name = "TrackBarSpeed"
+        Me.TrackBarSpeed.Size = New System.Drawing.Size(163, 45)
+        Me.TrackBarSpeed.TabIndex = 646
+        Me.TrackBarSpeed.Value = 1
         '
         'TrackBarTimeSeek
         '
@@ -1713,7 +1713,7 @@ Partial Class FormReplay
         Me.Controls.Add(Me.ButtonHelp)
         Me.Controls.Add(Me.ButtonStop)
         Me.Controls.Add(Me.ButtonPause)
-        Me.Controls.Add(Me.TrackBarNF1)
+        Me.Controls.Add(Me.TrackBarSpeed)
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.TrackBarTimeSeek)
         Me.Controls.Add(Me.Panel1)
@@ -1728,7 +1728,7 @@ Partial Class FormReplay
         CType(Me.DispWindow, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
-        CType(Me.TrackBarNF2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TrackBarZoom, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel5.ResumeLayout(False)
         Me.Panel5.PerformLayout()
         Me.Panel3.ResumeLayout(False)
@@ -1739,7 +1739,7 @@ Partial Class FormReplay
         Me.ContextMenuStrip4.ResumeLayout(False)
         Me.ContextMenuStrip2.ResumeLayout(False)
         Me.ContextMenuStrip3.ResumeLayout(False)
-        CType(Me.TrackBarNF1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TrackBarSpeed, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TrackBarTimeSeek, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NudCSVItv, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
@@ -1752,8 +1752,8 @@ Partial Class FormReplay
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Label28 As System.Windows.Forms.Label
     Friend WithEvents CBoxDRStd As System.Windows.Forms.ComboBox
-    Friend WithEvents TrackBarNF2 As MDSimulator12.TrackBarNF
-    Friend WithEvents ButtonNF3 As MDSimulator12.ButtonNF
+    Friend WithEvents TrackBarZoom As MDSimulator12.TrackBarNF
+    Friend WithEvents ButtonCamReset As MDSimulator12.ButtonNF
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents Label26 As System.Windows.Forms.Label
     Friend WithEvents Label25 As System.Windows.Forms.Label
@@ -1775,8 +1775,8 @@ Partial Class FormReplay
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents CHKBoxSymbolGaze As MDSimulator12.CheckBoxNF
-    Friend WithEvents ButtonNF2 As MDSimulator12.ButtonNF
-    Friend WithEvents ButtonNF1 As MDSimulator12.ButtonNF
+    Friend WithEvents ButtonClearAll As MDSimulator12.ButtonNF
+    Friend WithEvents ButtonCheckAll As MDSimulator12.ButtonNF
     Friend WithEvents CHKBoxGuide As MDSimulator12.CheckBoxNF
     Friend WithEvents CHKBoxAccelThrustUD As MDSimulator12.CheckBoxNF
     Friend WithEvents CHKBoxAccelThrustLR As MDSimulator12.CheckBoxNF
@@ -1858,7 +1858,7 @@ Partial Class FormReplay
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents CBoxMoveMode As System.Windows.Forms.ComboBox
     Friend WithEvents TrackBarTimeSeek As MDSimulator12.TrackBarNF
-    Friend WithEvents TrackBarNF1 As MDSimulator12.TrackBarNF
+    Friend WithEvents TrackBarSpeed As MDSimulator12.TrackBarNF
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents ButtonPause As MDSimulator12.ButtonNF
     Friend WithEvents ButtonStop As MDSimulator12.ButtonNF

@@ -24,7 +24,7 @@ Partial Public Class FormReplay
             FlagFirstTimerEvent = True
 
             ' 航跡の長さ is in seconds and records are 0.1 s apart; auto-adjust spans the whole run.
-            If FormStart.CheckBox4.Checked Then
+            If FormStart.CHKBoxAutoTrail.Checked Then
                 TrailLength = ReplayRecord.Length
             Else
                 TrailLength = FormStart.NudTrackLength.Value * 10

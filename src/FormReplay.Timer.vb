@@ -28,7 +28,7 @@ Partial Public Class FormReplay
         Dim SpeedR As Long
         Dim TimeF As Long
 
-        SpeedR = TrackBarNF1.Value
+        SpeedR = TrackBarSpeed.Value
         If SpeedR = 1 Then '標準速ならコンテナの値を表示
             Label14.Text = "リプレイ速度：標準速"
         Else
@@ -234,15 +234,15 @@ Partial Public Class FormReplay
         MD.GraphParam.CamMode = TgtCmp
 
         If MD.GraphParam.CamMode = 0 Then
-            TrackBarNF2.Enabled = True
+            TrackBarZoom.Enabled = True
         Else
-            TrackBarNF2.Enabled = False
+            TrackBarZoom.Enabled = False
         End If
 
         If MD.GraphParam.CamMode = 0 And MD.GraphParam.GazeMode = 0 Then
-            ButtonNF3.Enabled = True
+            ButtonCamReset.Enabled = True
         Else
-            ButtonNF3.Enabled = False
+            ButtonCamReset.Enabled = False
         End If
 
         ' The up vector points from the origin through the gaze point.
@@ -447,9 +447,9 @@ Partial Public Class FormReplay
     End Sub
 
 
-    Private Sub TrackBarNF2_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBarNF2.Scroll
+    Private Sub TrackBarZoom_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBarZoom.Scroll
         Dim i As Long
-        i = TrackBarNF2.Value
+        i = TrackBarZoom.Value
         If MD.GraphParam.CamMode = 0 Then
             If i >= 1 And i <= 10 Then
                 ' Logarithmic zoom. i = 1 gives 5, and i = 10 gives 5 × 637100.08 = 3185500.39,

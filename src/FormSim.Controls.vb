@@ -266,7 +266,7 @@ Partial Public Class FormSim
     ''' The DR selector is available only for Cam1 with Gaze2 or Gaze3, or for Cam2 or Cam3 with
     ''' Gaze7. Every other combination disables it.
     ''' </summary>
-    Private Sub RButtonCam1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RButtonGaze7.CheckedChanged, RButtonGaze3.CheckedChanged, RButtonGaze2.CheckedChanged, RButtonCam1.CheckedChanged
+    Private Sub CBoxDRStdEnable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RButtonGaze7.CheckedChanged, RButtonGaze3.CheckedChanged, RButtonGaze2.CheckedChanged, RButtonCam1.CheckedChanged
         If RButtonCam1.Checked = True And
         (RButtonGaze2.Checked = True Or
         RButtonGaze3.Checked = True) Then
@@ -557,7 +557,7 @@ Partial Public Class FormSim
     ''' The parent boxes are checked first, so their handlers enable the child boxes before the loop
     ''' below checks the enabled ones.
     ''' </summary>
-    Private Sub ButtonNF1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNF1.Click
+    Private Sub ButtonCheckAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCheckAll.Click
         If CalcParam.FlagCM = False Then
             Me.CHKBoxAccelBM.Checked = True
         End If
@@ -586,7 +586,7 @@ Partial Public Class FormSim
             End If
         Next
     End Sub
-    Private Sub ButtonNF2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNF2.Click
+    Private Sub ButtonClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClearAll.Click
         ' Every entry is cleared whether enabled or not. The parent handlers below then also
         ' disable the children.
         For i As Long = 1 To 46
@@ -611,9 +611,9 @@ Partial Public Class FormSim
         Me.CHKBoxTrail.Checked = False
     End Sub
 
-    Private Sub TrackBarNF2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarNF2.Scroll
+    Private Sub TrackBarZoom_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarZoom.Scroll
         Dim Position As Long
-        Position = Me.TrackBarNF2.Value
+        Position = Me.TrackBarZoom.Value
 
         ' The slider only affects distance in camera mode 0. In other modes the scroll position is
         ' ignored.
@@ -640,7 +640,7 @@ Partial Public Class FormSim
     End Sub
 
     '広域視点移動ボタン押下時操作
-    Private Sub ButtonNF3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNF3.Click
+    Private Sub ButtonCamReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCamReset.Click
         ' The reset applies only when both camera mode and gaze mode are 0. Otherwise the button
         ' does nothing.
         If MD.GraphParam.CamMode = 0 And

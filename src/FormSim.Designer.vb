@@ -13,8 +13,8 @@ Partial Class FormSim
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Label28 = New System.Windows.Forms.Label
         Me.CBoxDRStd = New System.Windows.Forms.ComboBox
-        Me.TrackBarNF2 = New MDSimulator12.TrackBarNF
-        Me.ButtonNF3 = New MDSimulator12.ButtonNF
+        Me.TrackBarZoom = New MDSimulator12.TrackBarNF
+        Me.ButtonCamReset = New MDSimulator12.ButtonNF
         Me.Label27 = New System.Windows.Forms.Label
         Me.Label26 = New System.Windows.Forms.Label
         Me.Label25 = New System.Windows.Forms.Label
@@ -42,8 +42,8 @@ Partial Class FormSim
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Panel3 = New System.Windows.Forms.Panel
         Me.CHKBoxSymbolGaze = New MDSimulator12.CheckBoxNF
-        Me.ButtonNF2 = New MDSimulator12.ButtonNF
-        Me.ButtonNF1 = New MDSimulator12.ButtonNF
+        Me.ButtonClearAll = New MDSimulator12.ButtonNF
+        Me.ButtonCheckAll = New MDSimulator12.ButtonNF
         Me.CHKBoxGuide = New MDSimulator12.CheckBoxNF
         Me.CHKBoxAccelThrustUD = New MDSimulator12.CheckBoxNF
         Me.CHKBoxAccelThrustLR = New MDSimulator12.CheckBoxNF
@@ -123,7 +123,7 @@ Partial Class FormSim
         Me.CBoxMoveMode = New System.Windows.Forms.ComboBox
         Me.ButtonSave = New MDSimulator12.ButtonNF
         Me.ButtonPause = New MDSimulator12.ButtonNF
-        Me.TrackBarNF1 = New MDSimulator12.TrackBarNF
+        Me.TrackBarSpeed = New MDSimulator12.TrackBarNF
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
         Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.迎撃ミサイルの位置を始点にするToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -149,13 +149,13 @@ Partial Class FormSim
         Me.NudCSVItv = New MDSimulator12.NumericUpDownNK
         Me.Label35 = New System.Windows.Forms.Label
         Me.Panel1.SuspendLayout()
-        CType(Me.TrackBarNF2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarZoom, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel5.SuspendLayout()
         CType(Me.DispWindow, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuStrip1.SuspendLayout()
         Me.Panel3.SuspendLayout()
         Me.Panel2.SuspendLayout()
-        CType(Me.TrackBarNF1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarSpeed, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuStrip2.SuspendLayout()
         Me.ContextMenuStrip3.SuspendLayout()
         Me.ContextMenuStrip4.SuspendLayout()
@@ -196,8 +196,8 @@ Partial Class FormSim
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Controls.Add(Me.Label28)
         Me.Panel1.Controls.Add(Me.CBoxDRStd)
-        Me.Panel1.Controls.Add(Me.TrackBarNF2)
-        Me.Panel1.Controls.Add(Me.ButtonNF3)
+        Me.Panel1.Controls.Add(Me.TrackBarZoom)
+        Me.Panel1.Controls.Add(Me.ButtonCamReset)
         Me.Panel1.Controls.Add(Me.Label27)
         Me.Panel1.Controls.Add(Me.Label26)
         Me.Panel1.Controls.Add(Me.Label25)
@@ -241,26 +241,26 @@ Partial Class FormSim
         Me.CBoxDRStd.TabIndex = 635
         Me.CBoxDRStd.TabStop = False
         '
-        'TrackBarNF2
+        'TrackBarZoom
         '
-        Me.TrackBarNF2.Location = New System.Drawing.Point(251, 30)
-        Me.TrackBarNF2.Maximum = 19
-        Me.TrackBarNF2.Minimum = 1
-        Me.TrackBarNF2.Name = "TrackBarNF2"
-        Me.TrackBarNF2.Size = New System.Drawing.Size(126, 45)
-        Me.TrackBarNF2.TabIndex = 645
-        Me.TrackBarNF2.TabStop = False
-        Me.TrackBarNF2.Value = 10
+        Me.TrackBarZoom.Location = New System.Drawing.Point(251, 30)
+        Me.TrackBarZoom.Maximum = 19
+        Me.TrackBarZoom.Minimum = 1
+        Me.TrackBarZoom.Name = "TrackBarZoom"
+        Me.TrackBarZoom.Size = New System.Drawing.Size(126, 45)
+        Me.TrackBarZoom.TabIndex = 645
+        Me.TrackBarZoom.TabStop = False
+        Me.TrackBarZoom.Value = 10
         '
-        'ButtonNF3
+        'ButtonCamReset
         '
-        Me.ButtonNF3.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ButtonNF3.Location = New System.Drawing.Point(43, 69)
-        Me.ButtonNF3.Name = "ButtonNF3"
-        Me.ButtonNF3.Size = New System.Drawing.Size(111, 19)
-        Me.ButtonNF3.TabIndex = 860
-        Me.ButtonNF3.Text = "カメラの向きをリセット"
-        Me.ButtonNF3.UseVisualStyleBackColor = True
+        Me.ButtonCamReset.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ButtonCamReset.Location = New System.Drawing.Point(43, 69)
+        Me.ButtonCamReset.Name = "ButtonCamReset"
+        Me.ButtonCamReset.Size = New System.Drawing.Size(111, 19)
+        Me.ButtonCamReset.TabIndex = 860
+        Me.ButtonCamReset.Text = "カメラの向きをリセット"
+        Me.ButtonCamReset.UseVisualStyleBackColor = True
         '
         'Label27
         '
@@ -485,8 +485,8 @@ Partial Class FormSim
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel3.Controls.Add(Me.CHKBoxSymbolGaze)
-        Me.Panel3.Controls.Add(Me.ButtonNF2)
-        Me.Panel3.Controls.Add(Me.ButtonNF1)
+        Me.Panel3.Controls.Add(Me.ButtonClearAll)
+        Me.Panel3.Controls.Add(Me.ButtonCheckAll)
         Me.Panel3.Controls.Add(Me.CHKBoxGuide)
         Me.Panel3.Controls.Add(Me.CHKBoxAccelThrustUD)
         Me.Panel3.Controls.Add(Me.CHKBoxAccelThrustLR)
@@ -570,25 +570,25 @@ Partial Class FormSim
         Me.CHKBoxSymbolGaze.Text = "注視点"
         Me.CHKBoxSymbolGaze.UseVisualStyleBackColor = True
         '
-        'ButtonNF2
+        'ButtonClearAll
         '
-        Me.ButtonNF2.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ButtonNF2.Location = New System.Drawing.Point(291, 1)
-        Me.ButtonNF2.Name = "ButtonNF2"
-        Me.ButtonNF2.Size = New System.Drawing.Size(75, 17)
-        Me.ButtonNF2.TabIndex = 691
-        Me.ButtonNF2.Text = "全てクリア"
-        Me.ButtonNF2.UseVisualStyleBackColor = True
+        Me.ButtonClearAll.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ButtonClearAll.Location = New System.Drawing.Point(291, 1)
+        Me.ButtonClearAll.Name = "ButtonClearAll"
+        Me.ButtonClearAll.Size = New System.Drawing.Size(75, 17)
+        Me.ButtonClearAll.TabIndex = 691
+        Me.ButtonClearAll.Text = "全てクリア"
+        Me.ButtonClearAll.UseVisualStyleBackColor = True
         '
-        'ButtonNF1
+        'ButtonCheckAll
         '
-        Me.ButtonNF1.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ButtonNF1.Location = New System.Drawing.Point(214, 1)
-        Me.ButtonNF1.Name = "ButtonNF1"
-        Me.ButtonNF1.Size = New System.Drawing.Size(75, 17)
-        Me.ButtonNF1.TabIndex = 690
-        Me.ButtonNF1.Text = "全てチェック"
-        Me.ButtonNF1.UseVisualStyleBackColor = True
+        Me.ButtonCheckAll.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ButtonCheckAll.Location = New System.Drawing.Point(214, 1)
+        Me.ButtonCheckAll.Name = "ButtonCheckAll"
+        Me.ButtonCheckAll.Size = New System.Drawing.Size(75, 17)
+        Me.ButtonCheckAll.TabIndex = 690
+        Me.ButtonCheckAll.Text = "全てチェック"
+        Me.ButtonCheckAll.UseVisualStyleBackColor = True
         '
         'CHKBoxGuide
         '
@@ -1503,15 +1503,15 @@ Partial Class FormSim
         Me.ButtonPause.Text = "開始"
         Me.ButtonPause.UseVisualStyleBackColor = True
         '
-        'TrackBarNF1
+        'TrackBarSpeed
         '
-        Me.TrackBarNF1.Location = New System.Drawing.Point(0, 667)
-        Me.TrackBarNF1.Maximum = 20
-        Me.TrackBarNF1.Minimum = 1
-        Me.TrackBarNF1.Name = "TrackBarNF1"
-        Me.TrackBarNF1.Size = New System.Drawing.Size(163, 45)
-        Me.TrackBarNF1.TabIndex = 644
-        Me.TrackBarNF1.Value = 1
+        Me.TrackBarSpeed.Location = New System.Drawing.Point(0, 667)
+        Me.TrackBarSpeed.Maximum = 20
+        Me.TrackBarSpeed.Minimum = 1
+        Me.TrackBarSpeed.Name = "TrackBarSpeed"
+        Me.TrackBarSpeed.Size = New System.Drawing.Size(163, 45)
+        Me.TrackBarSpeed.TabIndex = 644
+        Me.TrackBarSpeed.Value = 1
         '
         'SaveFileDialog1
         '
@@ -1678,7 +1678,7 @@ Partial Class FormSim
         Me.Controls.Add(Me.ButtonHelp)
         Me.Controls.Add(Me.ButtonSave)
         Me.Controls.Add(Me.ButtonPause)
-        Me.Controls.Add(Me.TrackBarNF1)
+        Me.Controls.Add(Me.TrackBarSpeed)
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.DispWindow)
@@ -1692,7 +1692,7 @@ Partial Class FormSim
         Me.Text = "MDSimulator12 - シミュレーション"
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
-        CType(Me.TrackBarNF2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TrackBarZoom, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel5.ResumeLayout(False)
         Me.Panel5.PerformLayout()
         CType(Me.DispWindow, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1701,7 +1701,7 @@ Partial Class FormSim
         Me.Panel3.PerformLayout()
         Me.Panel2.ResumeLayout(False)
         Me.Panel2.PerformLayout()
-        CType(Me.TrackBarNF1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TrackBarSpeed, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip2.ResumeLayout(False)
         Me.ContextMenuStrip3.ResumeLayout(False)
         Me.ContextMenuStrip4.ResumeLayout(False)
@@ -1726,7 +1726,7 @@ Partial Class FormSim
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Panel3 As Panel
     Friend WithEvents Panel2 As Panel
-    Friend WithEvents TrackBarNF1 As TrackBarNF
+    Friend WithEvents TrackBarSpeed As TrackBarNF
     Friend WithEvents CBoxMoveMode As ComboBox
     Friend WithEvents RButtonGaze7 As RadioButtonNF
     Friend WithEvents RButtonGaze6 As RadioButtonNF
@@ -1819,7 +1819,7 @@ Partial Class FormSim
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Friend WithEvents Label21 As System.Windows.Forms.Label
-    Friend WithEvents TrackBarNF2 As TrackBarNF
+    Friend WithEvents TrackBarZoom As TrackBarNF
     Friend WithEvents Label28 As System.Windows.Forms.Label
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents Label26 As System.Windows.Forms.Label
@@ -1827,9 +1827,9 @@ Partial Class FormSim
     Friend WithEvents Label24 As System.Windows.Forms.Label
     Friend WithEvents Label29 As System.Windows.Forms.Label
     Friend WithEvents Label30 As System.Windows.Forms.Label
-    Friend WithEvents ButtonNF2 As ButtonNF
-    Friend WithEvents ButtonNF1 As ButtonNF
-    Friend WithEvents ButtonNF3 As ButtonNF
+    Friend WithEvents ButtonClearAll As ButtonNF
+    Friend WithEvents ButtonCheckAll As ButtonNF
+    Friend WithEvents ButtonCamReset As ButtonNF
     Friend WithEvents CHKBoxSymbolGaze As CheckBoxNF
     Friend WithEvents ButtonPause As ButtonNF
     Friend WithEvents ButtonSave As ButtonNF

@@ -177,7 +177,7 @@ Partial Public Class FormSim
         GraphParam.IdxBM = FormStart.CBoxBM.SelectedIndex
 
         '同時発射を選択している場合(最大限加速フェーズにちょっと制約がある)
-        If FormStart.CheckBox1.Checked = True Then
+        If FormStart.CHKBoxCruise.Checked = True Then
             CalcParam.FlagCM = True
             GraphParam.FlagCM = True
             ' Only hdg is replaced, with a horizontal heading; v, vecv and hdgthrust keep the
@@ -195,7 +195,7 @@ Partial Public Class FormSim
 
         'オプション設定時の処理
         '***エアブレーキ処理***
-        If FormStart.CheckBox2.Checked = True Then
+        If FormStart.CHKBoxDrag.Checked = True Then
             CalcParam.FlagAeroBrake = True
             GraphParam.FlagAB = True
         Else
@@ -204,7 +204,7 @@ Partial Public Class FormSim
         End If
 
         '***地球の自転***
-        If FormStart.CheckBox3.Checked = True Then
+        If FormStart.CHKBoxRotation.Checked = True Then
             CalcParam.FlagEarthRot = True
             GraphParam.FlagEarthRot = True
         Else

@@ -8,7 +8,7 @@ Partial Public Class FormSim
         Dim VecLaunchGaze As VECTOR_D '視線方向
 
         'シミュレーション倍率取得
-        CalcParam.SkipRate = TrackBarNF1.Value
+        CalcParam.SkipRate = TrackBarSpeed.Value
 
         ' A rate of 1 is shown as standard speed rather than "1倍速".
         If CalcParam.SkipRate <> 1 Then
@@ -212,16 +212,16 @@ Partial Public Class FormSim
         GraphParam.CamMode = IdxCam 'モードを記録
 
         If GraphParam.CamMode = 0 Then 'Cameraモード1のとき
-            TrackBarNF2.Enabled = True
+            TrackBarZoom.Enabled = True
         Else
-            TrackBarNF2.Enabled = False
+            TrackBarZoom.Enabled = False
         End If
 
-        ' ButtonNF3 acts only when both the camera and the gaze are in free mode 0.
+        ' ButtonCamReset acts only when both the camera and the gaze are in free mode 0.
         If GraphParam.CamMode = 0 And GraphParam.GazeMode = 0 Then 'Gazeモード1 AND Cameraモード1のとき
-            ButtonNF3.Enabled = True
+            ButtonCamReset.Enabled = True
         Else
-            ButtonNF3.Enabled = False
+            ButtonCamReset.Enabled = False
         End If
 
         ' The up vector depends only on the gaze point, so it is recomputed every tick after

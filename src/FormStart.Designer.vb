@@ -44,7 +44,7 @@ Partial Public Class FormStart
         Me.Label40 = New System.Windows.Forms.Label
         Me.NudBMDiameter = New System.Windows.Forms.NumericUpDown
         Me.Label26 = New System.Windows.Forms.Label
-        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.CHKBoxCruise = New System.Windows.Forms.CheckBox
         Me.NudLABM = New System.Windows.Forms.NumericUpDown
         Me.NudHABM = New System.Windows.Forms.NumericUpDown
         Me.Label18 = New System.Windows.Forms.Label
@@ -64,9 +64,9 @@ Partial Public Class FormStart
         Me.NudVIBM = New System.Windows.Forms.NumericUpDown
         Me.CBoxMoveMode = New System.Windows.Forms.ComboBox
         Me.Label25 = New System.Windows.Forms.Label
-        Me.CheckBox7 = New System.Windows.Forms.CheckBox
+        Me.CHKBoxGuide = New System.Windows.Forms.CheckBox
         Me.ButtonReset = New System.Windows.Forms.Button
-        Me.CheckBox5 = New System.Windows.Forms.CheckBox
+        Me.CHKBoxRSphere = New System.Windows.Forms.CheckBox
         Me.Panel10 = New System.Windows.Forms.Panel
         Me.Label59 = New System.Windows.Forms.Label
         Me.Label47 = New System.Windows.Forms.Label
@@ -79,11 +79,11 @@ Partial Public Class FormStart
         Me.Label24 = New System.Windows.Forms.Label
         Me.ButtonLoad = New System.Windows.Forms.Button
         Me.ButtonSave = New System.Windows.Forms.Button
-        Me.CheckBox4 = New System.Windows.Forms.CheckBox
+        Me.CHKBoxAutoTrail = New System.Windows.Forms.CheckBox
         Me.ButtonReplay = New System.Windows.Forms.Button
         Me.Label9 = New System.Windows.Forms.Label
         Me.NudBMCd = New System.Windows.Forms.NumericUpDown
-        Me.CheckBox2 = New System.Windows.Forms.CheckBox
+        Me.CHKBoxDrag = New System.Windows.Forms.CheckBox
         Me.Label61 = New System.Windows.Forms.Label
         Me.NudRDLon2 = New System.Windows.Forms.NumericUpDown
         Me.Label49 = New System.Windows.Forms.Label
@@ -109,7 +109,7 @@ Partial Public Class FormStart
         Me.NudCalcTime = New System.Windows.Forms.NumericUpDown
         Me.Label44 = New System.Windows.Forms.Label
         Me.Label55 = New System.Windows.Forms.Label
-        Me.CheckBox6 = New System.Windows.Forms.CheckBox
+        Me.CHKBoxCity = New System.Windows.Forms.CheckBox
         Me.Label7 = New System.Windows.Forms.Label
         Me.Label8 = New System.Windows.Forms.Label
         Me.Label22 = New System.Windows.Forms.Label
@@ -172,7 +172,7 @@ Partial Public Class FormStart
         Me.NudIMSmpItv = New System.Windows.Forms.NumericUpDown
         Me.CBoxClickMode = New System.Windows.Forms.ComboBox
         Me.Label38 = New System.Windows.Forms.Label
-        Me.CheckBox8 = New System.Windows.Forms.CheckBox
+        Me.CHKBoxHUD = New System.Windows.Forms.CheckBox
         Me.ButtonDirectionReset = New System.Windows.Forms.Button
         Me.CBoxIMLat = New System.Windows.Forms.ComboBox
         Me.CBoxIMLon = New System.Windows.Forms.ComboBox
@@ -183,11 +183,11 @@ Partial Public Class FormStart
         Me.CBoxRDLat = New System.Windows.Forms.ComboBox
         Me.Label60 = New System.Windows.Forms.Label
         Me.CBoxMoveSpeed = New System.Windows.Forms.ComboBox
-        Me.CheckBox3 = New System.Windows.Forms.CheckBox
+        Me.CHKBoxRotation = New System.Windows.Forms.CheckBox
         Me.Label4 = New System.Windows.Forms.Label
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
-        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
-        Me.OpenFileDialog2 = New System.Windows.Forms.OpenFileDialog
+        Me.OpenFileDialogReplay = New System.Windows.Forms.OpenFileDialog
+        Me.OpenFileDialogConfig = New System.Windows.Forms.OpenFileDialog
         CType(Me.MiniMap, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuStrip1.SuspendLayout()
         CType(Me.NudBMLon2, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -518,15 +518,15 @@ Partial Public Class FormStart
         Me.Label26.TabIndex = 744
         Me.Label26.Text = "ミサイルの直径(cm)"
         '
-        'CheckBox1
+        'CHKBoxCruise
         '
-        Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Location = New System.Drawing.Point(356, 374)
-        Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(112, 16)
-        Me.CheckBox1.TabIndex = 742
-        Me.CheckBox1.Text = "巡航ミサイルモード"
-        Me.CheckBox1.UseVisualStyleBackColor = True
+        Me.CHKBoxCruise.AutoSize = True
+        Me.CHKBoxCruise.Location = New System.Drawing.Point(356, 374)
+        Me.CHKBoxCruise.Name = "CHKBoxCruise"
+        Me.CHKBoxCruise.Size = New System.Drawing.Size(112, 16)
+        Me.CHKBoxCruise.TabIndex = 742
+        Me.CHKBoxCruise.Text = "巡航ミサイルモード"
+        Me.CHKBoxCruise.UseVisualStyleBackColor = True
         '
         'NudLABM
         '
@@ -728,17 +728,17 @@ Partial Public Class FormStart
         Me.Label25.Text = "操作方法"
         Me.Label25.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'CheckBox7
+        'CHKBoxGuide
         '
-        Me.CheckBox7.AutoSize = True
-        Me.CheckBox7.Checked = True
-        Me.CheckBox7.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox7.Location = New System.Drawing.Point(848, 425)
-        Me.CheckBox7.Name = "CheckBox7"
-        Me.CheckBox7.Size = New System.Drawing.Size(76, 16)
-        Me.CheckBox7.TabIndex = 778
-        Me.CheckBox7.Text = "操作ガイド"
-        Me.CheckBox7.UseVisualStyleBackColor = True
+        Me.CHKBoxGuide.AutoSize = True
+        Me.CHKBoxGuide.Checked = True
+        Me.CHKBoxGuide.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CHKBoxGuide.Location = New System.Drawing.Point(848, 425)
+        Me.CHKBoxGuide.Name = "CHKBoxGuide"
+        Me.CHKBoxGuide.Size = New System.Drawing.Size(76, 16)
+        Me.CHKBoxGuide.TabIndex = 778
+        Me.CHKBoxGuide.Text = "操作ガイド"
+        Me.CHKBoxGuide.UseVisualStyleBackColor = True
         '
         'ButtonReset
         '
@@ -751,17 +751,17 @@ Partial Public Class FormStart
         Me.ButtonReset.Text = "設定値の" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "リセット"
         Me.ButtonReset.UseVisualStyleBackColor = True
         '
-        'CheckBox5
+        'CHKBoxRSphere
         '
-        Me.CheckBox5.AutoSize = True
-        Me.CheckBox5.Checked = True
-        Me.CheckBox5.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox5.Location = New System.Drawing.Point(656, 425)
-        Me.CheckBox5.Name = "CheckBox5"
-        Me.CheckBox5.Size = New System.Drawing.Size(98, 16)
-        Me.CheckBox5.TabIndex = 772
-        Me.CheckBox5.Text = "レーダー有効圏"
-        Me.CheckBox5.UseVisualStyleBackColor = True
+        Me.CHKBoxRSphere.AutoSize = True
+        Me.CHKBoxRSphere.Checked = True
+        Me.CHKBoxRSphere.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CHKBoxRSphere.Location = New System.Drawing.Point(656, 425)
+        Me.CHKBoxRSphere.Name = "CHKBoxRSphere"
+        Me.CHKBoxRSphere.Size = New System.Drawing.Size(98, 16)
+        Me.CHKBoxRSphere.TabIndex = 772
+        Me.CHKBoxRSphere.Text = "レーダー有効圏"
+        Me.CHKBoxRSphere.UseVisualStyleBackColor = True
         '
         'Panel10
         '
@@ -893,17 +893,17 @@ Partial Public Class FormStart
         Me.ButtonSave.Text = "設定保存"
         Me.ButtonSave.UseVisualStyleBackColor = True
         '
-        'CheckBox4
+        'CHKBoxAutoTrail
         '
-        Me.CheckBox4.AutoSize = True
-        Me.CheckBox4.Checked = True
-        Me.CheckBox4.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox4.Location = New System.Drawing.Point(356, 465)
-        Me.CheckBox4.Name = "CheckBox4"
-        Me.CheckBox4.Size = New System.Drawing.Size(209, 16)
-        Me.CheckBox4.TabIndex = 771
-        Me.CheckBox4.Text = "リプレイ時に航跡の長さを自動調整する"
-        Me.CheckBox4.UseVisualStyleBackColor = True
+        Me.CHKBoxAutoTrail.AutoSize = True
+        Me.CHKBoxAutoTrail.Checked = True
+        Me.CHKBoxAutoTrail.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CHKBoxAutoTrail.Location = New System.Drawing.Point(356, 465)
+        Me.CHKBoxAutoTrail.Name = "CHKBoxAutoTrail"
+        Me.CHKBoxAutoTrail.Size = New System.Drawing.Size(209, 16)
+        Me.CHKBoxAutoTrail.TabIndex = 771
+        Me.CHKBoxAutoTrail.Text = "リプレイ時に航跡の長さを自動調整する"
+        Me.CHKBoxAutoTrail.UseVisualStyleBackColor = True
         '
         'ButtonReplay
         '
@@ -937,17 +937,17 @@ Partial Public Class FormStart
         Me.NudBMCd.TabIndex = 766
         Me.NudBMCd.Value = New Decimal(New Integer() {1, 0, 0, 65536})
         '
-        'CheckBox2
+        'CHKBoxDrag
         '
-        Me.CheckBox2.AutoSize = True
-        Me.CheckBox2.Checked = True
-        Me.CheckBox2.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox2.Location = New System.Drawing.Point(356, 425)
-        Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.Size = New System.Drawing.Size(262, 16)
-        Me.CheckBox2.TabIndex = 765
-        Me.CheckBox2.Text = "弾道ミサイルと迎撃ミサイルの空気抵抗を考慮する"
-        Me.CheckBox2.UseVisualStyleBackColor = True
+        Me.CHKBoxDrag.AutoSize = True
+        Me.CHKBoxDrag.Checked = True
+        Me.CHKBoxDrag.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CHKBoxDrag.Location = New System.Drawing.Point(356, 425)
+        Me.CHKBoxDrag.Name = "CHKBoxDrag"
+        Me.CHKBoxDrag.Size = New System.Drawing.Size(262, 16)
+        Me.CHKBoxDrag.TabIndex = 765
+        Me.CHKBoxDrag.Text = "弾道ミサイルと迎撃ミサイルの空気抵抗を考慮する"
+        Me.CHKBoxDrag.UseVisualStyleBackColor = True
         '
         'Label61
         '
@@ -1192,17 +1192,17 @@ Partial Public Class FormStart
         Me.Label55.Size = New System.Drawing.Size(343, 187)
         Me.Label55.TabIndex = 761
         '
-        'CheckBox6
+        'CHKBoxCity
         '
-        Me.CheckBox6.AutoSize = True
-        Me.CheckBox6.Checked = True
-        Me.CheckBox6.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox6.Location = New System.Drawing.Point(770, 425)
-        Me.CheckBox6.Name = "CheckBox6"
-        Me.CheckBox6.Size = New System.Drawing.Size(72, 16)
-        Me.CheckBox6.TabIndex = 776
-        Me.CheckBox6.Text = "主要都市"
-        Me.CheckBox6.UseVisualStyleBackColor = True
+        Me.CHKBoxCity.AutoSize = True
+        Me.CHKBoxCity.Checked = True
+        Me.CHKBoxCity.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CHKBoxCity.Location = New System.Drawing.Point(770, 425)
+        Me.CHKBoxCity.Name = "CHKBoxCity"
+        Me.CHKBoxCity.Size = New System.Drawing.Size(72, 16)
+        Me.CHKBoxCity.TabIndex = 776
+        Me.CHKBoxCity.Text = "主要都市"
+        Me.CHKBoxCity.UseVisualStyleBackColor = True
         '
         'Label7
         '
@@ -1791,17 +1791,17 @@ Partial Public Class FormStart
         Me.Label38.TabIndex = 843
         Me.Label38.Text = "ミニマップクリック時"
         '
-        'CheckBox8
+        'CHKBoxHUD
         '
-        Me.CheckBox8.AutoSize = True
-        Me.CheckBox8.Checked = True
-        Me.CheckBox8.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox8.Location = New System.Drawing.Point(930, 425)
-        Me.CheckBox8.Name = "CheckBox8"
-        Me.CheckBox8.Size = New System.Drawing.Size(60, 16)
-        Me.CheckBox8.TabIndex = 844
-        Me.CheckBox8.Text = "方位計"
-        Me.CheckBox8.UseVisualStyleBackColor = True
+        Me.CHKBoxHUD.AutoSize = True
+        Me.CHKBoxHUD.Checked = True
+        Me.CHKBoxHUD.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CHKBoxHUD.Location = New System.Drawing.Point(930, 425)
+        Me.CHKBoxHUD.Name = "CHKBoxHUD"
+        Me.CHKBoxHUD.Size = New System.Drawing.Size(60, 16)
+        Me.CHKBoxHUD.TabIndex = 844
+        Me.CHKBoxHUD.Text = "方位計"
+        Me.CHKBoxHUD.UseVisualStyleBackColor = True
         '
         'ButtonDirectionReset
         '
@@ -1915,17 +1915,17 @@ Partial Public Class FormStart
         Me.CBoxMoveSpeed.Size = New System.Drawing.Size(76, 20)
         Me.CBoxMoveSpeed.TabIndex = 856
         '
-        'CheckBox3
+        'CHKBoxRotation
         '
-        Me.CheckBox3.AutoSize = True
-        Me.CheckBox3.Checked = True
-        Me.CheckBox3.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox3.Location = New System.Drawing.Point(356, 445)
-        Me.CheckBox3.Name = "CheckBox3"
-        Me.CheckBox3.Size = New System.Drawing.Size(268, 16)
-        Me.CheckBox3.TabIndex = 857
-        Me.CheckBox3.Text = "弾道ミサイルに対する地球の自転の影響を考慮する"
-        Me.CheckBox3.UseVisualStyleBackColor = True
+        Me.CHKBoxRotation.AutoSize = True
+        Me.CHKBoxRotation.Checked = True
+        Me.CHKBoxRotation.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CHKBoxRotation.Location = New System.Drawing.Point(356, 445)
+        Me.CHKBoxRotation.Name = "CHKBoxRotation"
+        Me.CHKBoxRotation.Size = New System.Drawing.Size(268, 16)
+        Me.CHKBoxRotation.TabIndex = 857
+        Me.CHKBoxRotation.Text = "弾道ミサイルに対する地球の自転の影響を考慮する"
+        Me.CHKBoxRotation.UseVisualStyleBackColor = True
         '
         'Label4
         '
@@ -1941,13 +1941,13 @@ Partial Public Class FormStart
         Me.SaveFileDialog1.DefaultExt = "mscon"
         Me.SaveFileDialog1.Filter = "初期設定ファイル(*.mscon)|*.mscon"
         '
-        'OpenFileDialog1
+        'OpenFileDialogReplay
         '
-        Me.OpenFileDialog1.Filter = "リプレイファイル(*.ms12)|*.ms12|全てのファイル(*.*)|*.*"
+        Me.OpenFileDialogReplay.Filter = "リプレイファイル(*.ms12)|*.ms12|全てのファイル(*.*)|*.*"
         '
-        'OpenFileDialog2
+        'OpenFileDialogConfig
         '
-        Me.OpenFileDialog2.Filter = "初期設定ファイル(*.mscon), リプレイファイル(*.ms12)|*.mscon;*.ms12|すべてのファイル(*.*)|*.*"
+        Me.OpenFileDialogConfig.Filter = "初期設定ファイル(*.mscon), リプレイファイル(*.ms12)|*.mscon;*.ms12|すべてのファイル(*.*)|*.*"
         '
         'FormStart
         '
@@ -1956,7 +1956,7 @@ Partial Public Class FormStart
         Me.ClientSize = New System.Drawing.Size(1009, 679)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.NudIMLon2)
-        Me.Controls.Add(Me.CheckBox3)
+        Me.Controls.Add(Me.CHKBoxRotation)
         Me.Controls.Add(Me.CBoxMoveSpeed)
         Me.Controls.Add(Me.Label60)
         Me.Controls.Add(Me.CBoxRDLon)
@@ -1969,7 +1969,7 @@ Partial Public Class FormStart
         Me.Controls.Add(Me.CBoxIMLon)
         Me.Controls.Add(Me.CBoxIMLat)
         Me.Controls.Add(Me.ButtonDirectionReset)
-        Me.Controls.Add(Me.CheckBox8)
+        Me.Controls.Add(Me.CHKBoxHUD)
         Me.Controls.Add(Me.Label38)
         Me.Controls.Add(Me.CBoxClickMode)
         Me.Controls.Add(Me.Label36)
@@ -2042,7 +2042,7 @@ Partial Public Class FormStart
         Me.Controls.Add(Me.Label40)
         Me.Controls.Add(Me.NudBMDiameter)
         Me.Controls.Add(Me.Label26)
-        Me.Controls.Add(Me.CheckBox1)
+        Me.Controls.Add(Me.CHKBoxCruise)
         Me.Controls.Add(Me.NudLABM)
         Me.Controls.Add(Me.NudHABM)
         Me.Controls.Add(Me.Label18)
@@ -2061,17 +2061,17 @@ Partial Public Class FormStart
         Me.Controls.Add(Me.NudThrustBM)
         Me.Controls.Add(Me.NudVIBM)
         Me.Controls.Add(Me.CBoxMoveMode)
-        Me.Controls.Add(Me.CheckBox7)
+        Me.Controls.Add(Me.CHKBoxGuide)
         Me.Controls.Add(Me.ButtonReset)
-        Me.Controls.Add(Me.CheckBox5)
+        Me.Controls.Add(Me.CHKBoxRSphere)
         Me.Controls.Add(Me.Panel10)
         Me.Controls.Add(Me.ButtonLoad)
         Me.Controls.Add(Me.ButtonSave)
-        Me.Controls.Add(Me.CheckBox4)
+        Me.Controls.Add(Me.CHKBoxAutoTrail)
         Me.Controls.Add(Me.ButtonReplay)
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.NudBMCd)
-        Me.Controls.Add(Me.CheckBox2)
+        Me.Controls.Add(Me.CHKBoxDrag)
         Me.Controls.Add(Me.Label61)
         Me.Controls.Add(Me.NudRDLon2)
         Me.Controls.Add(Me.Label49)
@@ -2097,7 +2097,7 @@ Partial Public Class FormStart
         Me.Controls.Add(Me.NudCalcTime)
         Me.Controls.Add(Me.Label44)
         Me.Controls.Add(Me.Label55)
-        Me.Controls.Add(Me.CheckBox6)
+        Me.Controls.Add(Me.CHKBoxCity)
         Me.Controls.Add(Me.Label7)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.Label22)

@@ -8,17 +8,17 @@ Partial Public Class FormStart
         DX.ProcessMessage()
     End Sub
     Private Sub CBoxBMPhase_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxBMPhase.SelectedIndexChanged
-        ' A non-zero phase forces target type 7. Going back to phase 0 unchecks CheckBox1.
+        ' A non-zero phase forces target type 7. Going back to phase 0 unchecks CHKBoxCruise.
         If Me.CBoxBMPhase.SelectedIndex <> 0 Then
             Me.CBoxBM.SelectedIndex = 7
         Else
-            Me.CheckBox1.Checked = False
+            Me.CHKBoxCruise.Checked = False
         End If
     End Sub
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+    Private Sub CHKBoxCruise_CheckedChanged(sender As Object, e As EventArgs) Handles CHKBoxCruise.CheckedChanged
         ' Setting phase 1 here fires the phase handler, which sets type 7 again. NudArray(45)
         ' stays locked while the box is checked.
-        If Me.CheckBox1.Checked Then
+        If Me.CHKBoxCruise.Checked Then
             Me.CBoxBM.SelectedIndex = 7
             Me.CBoxBMPhase.SelectedIndex = 1
             NudArray(45L).Enabled = False
@@ -26,7 +26,7 @@ Partial Public Class FormStart
             NudArray(45L).enabled = True
         End If
     End Sub
-    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxMoveMode.SelectedIndexChanged
+    Private Sub CBoxMoveMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxMoveMode.SelectedIndexChanged
         GazeMoveMode = Me.CBoxMoveMode.SelectedIndex
         ' Mode 0 clears the roll and resets the heading, then recomputes the gaze latitude and
         ' longitude from PosGaze.
@@ -38,7 +38,7 @@ Partial Public Class FormStart
             LonGaze = CalcArgForVec(PosGaze).argh * R2D
         End If
     End Sub
-    Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxClickMode.SelectedIndexChanged
+    Private Sub CBoxClickMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxClickMode.SelectedIndexChanged
         ' Only click mode 3 measures distance. Leaving it turns measuring off and disables the
         ' context menu.
         If Me.CBoxClickMode.SelectedIndex <> 3 Then
@@ -274,7 +274,7 @@ Partial Public Class FormStart
         FlagMeasureContext(0) = True
     End Sub
 
-    Private Sub 標的ミサイルの位置を始点にするToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの位置を始点にするToolStripMenuItem.Click
+    Private Sub 標的ミサイルの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの位置を始点にするToolStripMenuItem.Click
         ModeDistance = 2
         VtxMeasure(0) = VtxBMIni
         FlagMeasureContext(0) = True

@@ -21,7 +21,7 @@ Partial Public Class FormStart
     ''' Runs once when the form loads. It fills the preset tables and control defaults, builds the
     ''' globe geometry, brings up DxLib on MiniMap, and enables the timers last.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormStart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '迎撃ミサイル設定初期化
         'KS-172 東側

@@ -12,12 +12,12 @@ Partial Public Class FormStart
         Dim SimConfigDATA As SimConfig
         Dim SimConfigDefault As SimConfig
 
-        Dim dr As DialogResult = OpenFileDialog2.ShowDialog()
+        Dim dr As DialogResult = OpenFileDialogConfig.ShowDialog()
         Dim FileName As String
 
         ' Cancelling the dialog leaves every setting unchanged.
         If dr = Windows.Forms.DialogResult.OK Then
-            FileName = OpenFileDialog2.FileName
+            FileName = OpenFileDialogConfig.FileName
         Else
             Exit Sub
         End If
@@ -102,19 +102,19 @@ Partial Public Class FormStart
             CBoxBMLon.SelectedIndex = SimConfigDATA.CBoxBMLonSelect
             CBoxBMPhase.SelectedIndex = SimConfigDATA.CBoxBMPhaseSelect
             If SimConfigDATA.CHKBoxCMMode = True Then
-                Me.CheckBox1.Checked = True
+                Me.CHKBoxCruise.Checked = True
             Else
-                Me.CheckBox1.Checked = False
+                Me.CHKBoxCruise.Checked = False
             End If
             If SimConfigDATA.CHKBoxAeroBrake = True Then
-                Me.CheckBox2.Checked = True
+                Me.CHKBoxDrag.Checked = True
             Else
-                Me.CheckBox2.Checked = False
+                Me.CHKBoxDrag.Checked = False
             End If
             If SimConfigDATA.CHKBoxEarthRot = True Then
-                Me.CheckBox3.Checked = True
+                Me.CHKBoxRotation.Checked = True
             Else
-                Me.CheckBox3.Checked = False
+                Me.CHKBoxRotation.Checked = False
             End If
         Catch ex As Exception
             MessageBox.Show("不正な設定ファイルのため、初期設定を完了できません", "エラー")
@@ -182,17 +182,17 @@ Partial Public Class FormStart
         SimSetting.CBoxBMLatSelect = CBoxBMLat.SelectedIndex
         SimSetting.CBoxBMLonSelect = CBoxBMLon.SelectedIndex
         SimSetting.CBoxBMPhaseSelect = CBoxBMPhase.SelectedIndex
-        If CheckBox1.Checked = True Then
+        If CHKBoxCruise.Checked = True Then
             SimSetting.CHKBoxCMMode = True
         Else
             SimSetting.CHKBoxCMMode = False
         End If
-        If CheckBox2.Checked = True Then
+        If CHKBoxDrag.Checked = True Then
             SimSetting.CHKBoxAeroBrake = True
         Else
             SimSetting.CHKBoxAeroBrake = False
         End If
-        If CheckBox3.Checked = True Then
+        If CHKBoxRotation.Checked = True Then
             SimSetting.CHKBoxEarthRot = True
         Else
             SimSetting.CHKBoxEarthRot = False
@@ -258,11 +258,11 @@ Partial Public Class FormStart
         DX.DxLib_End()
 
         '使用ファイルの指定
-        Dim dr As DialogResult = OpenFileDialog1.ShowDialog()
+        Dim dr As DialogResult = OpenFileDialogReplay.ShowDialog()
         If dr = Windows.Forms.DialogResult.OK Then
             ' Exceptions from the replay are swallowed, so the view below is always rebuilt.
             Try
-                ReplayFileName = OpenFileDialog1.FileName
+                ReplayFileName = OpenFileDialogReplay.FileName
                 fr.ShowDialog()
             Catch ex As Exception
             Finally
@@ -381,9 +381,9 @@ Partial Public Class FormStart
         NudArray(44L).value = 105.6 'BM発射方向方位角
         NudArray(45L).value = 6.9 'BM発射方向迎角
         CBoxBMPhase.SelectedIndex = 0
-        CheckBox1.Checked = False
-        CheckBox2.Checked = True
-        CheckBox3.Checked = True
+        CHKBoxCruise.Checked = False
+        CHKBoxDrag.Checked = True
+        CHKBoxRotation.Checked = True
         NudArray(47L).value = 1.0 '命中判定距離
     End Sub
 

@@ -84,13 +84,13 @@ Partial Public Class FormStart
         LabelIMType.Text = IMTypeName(IMType(CBoxIM.SelectedIndex))
 
 
-        ' Presets 0..6 load inputs 36..43 from columns 0..7, force CheckBox1 off and phase 0, and
+        ' Presets 0..6 load inputs 36..43 from columns 0..7, force CHKBoxCruise off and phase 0, and
         ' lock inputs 34..43.
         If CBoxBM.SelectedIndex <= 6 Then
             For K = 36 To 43
                 NudArray(K).Value = BMIniSetting(CBoxBM.SelectedIndex, K - 36)
             Next
-            CheckBox1.Checked = False
+            CHKBoxCruise.Checked = False
             CBoxBMPhase.Enabled = False
             CBoxBMPhase.SelectedIndex = 0
             For K = 34 To 43
@@ -98,7 +98,7 @@ Partial Public Class FormStart
             Next
         Else
             CBoxBMPhase.Enabled = True
-            ' Phase 0 locks inputs 34 and 35. Other phases lock 39 and 40, or, with CheckBox1 on,
+            ' Phase 0 locks inputs 34 and 35. Other phases lock 39 and 40, or, with CHKBoxCruise on,
             ' leave only 34 and 35 editable.
             If CBoxBMPhase.SelectedIndex = 0 Then
                 For K = 34 To 43
@@ -110,7 +110,7 @@ Partial Public Class FormStart
                 Next
             Else
                 For K = 34 To 43
-                    If CheckBox1.Checked = False Then
+                    If CHKBoxCruise.Checked = False Then
                         If K <> 39 And K <> 40 Then
                             NudArray(K).enabled = True
                         Else
@@ -158,17 +158,17 @@ Partial Public Class FormStart
             PrmCalc.Diameter = NudArray(36L).value / 100
             PrmCalc.Largh = NudArray(44L).value * ToRad
 
-            If CheckBox1.Checked = True Then
+            If CHKBoxCruise.Checked = True Then
                 PrmCalc.FlagCM = True
             Else
                 PrmCalc.FlagCM = False
             End If
-            If CheckBox2.Checked = True Then
+            If CHKBoxDrag.Checked = True Then
                 PrmCalc.FlagAeroBrake = True
             Else
                 PrmCalc.FlagAeroBrake = False
             End If
-            If CheckBox3.Checked = True Then
+            If CHKBoxRotation.Checked = True Then
                 PrmCalc.FlagEarthRot = True
             Else
                 PrmCalc.FlagEarthRot = False
@@ -298,7 +298,7 @@ Partial Public Class FormStart
                 MV1DrawModel(ModelEarth)
                 DrawPrimitive3D(VtxEq, VtxEq.Length, DX_PRIMTYPE_LINESTRIP, DX_NONE_GRAPH, 0)
 
-                If CheckBox6.Checked = True Then DrawCity(VtxCity, CityName, PosCam, PosGaze, ModelEarth)
+                If CHKBoxCity.Checked = True Then DrawCity(VtxCity, CityName, PosCam, PosGaze, ModelEarth)
 
                 DrawLine3DD(VGetD(0, 2 * EarthRadius, 0), VGetD(0, -2 * EarthRadius, 0), &H800000UI)
 
@@ -310,7 +310,7 @@ Partial Public Class FormStart
                     DrawLine3DD(VGetD(0, 0, 0), CnvVecFtoD(VtxBMTrajectory(VtxBMTrajectory.Length - 1).pos), &HFF7F00UI)
                 End If
 
-                If CheckBox5.Checked = True Then        'レーダー探知範囲描画
+                If CHKBoxRSphere.Checked = True Then        'レーダー探知範囲描画
                     ' Rows 0 and Nvtl are not joined around; in a full sphere each is one pole
                     ' point repeated 21 times. K stops at 19 because K + 1 reaches the closing
                     ' point 20.
@@ -353,7 +353,7 @@ Partial Public Class FormStart
                 DrawCircle3D(VtxBMIni, PosCam, PosGaze, 1, &HFFFF00, 0)
                 DrawCircle3D(VtxRDR(0), PosCam, PosGaze, 1, &HFFFF, 0)
                 If CBoxIMControl.SelectedIndex <> 0 Then DrawCircle3D(VtxRDR(1), PosCam, PosGaze, 1, &HFF00, 0)
-                If CheckBox7.Checked = True Then DrawGuide3D(0.1, GazeMoveMode)
+                If CHKBoxGuide.Checked = True Then DrawGuide3D(0.1, GazeMoveMode)
 
                 DrawCross3D(PosGaze, PosCam, PosGaze, &HFFFFFF, 0)
 
@@ -365,7 +365,7 @@ Partial Public Class FormStart
                 DrawGraph(0, 0, ScreenHandle, 1)
             Next
             ' The HUD is drawn after the slice loop, so it appears once and no slice covers it.
-            If CheckBox8.Checked = True Then DrawHUD(PosCam, VSubD(PosGaze, PosCam), &HFFFFFF, 0, False)
+            If CHKBoxHUD.Checked = True Then DrawHUD(PosCam, VSubD(PosGaze, PosCam), &HFFFFFF, 0, False)
 
             ' This is the text panel background; the row offsets below are measured from its top
             ' edge.

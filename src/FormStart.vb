@@ -75,7 +75,7 @@ Partial Public Class FormStart
     Friend WithEvents Label40 As System.Windows.Forms.Label
     Friend WithEvents NudBMDiameter As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label26 As System.Windows.Forms.Label
-    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CHKBoxCruise As System.Windows.Forms.CheckBox
     Friend WithEvents NudLABM As System.Windows.Forms.NumericUpDown
     Friend WithEvents NudHABM As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label18 As System.Windows.Forms.Label
@@ -99,9 +99,9 @@ Partial Public Class FormStart
     Friend WithEvents NudVIBM As System.Windows.Forms.NumericUpDown
     Friend WithEvents CBoxMoveMode As System.Windows.Forms.ComboBox
     Friend WithEvents Label25 As System.Windows.Forms.Label
-    Friend WithEvents CheckBox7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CHKBoxGuide As System.Windows.Forms.CheckBox
     Friend WithEvents ButtonReset As System.Windows.Forms.Button
-    Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CHKBoxRSphere As System.Windows.Forms.CheckBox
     Friend WithEvents Panel10 As System.Windows.Forms.Panel
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label16 As System.Windows.Forms.Label
@@ -110,11 +110,11 @@ Partial Public Class FormStart
     Friend WithEvents Label24 As System.Windows.Forms.Label
     Friend WithEvents ButtonLoad As System.Windows.Forms.Button
     Friend WithEvents ButtonSave As System.Windows.Forms.Button
-    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CHKBoxAutoTrail As System.Windows.Forms.CheckBox
     Friend WithEvents ButtonReplay As System.Windows.Forms.Button
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents NudBMCd As System.Windows.Forms.NumericUpDown
-    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CHKBoxDrag As System.Windows.Forms.CheckBox
     Friend WithEvents Label61 As System.Windows.Forms.Label
     Friend WithEvents NudRDLon2 As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label49 As System.Windows.Forms.Label
@@ -140,7 +140,7 @@ Partial Public Class FormStart
     Friend WithEvents NudCalcTime As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label44 As System.Windows.Forms.Label
     Friend WithEvents Label55 As System.Windows.Forms.Label
-    Friend WithEvents CheckBox6 As System.Windows.Forms.CheckBox
+    Friend WithEvents CHKBoxCity As System.Windows.Forms.CheckBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label22 As System.Windows.Forms.Label
@@ -207,7 +207,7 @@ Partial Public Class FormStart
     Friend WithEvents NudIMSmpItv As System.Windows.Forms.NumericUpDown
     Friend WithEvents CBoxClickMode As System.Windows.Forms.ComboBox
     Friend WithEvents Label38 As System.Windows.Forms.Label
-    Friend WithEvents CheckBox8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CHKBoxHUD As System.Windows.Forms.CheckBox
     Friend WithEvents ButtonDirectionReset As System.Windows.Forms.Button
     Friend WithEvents CBoxIMLat As System.Windows.Forms.ComboBox
     Friend WithEvents CBoxIMLon As System.Windows.Forms.ComboBox
@@ -239,11 +239,11 @@ Partial Public Class FormStart
     Friend WithEvents CBoxMoveSpeed As System.Windows.Forms.ComboBox
     Friend WithEvents 標的ミサイルの着弾点を始点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 標的ミサイルの着弾点を終点にするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CHKBoxRotation As System.Windows.Forms.CheckBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents OpenFileDialog2 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents OpenFileDialogReplay As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents OpenFileDialogConfig As System.Windows.Forms.OpenFileDialog
 #End Region
 
     '軌道計算完了フラグ

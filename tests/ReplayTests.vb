@@ -4,7 +4,7 @@ Public Class ReplayTests
     Private Shared Sub Replay(ByVal FileName As String, ByVal Play As Action(Of FormReplay))
         UI.Run(Sub()
                    Dim f = UI.StartForm()
-                   Modal.AnswerFileDialog(f.OpenFileDialog1, FileName)
+                   Modal.AnswerFileDialog(f.OpenFileDialogReplay, FileName)
                    Modal.OnModal("FormReplay", Sub(r As FormReplay)
                                                    Try
                                                        Play(r)
@@ -27,7 +27,7 @@ Public Class ReplayTests
                    Assert.Equal(1, FormReplay.ReplaySetting.CBoxIMFireSelect)
                    Assert.True(r.TimeCountIMF > 0)
                    Assert.True(UI.Field(r, "FlagPause"))
-                   r.TrackBarNF1.Value = r.TrackBarNF1.Maximum
+                   r.TrackBarSpeed.Value = r.TrackBarSpeed.Maximum
                    UI.Invoke(r.ButtonPause, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
                    UI.Pump(600)
                    Dim Now As Long = UI.Field(r, "TimeCountNow")
@@ -96,7 +96,7 @@ Public Class ReplayTests
         For Each NotReplay In {TooShort, NoRecords}
             UI.Run(Sub()
                        Dim f = UI.StartForm()
-                       Modal.AnswerFileDialog(f.OpenFileDialog1, NotReplay)
+                       Modal.AnswerFileDialog(f.OpenFileDialogReplay, NotReplay)
                        Dim Said = Modal.AnswerMessageBox()
                        f.ButtonReplay.PerformClick()
                        UI.Pump(500)
@@ -126,7 +126,7 @@ Public Class ReplayTests
                    UI.Pump(300)
                    Assert.Equal(0, GraphParam.CamMode)
 
-                   Views.CheckBoxesAndMeasuring(r.ButtonNF1, r.ButtonNF2, r.RClickMenuPntStart, r.DispWindow, r.標的ミサイルの位置を終点にするToolStripMenuItem)
+                   Views.CheckBoxesAndMeasuring(r.ButtonCheckAll, r.ButtonClearAll, r.RClickMenuPntStart, r.DispWindow, r.標的ミサイルの位置を終点にするToolStripMenuItem)
                End Sub)
     End Sub
 
@@ -158,9 +158,9 @@ Public Class ReplayTests
         For Each Auto In {True, False}
             UI.Run(Sub()
                        Dim f = UI.StartForm()
-                       f.CheckBox4.Checked = Auto
+                       f.CHKBoxAutoTrail.Checked = Auto
                        f.NudTrackLength.Value = 300
-                       Modal.AnswerFileDialog(f.OpenFileDialog1, SimulationTests.Run.Replay)
+                       Modal.AnswerFileDialog(f.OpenFileDialogReplay, SimulationTests.Run.Replay)
                        Modal.OnModal("FormReplay", Sub(r As FormReplay)
                                                        Assert.Equal(If(Auto, FormReplay.ReplayRecord.Length, 3000), UI.Field(r, "TrailLength"))
                                                        r.Close()

@@ -42,7 +42,7 @@ Public Class SimulationTests
                        Dim f = UI.StartForm()
                        f.CBoxIMLaunch.SelectedIndex = 1
                        Modal.OnModal("FormSim", Sub(s As FormSim)
-                                                    s.TrackBarNF1.Value = s.TrackBarNF1.Maximum
+                                                    s.TrackBarSpeed.Value = s.TrackBarSpeed.Maximum
                                                     UI.Invoke(s.ButtonPause, "OnClick", EventArgs.Empty)
                                                     Dim Until = DateTime.Now.AddSeconds(300)
                                                     Do
@@ -117,7 +117,7 @@ Public Class SimulationTests
 
     ''' <summary>Runs the simulation at the highest speed until Done holds.</summary>
     Private Shared Sub RunUntil(ByVal s As FormSim, ByVal Done As Func(Of Boolean))
-        s.TrackBarNF1.Value = s.TrackBarNF1.Maximum
+        s.TrackBarSpeed.Value = s.TrackBarSpeed.Maximum
         If UI.Field(s, "CalcParam").FlagPause Then UI.Invoke(s.ButtonPause, "OnClick", EventArgs.Empty)
         Dim Until = DateTime.Now.AddSeconds(120)
         Do
@@ -175,14 +175,14 @@ Public Class SimulationTests
                      s.RButtonCam2.Checked = True
                      UI.Pump(300)
                      Assert.Equal(1, GraphParam.CamMode)
-                     Assert.False(s.TrackBarNF2.Enabled)
+                     Assert.False(s.TrackBarZoom.Enabled)
                      s.RButtonCam1.Checked = True
                      UI.Pump(300)
                      Assert.Equal(0, GraphParam.CamMode)
 
                      s.CHKBoxMarkerM.Checked = False
                      Assert.False(s.CHKBoxMarkerIM.Checked Or s.CHKBoxMarkerBM.Checked)
-                     Views.CheckBoxesAndMeasuring(s.ButtonNF1, s.ButtonNF2, s.RClickMenuPntStart, s.DispWindow, s.標的ミサイルの位置を終点にするToolStripMenuItem)
+                     Views.CheckBoxesAndMeasuring(s.ButtonCheckAll, s.ButtonClearAll, s.RClickMenuPntStart, s.DispWindow, s.標的ミサイルの位置を終点にするToolStripMenuItem)
 
                      UI.Invoke(s.ButtonHelp, "OnClick", EventArgs.Empty)
                      Assert.True(Application.OpenForms.OfType(Of FormHelpSIM)().Single().Visible)

@@ -31,11 +31,11 @@ Public Class StartScreenTests
                    Assert.Equal(CDec(FormStart.BMIniSetting(BMINDEX_SCUD, 0)), NudArray(36L).Value)
                    Assert.False(NudArray(36L).Enabled)
                    ' The cruise-missile box and the flight phase steer each other and the target choice.
-                   f.CheckBox1.Checked = True
+                   f.CHKBoxCruise.Checked = True
                    Assert.Equal(1, f.CBoxBMPhase.SelectedIndex)
                    Assert.Equal(BMINDEX_CST, f.CBoxBM.SelectedIndex)
                    f.CBoxBMPhase.SelectedIndex = 0
-                   Assert.False(f.CheckBox1.Checked)
+                   Assert.False(f.CHKBoxCruise.Checked)
                End Sub)
     End Sub
 
@@ -129,7 +129,7 @@ Public Class StartScreenTests
                    f.CBoxIM.SelectedIndex = IMINDEX_CSTT
                    NudArray(NUDINDEX_IMLAT1).Value = 12
                    NudArray(47L).Value = 3.5D
-                   f.CheckBox3.Checked = False
+                   f.CHKBoxRotation.Checked = False
                    Modal.AnswerFileDialog(f.SaveFileDialog1, Path)
                    f.ButtonSave.PerformClick()
                    Assert.True(File.Exists(Path))
@@ -137,19 +137,19 @@ Public Class StartScreenTests
                    f.ButtonReset.PerformClick()
                    Assert.Equal(33, NudArray(NUDINDEX_IMLAT1).Value)
                    Assert.Equal(0, f.CBoxIM.SelectedIndex)
-                   Assert.True(f.CheckBox3.Checked)
+                   Assert.True(f.CHKBoxRotation.Checked)
 
-                   Modal.AnswerFileDialog(f.OpenFileDialog2, Path)
+                   Modal.AnswerFileDialog(f.OpenFileDialogConfig, Path)
                    f.ButtonLoad.PerformClick()
                    Assert.Equal(12, NudArray(NUDINDEX_IMLAT1).Value)
                    Assert.Equal(3.5D, NudArray(47L).Value)
                    Assert.Equal(IMINDEX_CSTT, f.CBoxIM.SelectedIndex)
-                   Assert.False(f.CheckBox3.Checked)
+                   Assert.False(f.CHKBoxRotation.Checked)
 
                    ' A file too short to hold settings: its message, and the inputs stay as they were.
                    Dim Diameter = NudArray(NUDINDEX_IMDIA).Value
                    File.WriteAllBytes(Path, New Byte() {1, 2, 3})
-                   Modal.AnswerFileDialog(f.OpenFileDialog2, Path)
+                   Modal.AnswerFileDialog(f.OpenFileDialogConfig, Path)
                    Dim Said = Modal.AnswerMessageBox()
                    f.ButtonLoad.PerformClick()
                    Assert.Equal("ファイルを開くのに失敗しました", Said.ToString().Trim())
