@@ -28,7 +28,7 @@ Partial Public Class FormReplay
             RButtonGaze4.Enabled = False
             RButtonGaze5.Enabled = True
             '  ControlModeが0以外の場合、制約を解除
-            If MD.GraphParam.ControlMode <> 0 Then
+            If MD.GraphParam.ControlMode <> MD.CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             End If
             ' A selection on Gaze4 or Gaze7 falls back to Gaze1, since neither is enabled for this
@@ -46,7 +46,7 @@ Partial Public Class FormReplay
             RButtonGaze4.Enabled = True
             RButtonGaze5.Enabled = True
             '  ControlModeが0以外の場合、制約を解除
-            If MD.GraphParam.ControlMode <> 0 Then
+            If MD.GraphParam.ControlMode <> MD.CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             Else
                 RButtonGaze6.Enabled = False
@@ -54,7 +54,7 @@ Partial Public Class FormReplay
             RButtonGaze7.Enabled = False
             '  無効となった視線方向が選択されていれば切替
             If (RButtonGaze1.Checked = True) Or (RButtonGaze2.Checked = True) _
-                Or (MD.GraphParam.ControlMode = 0 And RButtonCam6.Checked = True) Or (RButtonGaze7.Checked = True) Then
+                Or (MD.GraphParam.ControlMode = MD.CONTROLMODE_DIRECT And RButtonCam6.Checked = True) Or (RButtonGaze7.Checked = True) Then
                 RButtonGaze4.Checked = True
             End If
         ElseIf RButtonCam3.Checked = True Then
@@ -65,13 +65,13 @@ Partial Public Class FormReplay
             RButtonGaze4.Enabled = True
             RButtonGaze5.Enabled = True
             '  ControlModeが0以外の場合、制約を解除
-            If MD.GraphParam.ControlMode <> 0 Then
+            If MD.GraphParam.ControlMode <> MD.CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             End If
             RButtonGaze7.Enabled = False
             '  無効となった視線方向が選択されていれば切替
             If (RButtonGaze1.Checked = True) Or (RButtonGaze3.Checked = True) _
-                Or (MD.GraphParam.ControlMode = 0 And RButtonCam6.Checked = True) Or (RButtonGaze7.Checked = True) Then
+                Or (MD.GraphParam.ControlMode = MD.CONTROLMODE_DIRECT And RButtonCam6.Checked = True) Or (RButtonGaze7.Checked = True) Then
                 RButtonGaze4.Checked = True
             End If
         ElseIf RButtonCam4.Checked = True Then
@@ -82,14 +82,14 @@ Partial Public Class FormReplay
             RButtonGaze4.Enabled = False
             RButtonGaze5.Enabled = False
             '  ControlModeが0以外の場合、制約を解除
-            If MD.GraphParam.ControlMode <> 0 Then
+            If MD.GraphParam.ControlMode <> MD.CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             End If
             RButtonGaze7.Enabled = True
             '  無効となった視線方向が選択されていれば切替
             If (RButtonGaze1.Checked = True) Or (RButtonGaze4.Checked = True) _
                 Or (RButtonGaze5.Checked = True) _
-                Or (MD.GraphParam.ControlMode = 0 And RButtonCam6.Checked = True) Then
+                Or (MD.GraphParam.ControlMode = MD.CONTROLMODE_DIRECT And RButtonCam6.Checked = True) Then
                 ' Setting Gaze3 here raises its CheckedChanged, which also reruns the CBoxDRStd
                 ' handler below and disables the combo box, since Cam1 is not checked.
                 RButtonGaze3.Checked = True
@@ -101,7 +101,7 @@ Partial Public Class FormReplay
             RButtonGaze3.Enabled = True
             RButtonGaze4.Enabled = False
             RButtonGaze5.Enabled = True
-            If MD.GraphParam.ControlMode <> 0 Then
+            If MD.GraphParam.ControlMode <> MD.CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = False
             End If
             RButtonGaze7.Enabled = True
@@ -118,13 +118,13 @@ Partial Public Class FormReplay
             RButtonGaze4.Enabled = False
             RButtonGaze5.Enabled = True
             '  ControlModeが0以外の場合、制約を解除
-            If MD.GraphParam.ControlMode <> 0 Then
+            If MD.GraphParam.ControlMode <> MD.CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             End If
             RButtonGaze7.Enabled = True
             '  無効となった視線方向が選択されていれば切替
             If (RButtonGaze1.Checked = True) Or (RButtonGaze4.Checked = True) _
-                Or (MD.GraphParam.ControlMode = 0 And RButtonCam6.Checked = True) Then
+                Or (MD.GraphParam.ControlMode = MD.CONTROLMODE_DIRECT And RButtonCam6.Checked = True) Then
                 RButtonGaze3.Checked = True
             End If
         End If
@@ -524,16 +524,16 @@ Partial Public Class FormReplay
 
     Private Sub ButtonCamReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCamReset.Click
         'カメラ・視線とも慣性系の場合、カメラ位置を再計算する。
-        If (MD.GraphParam.CamMode = 0 And MD.GraphParam.GazeMode = 0) Then
+        If (MD.GraphParam.CamMode = MD.CAMMODE_ROT And MD.GraphParam.GazeMode = MD.GAZEMODE_GND) Then
             ' The computation below uses only the vertical angle AngCVCam, so the horizontal angle
             ' is reset to 0 rather than kept from the previous view.
             AngCHCam = 0                                                                            'カメラの水平角を初期化
             GazeHdg = CalcLaunchVec(PosGaze, 0, 0)                                                  '視線方向を表す方向ベクトル(慣性系)
             ' The gaze heading is rotated by AngCVCam degrees about the axis given by VCrossD of
-            ' the heading and PosGaze, then by PI about PosGaze. The constant converts degrees to
+            ' the heading and PosGaze, then by PI about PosGaze. D2R converts degrees to
             ' radians, so 30 becomes about 0.5236. The result is the direction from the gaze point
             ' to the camera.
-            PosCam = (VRotQD(VRotQD(GazeHdg, VCrossD(GazeHdg, PosGaze), AngCVCam * 0.017453292519943295), PosGaze, PI))  'Gaze→Camの慣性系変換をクォータニオンで行う。
+            PosCam = (VRotQD(VRotQD(GazeHdg, VCrossD(GazeHdg, PosGaze), AngCVCam * D2R), PosGaze, PI))  'Gaze→Camの慣性系変換をクォータニオンで行う。
             ' The camera ends up CamDist along that direction from PosGaze. For example, a
             ' direction of (0, 0, 1) with CamDist 100 puts the camera 100 units from PosGaze along
             ' the third axis.

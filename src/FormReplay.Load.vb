@@ -46,7 +46,7 @@ Partial Public Class FormReplay
                     CHKBoxAxis, CHKBoxEquator}
                 MD.ChkBoxArray.Add(Box)
             Next
-            MD.ModeDistance = 0
+            MD.ModeDistance = MD.DISTANCE_NOMODE
 
             With MD.GraphParam
                 .IdxIM = ReplaySetting.CBoxIMSelect
@@ -77,7 +77,7 @@ Partial Public Class FormReplay
                 If ReplaySetting.CBoxRDLonSelect = 1 Then Lon = -Lon
                 MD.VtxRDR(0) = MD.VRotQD(.VtxIMIni, MD.GetVerticalVectorD(.VtxIMIni), 1.5696121111474856E-06)
                 MD.VtxRDR(1) = MD.CalcPosFromLatLon(Lat, Lon, 6371000.889927244 + 1000 * ReplaySetting.RDAlt)
-                .RDRange = {1000.0 * ReplaySetting.RDRange1, If(.ControlMode <> 0, 1000.0 * ReplaySetting.RDRange2, 0)}
+                .RDRange = {1000.0 * ReplaySetting.RDRange1, If(.ControlMode <> CONTROLMODE_DIRECT, 1000.0 * ReplaySetting.RDRange2, 0)}
                 MD.CalcRDSphere(.RDRange)
                 .VtxRDR = MD.VtxRDR
                 .VtxRDSphere = MD.VtxRDSphere
@@ -113,7 +113,7 @@ Partial Public Class FormReplay
 
         ' The view's controls as the run was set, as FormSim_Load sets them: no external radar in
         ' direct control, and only the acceleration boxes of the run's forces (none in CM mode).
-        If MD.GraphParam.ControlMode = 0 Then
+        If MD.GraphParam.ControlMode = MD.CONTROLMODE_DIRECT Then
             RButtonCam5.Enabled = False
             RButtonGaze6.Enabled = False
             外部レーダーの位置を始点にするToolStripMenuItem.Enabled = False

@@ -33,16 +33,16 @@ Partial Public Class FormReplay
                 ' Record 0 supplies the launch position, so ReplayRecord must hold at least one
                 ' entry. Without one, the index error is caught below and only the error message
                 ' appears.
-                WriteLine(filno, MD.CalcArgForVec(ReplayRecord(0).StatBM.pos).argv * 57.29577951308232)
+                WriteLine(filno, MD.CalcArgForVec(ReplayRecord(0).StatBM.pos).argv * MD.R2D)
                 Write(filno, "経度(度)")
-                WriteLine(filno, MD.CalcArgForVec(ReplayRecord(0).StatBM.pos).argh * 57.29577951308232)
+                WriteLine(filno, MD.CalcArgForVec(ReplayRecord(0).StatBM.pos).argh * MD.R2D)
                 ' And binds tighter than Or, so altitude and initial speed are written for a
                 ' cruise missile, or for a ballistic missile whose phase is not 0.
                 If ReplaySetting.CHKBoxCMMode = False And ReplaySetting.CBoxBMPhaseSelect <> 0 Or ReplaySetting.CHKBoxCMMode = True Then
                     Write(filno, "配置高度(km)")
                     ' The same constant is subtracted from |pos| in every altitude value and used
                     ' as the arc radius in the downrange sum. Change all of them together.
-                    WriteLine(filno, (0.001 * (MD.VSizeD(ReplayRecord(0).StatBM.pos) - 6371000.789927244)).ToString("0.000"))
+                    WriteLine(filno, (0.001 * (MD.VSizeD(ReplayRecord(0).StatBM.pos) - MD.RADIUS)).ToString("0.000"))
                     Write(filno, "初期速度(km/s)")
                     WriteLine(filno, (0.001 * ReplaySetting.BMVlc).ToString("0.000"))
                 End If
@@ -102,19 +102,19 @@ Partial Public Class FormReplay
                         ' distance from record 0 straight to the current point, so the two differ
                         ' once the path bends. The sum is taken for every record, not only for
                         ' written rows.
-                        DownRangeTotal = DownRangeTotal + 6371000.789927244 * Math.Acos(MD.VGetCosD(ReplayRecord(enc - 1).StatBM.pos, ReplayRecord(enc).StatBM.pos))
+                        DownRangeTotal = DownRangeTotal + MD.RADIUS * Math.Acos(MD.VGetCosD(ReplayRecord(enc - 1).StatBM.pos, ReplayRecord(enc).StatBM.pos))
                     End If
                     ' Rows are written for the first record, every CSVItv-th record and the last
                     ' record. CSVItv is the NudCSVItv value divided by 0.1, so 0.5 writes every
                     ' 5th record.
                     If enc = 0 Or enc Mod CSVItv = 0 Or enc = ReplayRecord.Length - 1 Then
-                        ' TimeCount is multiplied by 0.0001 to give the time column.
-                        Write(filno, ReplayRecord(enc).TimeCount * 0.0001)
-                        Write(filno, MD.CalcArgForVec(ReplayRecord(enc).StatBM.pos).argv * 57.29577951308232)
-                        Write(filno, MD.CalcArgForVec(ReplayRecord(enc).StatBM.pos).argh * 57.29577951308232)
+                        ' TimeCount is multiplied by DT2 to give the time column.
+                        Write(filno, ReplayRecord(enc).TimeCount * DT2)
+                        Write(filno, MD.CalcArgForVec(ReplayRecord(enc).StatBM.pos).argv * MD.R2D)
+                        Write(filno, MD.CalcArgForVec(ReplayRecord(enc).StatBM.pos).argh * MD.R2D)
                         Write(filno, 0.001 * MD.GetDownrangeBetween2Pnt(ReplayRecord(0).StatBM.pos, ReplayRecord(enc).StatBM.pos))
                         Write(filno, DownRangeTotal * 0.001)
-                        Write(filno, (MD.VSizeD(ReplayRecord(enc).StatBM.pos) - 6371000.789927244) * 0.001)
+                        Write(filno, (MD.VSizeD(ReplayRecord(enc).StatBM.pos) - MD.RADIUS) * 0.001)
                         Write(filno, MD.VSizeD(ReplayRecord(enc).StatBM.vecv) * 0.001)
                         GradAngle = MD.CalcArgAgainstSurface(ReplayRecord(enc).StatBM.pos, ReplayRecord(enc).StatBM.vecv).argv
                         ' The horizontal speed is |v| times the cosine of the angle against the
@@ -130,17 +130,17 @@ Partial Public Class FormReplay
                         CSVVtc = MD.VAddD(CSVVtc, ReplayRecord(enc).VecGBM)
                         CSVVtc = MD.VAddD(CSVVtc, ReplayRecord(enc).StatBM.hdgthrust)
                         ' These are the summed accelerations acting on the missile. Each magnitude
-                        ' is multiplied by 10000 and divided by standard gravity (9.80665), and
+                        ' is multiplied by DT2_INVERSE and divided by standard gravity (GRAVITY), and
                         ' every acceleration column uses this same scaling.
-                        Write(filno, MD.VSizeD(CSVVtc) * 10000.0# / 9.80665)
-                        Write(filno, MD.VSizeD(ReplayRecord(enc).StatBM.hdgthrust) * 10000.0# / 9.80665)
-                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecGBM) * 10000.0# / 9.80665)
-                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecCoriolis) * 10000.0# / 9.80665)
-                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecCentri) * 10000.0# / 9.80665)
-                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecABM) * 10000.0# / 9.80665)
-                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecBstH) * 10000.0# / 9.80665)
-                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecBstS) * 10000.0# / 9.80665)
-                        WriteLine(filno, MD.VSizeD(ReplayRecord(enc).VecBstU) * 10000.0# / 9.80665)
+                        Write(filno, MD.VSizeD(CSVVtc) * MD.DT2_INVERSE / MD.GRAVITY)
+                        Write(filno, MD.VSizeD(ReplayRecord(enc).StatBM.hdgthrust) * MD.DT2_INVERSE / MD.GRAVITY)
+                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecGBM) * MD.DT2_INVERSE / MD.GRAVITY)
+                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecCoriolis) * MD.DT2_INVERSE / MD.GRAVITY)
+                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecCentri) * MD.DT2_INVERSE / MD.GRAVITY)
+                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecABM) * MD.DT2_INVERSE / MD.GRAVITY)
+                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecBstH) * MD.DT2_INVERSE / MD.GRAVITY)
+                        Write(filno, MD.VSizeD(ReplayRecord(enc).VecBstS) * MD.DT2_INVERSE / MD.GRAVITY)
+                        WriteLine(filno, MD.VSizeD(ReplayRecord(enc).VecBstU) * MD.DT2_INVERSE / MD.GRAVITY)
                     End If
                 Next
 
@@ -166,7 +166,7 @@ Partial Public Class FormReplay
                     Case 1
                         'Modeを2にして始点を指定
                         MD.GraphParam.VtxMeasure(0) = MD.PosCursor3D
-                        MD.ModeDistance = 2
+                        MD.ModeDistance = MD.DISTANCE_POS1
                         ' DistanceModePoint 0 marks a clicked point. The context menu sets 1 to 7
                         ' to pick an object instead, and FlagMeasureContext records that the menu
                         ' set it.
@@ -175,12 +175,12 @@ Partial Public Class FormReplay
                     Case 2
                         '終点を指定
                         MD.GraphParam.VtxMeasure(1) = MD.PosCursor3D
-                        MD.ModeDistance = 3
+                        MD.ModeDistance = MD.DISTANCE_POS2
                         MD.DistanceModePoint(1) = 0
                         MD.FlagMeasureContext(1) = False
                     Case 3
                         '終了
-                        MD.ModeDistance = 1
+                        MD.ModeDistance = MD.DISTANCE_NOPOS
                         MD.GraphParam.VtxMeasure(0) = MD.VGetD(0, 0, 0)
                         MD.GraphParam.VtxMeasure(1) = MD.VGetD(0, 0, 0)
                         MD.FlagMeasureContext(0) = False
@@ -194,48 +194,48 @@ Partial Public Class FormReplay
     '右クリックメニュー
     Private Sub RClickMenuPntStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RClickMenuPntStart.Click
         ' This only enters mode 1. The start point is taken by the next left click.
-        MD.ModeDistance = 1
+        MD.ModeDistance = MD.DISTANCE_NOPOS
     End Sub
 
     Private Sub 迎撃ミサイルの位置を始点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 迎撃ミサイルの位置を始点にするToolStripMenuItem.Click
         ' Picking a start from the menu skips straight to mode 2, waiting for the end point.
-        MD.ModeDistance = 2
+        MD.ModeDistance = MD.DISTANCE_POS1
         MD.DistanceModePoint(0) = 1
         MD.FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 標的ミサイルの位置を始点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 標的ミサイルの位置を始点にするToolStripMenuItem.Click
-        MD.ModeDistance = 2
+        MD.ModeDistance = MD.DISTANCE_POS1
         MD.DistanceModePoint(0) = 2
         MD.FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 自己レーダーの位置を始点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 自己レーダーの位置を始点にするToolStripMenuItem.Click
-        MD.ModeDistance = 2
+        MD.ModeDistance = MD.DISTANCE_POS1
         MD.DistanceModePoint(0) = 3
         MD.FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 外部レーダーの位置を始点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 外部レーダーの位置を始点にするToolStripMenuItem.Click
-        MD.ModeDistance = 2
+        MD.ModeDistance = MD.DISTANCE_POS1
         MD.DistanceModePoint(0) = 4
         MD.FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 迎撃ミサイルの発射地点を始点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 迎撃ミサイルの発射地点を始点にするToolStripMenuItem.Click
-        MD.ModeDistance = 2
+        MD.ModeDistance = MD.DISTANCE_POS1
         MD.DistanceModePoint(0) = 5
         MD.FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 標的ミサイルの発射地点を始点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 標的ミサイルの発射地点を始点にするToolStripMenuItem.Click
-        MD.ModeDistance = 2
+        MD.ModeDistance = MD.DISTANCE_POS1
         MD.DistanceModePoint(0) = 6
         MD.FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 標的ミサイルの着弾点を始点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 標的ミサイルの着弾点を始点にするToolStripMenuItem.Click
-        MD.ModeDistance = 2
+        MD.ModeDistance = MD.DISTANCE_POS1
         MD.DistanceModePoint(0) = 7
         MD.FlagMeasureContext(0) = True
     End Sub
@@ -243,7 +243,7 @@ Partial Public Class FormReplay
     Private Sub 距離方位測定モード終了ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 距離方位測定モード終了ToolStripMenuItem.Click
         ' Setting mode 0 turns measuring off. Both context flags are cleared so the next session
         ' starts from clicked points.
-        MD.ModeDistance = 0
+        MD.ModeDistance = MD.DISTANCE_NOMODE
         MD.FlagMeasureContext(0) = False
         MD.FlagMeasureContext(1) = False
     End Sub
@@ -251,55 +251,55 @@ Partial Public Class FormReplay
 
     Private Sub 迎撃ミサイルの位置を終点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 迎撃ミサイルの位置を終点にするToolStripMenuItem.Click
         ' Picking an end from the menu sets mode 3, the same state a second left click reaches.
-        MD.ModeDistance = 3
+        MD.ModeDistance = MD.DISTANCE_POS2
         MD.DistanceModePoint(1) = 1
         MD.FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 標的ミサイルの位置を終点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 標的ミサイルの位置を終点にするToolStripMenuItem.Click
-        MD.ModeDistance = 3
+        MD.ModeDistance = MD.DISTANCE_POS2
         MD.DistanceModePoint(1) = 2
         MD.FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 自己レーダーの位置を終点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 自己レーダーの位置を終点にするToolStripMenuItem.Click
-        MD.ModeDistance = 3
+        MD.ModeDistance = MD.DISTANCE_POS2
         MD.DistanceModePoint(1) = 3
         MD.FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 外部レーダーの位置を終点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 外部レーダーの位置を終点にするToolStripMenuItem.Click
-        MD.ModeDistance = 3
+        MD.ModeDistance = MD.DISTANCE_POS2
         MD.DistanceModePoint(1) = 4
         MD.FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 迎撃ミサイルの発射地点を終点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 迎撃ミサイルの発射地点を終点にするToolStripMenuItem.Click
-        MD.ModeDistance = 3
+        MD.ModeDistance = MD.DISTANCE_POS2
         MD.DistanceModePoint(1) = 5
         MD.FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 標的ミサイルの発射地点を終点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 標的ミサイルの発射地点を終点にするToolStripMenuItem.Click
-        MD.ModeDistance = 3
+        MD.ModeDistance = MD.DISTANCE_POS2
         MD.DistanceModePoint(1) = 6
         MD.FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 標的ミサイルの着弾点を終点にするToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 標的ミサイルの着弾点を終点にするToolStripMenuItem.Click
-        MD.ModeDistance = 3
+        MD.ModeDistance = MD.DISTANCE_POS2
         MD.DistanceModePoint(1) = 7
         MD.FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 距離方位測定モード終了ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 距離方位測定モード終了ToolStripMenuItem1.Click
-        MD.ModeDistance = 0
+        MD.ModeDistance = MD.DISTANCE_NOMODE
         MD.FlagMeasureContext(0) = False
         MD.FlagMeasureContext(1) = False
     End Sub
 
     Private Sub 距離方位測定モード終了ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 距離方位測定モード終了ToolStripMenuItem2.Click
-        MD.ModeDistance = 0
+        MD.ModeDistance = MD.DISTANCE_NOMODE
         MD.FlagMeasureContext(0) = False
         MD.FlagMeasureContext(1) = False
     End Sub

@@ -138,7 +138,7 @@ Partial Public Class FormReplay
         End If
 
         ' TimeCount is in 0.0001 s units, so 123450 shows as 12.3 s.
-        Label13.Text = "時刻：" + (ReplayRecord(TimeCountNow).TimeCount * 0.0001).ToString("0.0") + "秒"
+        Label13.Text = "時刻：" + (ReplayRecord(TimeCountNow).TimeCount * DT2).ToString("0.0") + "秒"
 
         If RButtonCam1.Checked Then
             TgtCmp = 0
@@ -233,13 +233,13 @@ Partial Public Class FormReplay
         End Select
         MD.GraphParam.CamMode = TgtCmp
 
-        If MD.GraphParam.CamMode = 0 Then
+        If MD.GraphParam.CamMode = MD.CAMMODE_ROT Then
             TrackBarZoom.Enabled = True
         Else
             TrackBarZoom.Enabled = False
         End If
 
-        If MD.GraphParam.CamMode = 0 And MD.GraphParam.GazeMode = 0 Then
+        If MD.GraphParam.CamMode = MD.CAMMODE_ROT And MD.GraphParam.GazeMode = MD.GAZEMODE_GND Then
             ButtonCamReset.Enabled = True
         Else
             ButtonCamReset.Enabled = False
@@ -359,7 +359,7 @@ Partial Public Class FormReplay
 
         ' In mode 2 the end point follows the cursor on the globe until it is pinned from the
         ' context menu.
-        If MD.ModeDistance = 2 Then
+        If MD.ModeDistance = MD.DISTANCE_POS1 Then
             If MD.FlagMeasureContext(1) = False Then
                 MD.GraphParam.VtxMeasure(1) = MD.PosCursor3D
             End If
@@ -380,18 +380,18 @@ Partial Public Class FormReplay
         'ここまで
 
         If ReplayRecord(TimeCountNow).StatIM.flagbst Then
-            ' The turn limit is the G allowance times 9.80665, scaled by 0.0001 and divided by v;
+            ' The turn limit is the G allowance times GRAVITY, scaled by DT2 and divided by v;
             ' 20 G at a v of 1000 gives 1.96e-6. Boost uses G1. After boost, IM type 0 uses G3
             ' while flagkw is set and G2 otherwise, and other types always use G2.
-            MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG1 * 9.80665 * 0.0001 / ReplayRecord(TimeCountNow).StatIM.v
+            MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG1 * MD.GRAVITY * MD.DT2 / ReplayRecord(TimeCountNow).StatIM.v
         ElseIf MD.IMType(ReplaySetting.CBoxIMSelect) = 0 Then
             If ReplayRecord(TimeCountNow).StatIM.flagkw Then
-                MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG3 * 9.80665 * 0.0001 / ReplayRecord(TimeCountNow).StatIM.v
+                MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG3 * MD.GRAVITY * MD.DT2 / ReplayRecord(TimeCountNow).StatIM.v
             Else
-                MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG2 * 9.80665 * 0.0001 / ReplayRecord(TimeCountNow).StatIM.v
+                MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG2 * MD.GRAVITY * MD.DT2 / ReplayRecord(TimeCountNow).StatIM.v
             End If
         Else
-            MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG2 * 9.80665 * 0.0001 / ReplayRecord(TimeCountNow).StatIM.v
+            MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG2 * MD.GRAVITY * MD.DT2 / ReplayRecord(TimeCountNow).StatIM.v
         End If
 
         MD.GraphParam.DistNearest = ReplayRecord(TimeCountNow).NearestDistSq
@@ -450,7 +450,7 @@ Partial Public Class FormReplay
     Private Sub TrackBarZoom_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBarZoom.Scroll
         Dim i As Long
         i = TrackBarZoom.Value
-        If MD.GraphParam.CamMode = 0 Then
+        If MD.GraphParam.CamMode = MD.CAMMODE_ROT Then
             If i >= 1 And i <= 10 Then
                 ' Logarithmic zoom. i = 1 gives 5, and i = 10 gives 5 × 637100.08 = 3185500.39,
                 ' which is the constant the next branch starts from, so the two ranges meet at 10.
@@ -459,12 +459,12 @@ Partial Public Class FormReplay
             ElseIf i > 10 Then
                 ' i = 19 gives 3185500.39 × 20 = 63710007.9, the same figure passed to MoveCamPnt
                 ' in the tick handler.
-                MD.CamDist = 3185500.394963622 * 20 ^ ((i - 10) / 9)
+                MD.CamDist = MD.CAM_DIST_DEFAULT * 20 ^ ((i - 10) / 9)
             End If
 
             ' The step is 10% of the distance up to this threshold and a fixed 637100.08 above it.
             ' That fixed value is 10% of the threshold, so the step does not jump at the boundary.
-            If MD.CamDist <= 6371000.789927244 Then
+            If MD.CamDist <= MD.RADIUS Then
                 MD.CamDistStep = 0.1 * MD.CamDist
             Else
                 MD.CamDistStep = 637100.0789927244
@@ -517,9 +517,8 @@ Partial Public Class FormReplay
         If MD.GazeMoveMode = 0 Then '自由移動モードの初期化
             MD.AngCHCam = 0
             MD.GazeHdg = MD.CalcLaunchVec(MD.PosGaze, 0, 0) '指定地点から慣性向き真北
-            ' 57.29577951308232 is 180/π, which converts radians to degrees.
-            MD.LatGaze = MD.CalcArgForVec(MD.PosGaze).argv * 57.29577951308232
-            MD.LonGaze = MD.CalcArgForVec(MD.PosGaze).argh * 57.29577951308232
+            MD.LatGaze = MD.CalcArgForVec(MD.PosGaze).argv * MD.R2D
+            MD.LonGaze = MD.CalcArgForVec(MD.PosGaze).argh * MD.R2D
         End If
     End Sub
 

@@ -564,7 +564,7 @@ Partial Public Class FormSim
                     '----自分自身の誘導による目標捕捉まではここに入ってこないことに注意----
                     If vSim.StatusIM.flagbst Then
                         vSim.StatusIM.guidestat = 1
-                    ElseIf vSim.ControlMode = 2 Then
+                    ElseIf vSim.ControlMode = CONTROLMODE_EOR Then
                         vSim.StatusIM.guidestat = 2
                     ElseIf FlagFound(0) Then
                         vSim.StatusIM.guidestat = 2
@@ -601,7 +601,7 @@ Partial Public Class FormSim
                 Else
                     If vSim.StatusIM.flagbst = True Then
                         vSim.StatusIM.guidestat = 1
-                    ElseIf vSim.ControlMode = 2 Then
+                    ElseIf vSim.ControlMode = CONTROLMODE_EOR Then
                         vSim.StatusIM.guidestat = 2
                     ElseIf FlagFound(0) = True Then
                         vSim.StatusIM.guidestat = 2
@@ -725,11 +725,11 @@ Partial Public Class FormSim
             End If
             ' k and kIM were taken before either missile moved, so the ground tests use positions
             ' from the start of the step.
-            If k <= 6371000.789927244 Then
+            If k <= RADIUS Then
                 vSim.FlagSimEnd = True
                 SimStat = 6
             End If
-            If vSim.StatusIM.flaglaunch = True And kIM <= 6371000.789927244 Then
+            If vSim.StatusIM.flaglaunch = True And kIM <= RADIUS Then
                 vSim.FlagSimEnd = True
                 SimStat = 7
             End If

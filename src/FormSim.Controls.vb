@@ -124,10 +124,9 @@ Partial Public Class FormSim
         If MD.GazeMoveMode = 0 Then
             MD.AngCHCam = 0
             MD.GazeHdg = MD.CalcLaunchVec(MD.PosGaze, 0, 0)
-            ' The factor 57.29577951308232 is 180 / π, which converts the radian angles from
-            ' CalcArgForVec into degrees.
-            MD.LatGaze = MD.CalcArgForVec(MD.PosGaze).argv * 57.29577951308232
-            MD.LonGaze = MD.CalcArgForVec(MD.PosGaze).argh * 57.29577951308232
+            ' R2D converts the radian angles from CalcArgForVec into degrees.
+            MD.LatGaze = MD.CalcArgForVec(MD.PosGaze).argv * MD.R2D
+            MD.LonGaze = MD.CalcArgForVec(MD.PosGaze).argh * MD.R2D
         End If
     End Sub
 
@@ -165,7 +164,7 @@ Partial Public Class FormSim
             RButtonGaze5.Enabled = True
             ' Gaze6 is enabled here only when ControlMode is not 0. When ControlMode is 0, this
             ' branch leaves its Enabled state as it was.
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             End If
             RButtonGaze7.Enabled = False
@@ -179,7 +178,7 @@ Partial Public Class FormSim
             RButtonGaze3.Enabled = True
             RButtonGaze4.Enabled = True
             RButtonGaze5.Enabled = True
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             Else
                 RButtonGaze6.Enabled = False
@@ -189,7 +188,7 @@ Partial Public Class FormSim
             ' the other terms are tested alone.
             If RButtonGaze1.Checked = True Or
             RButtonGaze2.Checked = True Or
-            CalcParam.ControlMode = 0 And
+            CalcParam.ControlMode = CONTROLMODE_DIRECT And
             RButtonCam6.Checked = True Or
             RButtonGaze7.Checked = True Then
                 RButtonGaze4.Checked = True
@@ -200,13 +199,13 @@ Partial Public Class FormSim
             RButtonGaze3.Enabled = False
             RButtonGaze4.Enabled = True
             RButtonGaze5.Enabled = True
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             End If
             RButtonGaze7.Enabled = False
             If RButtonGaze1.Checked = True Or
             RButtonGaze3.Checked = True Or
-            CalcParam.ControlMode = 0 And
+            CalcParam.ControlMode = CONTROLMODE_DIRECT And
             RButtonCam6.Checked = True Or
             RButtonGaze7.Checked = True Then
                 RButtonGaze4.Checked = True
@@ -217,14 +216,14 @@ Partial Public Class FormSim
             RButtonGaze3.Enabled = True
             RButtonGaze4.Enabled = False
             RButtonGaze5.Enabled = False
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             End If
             RButtonGaze7.Enabled = True
             If RButtonGaze1.Checked = True Or
             RButtonGaze4.Checked = True Or
             RButtonGaze5.Checked = True Or
-            CalcParam.ControlMode = 0 And
+            CalcParam.ControlMode = CONTROLMODE_DIRECT And
             RButtonCam6.Checked = True Then
                 RButtonGaze3.Checked = True
             End If
@@ -234,7 +233,7 @@ Partial Public Class FormSim
             RButtonGaze3.Enabled = True
             RButtonGaze4.Enabled = False
             RButtonGaze5.Enabled = True
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = False
             End If
             RButtonGaze7.Enabled = True
@@ -249,13 +248,13 @@ Partial Public Class FormSim
             RButtonGaze3.Enabled = True
             RButtonGaze4.Enabled = False
             RButtonGaze5.Enabled = True
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 RButtonGaze6.Enabled = True
             End If
             RButtonGaze7.Enabled = True
             If RButtonGaze1.Checked = True Or
             RButtonGaze4.Checked = True Or
-            CalcParam.ControlMode = 0 And
+            CalcParam.ControlMode = CONTROLMODE_DIRECT And
             RButtonCam6.Checked = True Then
                 RButtonGaze3.Checked = True
             End If
@@ -312,14 +311,14 @@ Partial Public Class FormSim
             Me.CHKBoxMarkerRS.Checked = True
             ' The RE child is touched only when ControlMode is not 0. With ControlMode 0 it keeps
             ' whatever state it already had.
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 Me.CHKBoxMarkerRE.Enabled = True
                 Me.CHKBoxMarkerRE.Checked = True
             End If
         Else
             Me.CHKBoxMarkerRS.Checked = False
             Me.CHKBoxMarkerRS.Enabled = False
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 Me.CHKBoxMarkerRE.Checked = False
                 Me.CHKBoxMarkerRE.Enabled = False
             End If
@@ -358,14 +357,14 @@ Partial Public Class FormSim
         If Me.CHKBoxRSphere.Checked = True Then
             Me.CHKBoxRSphereS.Enabled = True
             Me.CHKBoxRSphereS.Checked = True
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 Me.CHKBoxRSphereE.Enabled = True
                 Me.CHKBoxRSphereE.Checked = True
             End If
         Else
             Me.CHKBoxRSphereS.Checked = False
             Me.CHKBoxRSphereS.Enabled = False
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 Me.CHKBoxRSphereE.Checked = False
                 Me.CHKBoxRSphereE.Enabled = False
             End If
@@ -412,7 +411,7 @@ Partial Public Class FormSim
             Me.CHKBoxAltStartBM.Checked = True
             Me.CHKBoxAltEng.Enabled = True
             Me.CHKBoxAltEng.Checked = True
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 Me.CHKBoxAltRE.Enabled = True
                 Me.CHKBoxAltRE.Checked = True
             End If
@@ -425,7 +424,7 @@ Partial Public Class FormSim
             Me.CHKBoxAltStartBM.Enabled = False
             Me.CHKBoxAltEng.Checked = False
             Me.CHKBoxAltEng.Enabled = False
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 Me.CHKBoxAltRE.Checked = False
                 Me.CHKBoxAltRE.Enabled = False
             End If
@@ -450,7 +449,7 @@ Partial Public Class FormSim
                 Me.CHKBoxDistanceTgt.Enabled = True
                 Me.CHKBoxDistanceTgt.Checked = True
             End If
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 Me.CHKBoxDistanceRE.Enabled = True
                 Me.CHKBoxDistanceRE.Checked = True
             End If
@@ -469,7 +468,7 @@ Partial Public Class FormSim
             Me.CHKBoxDistanceStartIM.Enabled = False
             Me.CHKBoxDistanceTgt.Enabled = False
             Me.CHKBoxDistanceTgt.Checked = False
-            If CalcParam.ControlMode <> 0 Then
+            If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then
                 Me.CHKBoxDistanceRE.Checked = False
                 Me.CHKBoxDistanceRE.Enabled = False
             End If
@@ -617,21 +616,21 @@ Partial Public Class FormSim
 
         ' The slider only affects distance in camera mode 0. In other modes the scroll position is
         ' ignored.
-        If MD.GraphParam.CamMode = 0 Then
+        If MD.GraphParam.CamMode = MD.CAMMODE_ROT Then
             If Position >= 1 And
             Position <= 10 Then
                 ' The zoom scale is logarithmic. Position 1 gives 5, and position 10 gives 5 *
-                ' 637100.0789927244 = 3185500.394963622, which is the base used on the next
-                ' branch, so both pieces meet at 10. Position 19 gives 3185500.394963622 * 20 =
+                ' 637100.0789927244 = CAM_DIST_DEFAULT, which is the base used on the next
+                ' branch, so both pieces meet at 10. Position 19 gives CAM_DIST_DEFAULT * 20 =
                 ' 63710007.899... Positions below 1 leave CamDist unchanged.
                 MD.CamDist = 5 * 637100.0789927244 ^ ((Position - 1) / 9)
             ElseIf Position > 10 Then
-                MD.CamDist = 3185500.394963622 * 20 ^ ((Position - 10) / 9)
+                MD.CamDist = MD.CAM_DIST_DEFAULT * 20 ^ ((Position - 10) / 9)
             End If
 
             ' The step is 10% of the distance up to the threshold, then a fixed value. That fixed
             ' value is exactly 10% of the threshold, so the step does not jump when it is crossed.
-            If MD.CamDist <= 6371000.789927244 Then
+            If MD.CamDist <= MD.RADIUS Then
                 MD.CamDistStep = MD.CamDist * 0.1
             Else
                 MD.CamDistStep = 637100.0789927244
@@ -643,14 +642,14 @@ Partial Public Class FormSim
     Private Sub ButtonCamReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCamReset.Click
         ' The reset applies only when both camera mode and gaze mode are 0. Otherwise the button
         ' does nothing.
-        If MD.GraphParam.CamMode = 0 And
-        MD.GraphParam.GazeMode = 0 Then
+        If MD.GraphParam.CamMode = MD.CAMMODE_ROT And
+        MD.GraphParam.GazeMode = MD.GAZEMODE_GND Then
             MD.AngCHCam = 0
             MD.GazeHdg = MD.CalcLaunchVec(MD.PosGaze, 0, 0)
             ' AngCVCam is in degrees and is converted with π / 180. The heading is tilted about
             ' the axis at right angles to both heading and gaze, then turned by π about the gaze
             ' position vector.
-            MD.PosCam = MD.VRotQD(MD.VRotQD(MD.GazeHdg, MD.VCrossD(MD.GazeHdg, MD.PosGaze), MD.AngCVCam * 0.017453292519943295), MD.PosGaze, Math.PI)
+            MD.PosCam = MD.VRotQD(MD.VRotQD(MD.GazeHdg, MD.VCrossD(MD.GazeHdg, MD.PosGaze), MD.AngCVCam * MD.D2R), MD.PosGaze, Math.PI)
             ' The camera is placed CamDist along the rotated direction, measured from the gaze
             ' point.
             MD.PosCam = MD.VAddD(MD.PosGaze, MD.VScaleD(MD.PosCam, MD.CamDist))

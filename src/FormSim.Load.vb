@@ -13,7 +13,7 @@ Partial Public Class FormSim
         FlagFirstTimerEvent = True
 
         '全般データの設定
-        CalcParam.TrackUpdateItv = (1000000.0 * NudArray(46).Value) / 100000L + 0.5 'トラックバー更新間隔（1秒相当）
+        CalcParam.TrackUpdateItv = (1000000.0 * NudArray(NUDINDEX_TRACKLEN).Value) / 100000L + 0.5 'トラックバー更新間隔（1秒相当）
 
         CalcParam.TimeCount = 0%
 
@@ -71,69 +71,69 @@ Partial Public Class FormSim
         ChkBoxArray.Add(CHKBoxEquator)
 
         'IMの距離モードを初期化
-        ModeDistance = 0%
+        ModeDistance = DISTANCE_NOMODE%
 
 
         'IMのパラメータ設定
-        CalcParam.DiaIM = NudArray(5).value / 100 'IM直径（m単位に変換）
-        CalcParam.MassIM = NudArray(6).value 'IM質量
-        CalcParam.CdIM = NudArray(7).value 'IM空気抵抗換算面積
-        ' 9.80665 × 0.0001 gives the speed gained in one 0.0001 s step rather than an
+        CalcParam.DiaIM = NudArray(NUDINDEX_IMDIA).value / 100 'IM直径（m単位に変換）
+        CalcParam.MassIM = NudArray(NUDINDEX_IMMASS).value 'IM質量
+        CalcParam.CdIM = NudArray(NUDINDEX_IMCD).value 'IM空気抵抗換算面積
+        ' GRAVITY × DT2 gives the speed gained in one 0.0001 s step rather than an
         ' acceleration; an entry of 10 gives about 0.0098 m/s per step.
-        CalcParam.BstGIM = NudArray(8).Value * 9.80665 * 0.0001 'IM加速度（0.01Gをm/s2単位に換算）
-        ' Dividing by 0.0001 multiplies by 10000 and yields a count of steps, so 3 becomes 30000.
-        CalcParam.BstTimeIM = NudArray(9).value / 0.0001 'IM加速時間（0.1秒を1万分の1秒単位に換算）
+        CalcParam.BstGIM = NudArray(NUDINDEX_IMBSTG).Value * GRAVITY * DT2 'IM加速度（0.01Gをm/s2単位に換算）
+        ' Dividing by DT2 multiplies by 10000 and yields a count of steps, so 3 becomes 30000.
+        CalcParam.BstTimeIM = NudArray(NUDINDEX_IMBSTTIME).value / DT2 'IM加速時間（0.1秒を1万分の1秒単位に換算）
         ' This product is a speed only because BstGIM is a per-step gain and BstTimeIM a step
         ' count, e.g. 0.0098 × 30000 steps ≈ 294 m/s.
         CalcParam.VboIM = CalcParam.BstGIM * CalcParam.BstTimeIM 'IMの加速終了速度
-        CalcParam.NGTimeIM = NudArray(10).value / 0.0001 'IM誘導時間（0.1秒を1万分の1秒単位に換算）
-        CalcParam.TurnG1IM = 9.80665 * NudArray(11).value * 0.0001 'IM旋回加速度1（0.01Gを換算）
-        CalcParam.TurnG2IM = 9.80665 * NudArray(12).value * 0.0001 'IM旋回加速度2（0.01Gを換算）
-        CalcParam.TurnG3IM = 9.80665 * NudArray(13).value * 0.0001 'IM旋回加速度3(0.01Gを換算）
-        CalcParam.SKRange = NudArray(14).Value * 1000 'IMレーダーの探知範囲(km単位を換算）
-        CalcParam.SKSight = NudArray(15).Value * (Math.PI / 180.0) 'IMレーダーの視野角（度単位をラジアンへ換算）
+        CalcParam.NGTimeIM = NudArray(NUDINDEX_IMNGTIME).value / DT2 'IM誘導時間（0.1秒を1万分の1秒単位に換算）
+        CalcParam.TurnG1IM = GRAVITY * NudArray(NUDINDEX_IMTURNG1).value * DT2 'IM旋回加速度1（0.01Gを換算）
+        CalcParam.TurnG2IM = GRAVITY * NudArray(NUDINDEX_IMTURNG2).value * DT2 'IM旋回加速度2（0.01Gを換算）
+        CalcParam.TurnG3IM = GRAVITY * NudArray(NUDINDEX_IMKWG).value * DT2 'IM旋回加速度3(0.01Gを換算）
+        CalcParam.SKRange = NudArray(NUDINDEX_IMSRANGE).Value * 1000 'IMレーダーの探知範囲(km単位を換算）
+        CalcParam.SKSight = NudArray(NUDINDEX_IMSSIGHT).Value * D2R 'IMレーダーの視野角（度単位をラジアンへ換算）
         If IMType(FormStart.CBoxIM.SelectedIndex) <> 2 Then
             ' Both branches add the same offset, so SKAlt stays on one scale either way; with type
             ' 2 the entered altitude is ignored.
-            CalcParam.SKAlt = NudArray(16).value * 1000 + 6371000.789927244 'IMの高度（m単位に変換）
+            CalcParam.SKAlt = NudArray(NUDINDEX_IMSALT).value * 1000 + RADIUS 'IMの高度（m単位に変換）
         Else
-            CalcParam.SKAlt = 6371000.789927244
+            CalcParam.SKAlt = RADIUS
         End If
-        CalcParam.Cnav = NudArray(19).value 'IMのCnav比例項パラメータ
+        CalcParam.Cnav = NudArray(NUDINDEX_IMNAV).value 'IMのCnav比例項パラメータ
         'IMの飛行状態を初期化
         CalcParam.StatusIM.flagbst = False 'IM加速状態フラグ
         CalcParam.StatusIM.FlagKw = False 'キルウエポン状態フラグ
-        CalcParam.StatusIM.hdg = CalcLaunchVec(VtxIMIni, CDbl(NudArray(17).value * (Math.PI / 180.0)), CDbl(NudArray(18).value * (Math.PI / 180.0))) 'IMの初期方位角
+        CalcParam.StatusIM.hdg = CalcLaunchVec(VtxIMIni, CDbl(NudArray(NUDINDEX_IMHA).value * D2R), CDbl(NudArray(NUDINDEX_IMLA).value * D2R)) 'IMの初期方位角
         CalcParam.StatusIM.v = 0 'IMの初期速度
         CalcParam.StatusIM.pos = VtxIMIni 'IMの初期位置
         GraphParam.VtxIMIni = VtxIMIni
         ' This turns hdg by −90° about position × hdg to get a vector square to the heading; if
         ' hdg is parallel to the position, as in a vertical launch, that axis is zero.
-        CalcParam.StatusIM.upvec = VNormD(VRotQD(CalcParam.StatusIM.hdg, VCrossD(VtxIMIni, CalcParam.StatusIM.hdg), -1.5707963267948966))
+        CalcParam.StatusIM.upvec = VNormD(VRotQD(CalcParam.StatusIM.hdg, VCrossD(VtxIMIni, CalcParam.StatusIM.hdg), -PI_HALF))
         ' Any all-zero result is replaced by GetVerticalVectorD, so upvec is never left zero.
         If CalcParam.StatusIM.upvec.x = 0 And CalcParam.StatusIM.upvec.y = 0 And CalcParam.StatusIM.upvec.z = 0 Then CalcParam.StatusIM.upvec = GetVerticalVectorD(CalcParam.StatusIM.hdg)
         CalcParam.StatusIM.FlagLaunch = False 'IM発射状態フラグ(初期状態は発射せず)
 
         'データサンプリング間隔のパラメータ設定
-        CalcParam.SampleItv = NudArray(21).value / 0.1 'データサンプリング間隔（0.1秒を1万分の1秒単位に換算）
-        CalcParam.Delay = NudArray(20).value / 0.1 'タイムラグの時間（0.1秒を1万分の1秒単位に換算）
+        CalcParam.SampleItv = NudArray(NUDINDEX_IMSMPITV).value / 0.1 'データサンプリング間隔（0.1秒を1万分の1秒単位に換算）
+        CalcParam.Delay = NudArray(NUDINDEX_IMDELAY).value / 0.1 'タイムラグの時間（0.1秒を1万分の1秒単位に換算）
 
         'BMのパラメータ設定
-        CalcParam.DiaBM = NudArray(36).value / 100 'BM直径（m単位に変換）
-        CalcParam.MassBM = NudArray(37).value 'BM質量
-        CalcParam.CdBM = NudArray(38).value 'BM空気抵抗換算面積
-        CalcParam.BstGBM = NudArray(39).value * 9.80665 * 0.0001 'BM推進力（0.01Gをm/s2単位に換算）
-        CalcParam.BstTimeBM = NudArray(40).value / 0.0001 'BM推進時間（0.1秒を1万分の1秒単位に換算）
-        CalcParam.TurnGBM = NudArray(41).Value * 9.80665 * 0.0001 'BM旋回推力（0.01Gをm/s2単位に換算）
-        CalcParam.AccelGBM = NudArray(42).Value * 9.80665 * 0.0001 '前後加速の精,進力（0.01g単位をm/s2単位に換算）
-        CalcParam.BrakeGBM = NudArray(43).Value * 9.80665 * 0.0001 '前後加速の制動力（0.01g単位をm/s2単位に換算）
+        CalcParam.DiaBM = NudArray(NUDINDEX_BMDIA).value / 100 'BM直径（m単位に変換）
+        CalcParam.MassBM = NudArray(NUDINDEX_BMMASS).value 'BM質量
+        CalcParam.CdBM = NudArray(NUDINDEX_BMCD).value 'BM空気抵抗換算面積
+        CalcParam.BstGBM = NudArray(NUDINDEX_BMBSTG).value * GRAVITY * DT2 'BM推進力（0.01Gをm/s2単位に換算）
+        CalcParam.BstTimeBM = NudArray(NUDINDEX_BMBSTTIME).value / DT2 'BM推進時間（0.1秒を1万分の1秒単位に換算）
+        CalcParam.TurnGBM = NudArray(NUDINDEX_BMTURNG).Value * GRAVITY * DT2 'BM旋回推力（0.01Gをm/s2単位に換算）
+        CalcParam.AccelGBM = NudArray(NUDINDEX_BMACCELG).Value * GRAVITY * DT2 '前後加速の精,進力（0.01g単位をm/s2単位に換算）
+        CalcParam.BrakeGBM = NudArray(NUDINDEX_BMBRAKEG).Value * GRAVITY * DT2 '前後加速の制動力（0.01g単位をm/s2単位に換算）
         ' This is the angle from vertical to the launch elevation divided by the boost step count:
         ' elevation 45 with 60 (600000 steps) gives π/4 / 600000 ≈ 1.3e-6 rad per step. A zero
         ' boost time makes it infinite, or NaN at elevation 90.
-        CalcParam.DeltaAngleBM = (90 - NudArray(45).value) * (Math.PI / 180.0) / CalcParam.BstTimeBM 'BMの旋回角
+        CalcParam.DeltaAngleBM = (90 - NudArray(NUDINDEX_BMLA).value) * D2R / CalcParam.BstTimeBM 'BMの旋回角
         ' The cross product of position and the horizontal launch direction stays nonzero even
         ' while the heading itself is vertical.
-        CalcParam.RotAxisBM = VCrossD(VtxBMIni, CalcLaunchVec(VtxBMIni, NudArray(44).value * (Math.PI / 180.0), 0.0)) 'BM旋回軸
+        CalcParam.RotAxisBM = VCrossD(VtxBMIni, CalcLaunchVec(VtxBMIni, NudArray(NUDINDEX_BMHA).value * D2R, 0.0)) 'BM旋回軸
         CalcParam.Phase = FormStart.CBoxBMPhase.SelectedIndex
         GraphParam.Phase = CalcParam.Phase
 
@@ -143,21 +143,21 @@ Partial Public Class FormSim
                 CalcParam.StatusBM.flagbst = True 'BM加速状態フラグ(初期状態は加速中)
                 ' Phase 0 starts straight up (elevation π/2), the same start DeltaAngleBM measures
                 ' from.
-                CalcParam.StatusBM.hdg = CalcLaunchVec(VtxBMIni, CDbl(NudArray(44).value * (Math.PI / 180.0)), 1.5707963267948966) 'BMの初期方位角
+                CalcParam.StatusBM.hdg = CalcLaunchVec(VtxBMIni, CDbl(NudArray(NUDINDEX_BMHA).value * D2R), PI_HALF) 'BMの初期方位角
                 CalcParam.StatusBM.v = 0 'BMの初期速度
-                CalcParam.StatusBM.hdgthrust = VScaleD(CalcLaunchVec(VtxBMIni, CDbl(NudArray(44).value * (Math.PI / 180.0)), 1.5707963267948966), CalcParam.BstGBM) '加速時の推進力ベクトル
+                CalcParam.StatusBM.hdgthrust = VScaleD(CalcLaunchVec(VtxBMIni, CDbl(NudArray(NUDINDEX_BMHA).value * D2R), PI_HALF), CalcParam.BstGBM) '加速時の推進力ベクトル
                 CalcParam.StatusBM.vecv = VGetD(0, 0, 0) 'BMの初期速度ベクトル
             Case Else '発射後の場合
                 CalcParam.StatusBM.flagbst = False 'フラグセット
-                CalcParam.StatusBM.hdg = CalcLaunchVec(VtxBMIni, CDbl(NudArray(44).value * (Math.PI / 180.0)), CDbl(NudArray(45).value * (Math.PI / 180.0))) 'BMの初期方位角
-                CalcParam.StatusBM.v = NudArray(35).value 'BMの初期速度
+                CalcParam.StatusBM.hdg = CalcLaunchVec(VtxBMIni, CDbl(NudArray(NUDINDEX_BMHA).value * D2R), CDbl(NudArray(NUDINDEX_BMLA).value * D2R)) 'BMの初期方位角
+                CalcParam.StatusBM.v = NudArray(NUDINDEX_BMVLC).value 'BMの初期速度
                 CalcParam.StatusBM.vecv = VScaleD(CalcParam.StatusBM.hdg, CalcParam.StatusBM.v) 'BMの初期速度ベクトル
         End Select
         CalcParam.StatusBM.pos = VtxBMIni 'BMの初期位置
         GraphParam.VtxBMIni = VtxBMIni
         ' The axis uses the horizontal launch direction rather than hdg, so it exists even when
         ' phase 0 points hdg straight up.
-        CalcParam.StatusBM.upvec = VNormD(VRotQD(CalcParam.StatusBM.hdg, VCrossD(VtxBMIni, CalcLaunchVec(VtxBMIni, CDbl(NudArray(44).Value * (Math.PI / 180.0)), 0.0)), -1.5707963267948966))
+        CalcParam.StatusBM.upvec = VNormD(VRotQD(CalcParam.StatusBM.hdg, VCrossD(VtxBMIni, CalcLaunchVec(VtxBMIni, CDbl(NudArray(NUDINDEX_BMHA).Value * D2R), 0.0)), -PI_HALF))
         ' Same zero guard as for the IM.
         If CalcParam.StatusBM.upvec.x = 0 And CalcParam.StatusBM.upvec.y = 0 And CalcParam.StatusBM.upvec.z = 0 Then CalcParam.StatusBM.upvec = GetVerticalVectorD(CalcParam.StatusBM.hdg)
         ' Only indices 0 and 1 set the flags; any other index leaves them as they were.
@@ -182,12 +182,12 @@ Partial Public Class FormSim
             GraphParam.FlagCM = True
             ' Only hdg is replaced, with a horizontal heading; v, vecv and hdgthrust keep the
             ' values from the phase branch above.
-            CalcParam.StatusBM.hdg = CalcLaunchVec(VtxBMIni, CDbl(NudArray(44).value * (Math.PI / 180.0)), 0) 'BMの初期方位角
+            CalcParam.StatusBM.hdg = CalcLaunchVec(VtxBMIni, CDbl(NudArray(NUDINDEX_BMHA).value * D2R), 0) 'BMの初期方位角
             CalcParam.RotAxisCM = VCrossD(CalcParam.StatusBM.pos, CalcParam.StatusBM.hdg) 'BMの旋回軸 BombAimPointを求めるために使用
-            ' This is the arc angle covered in one step, the distance v × 0.0001 over the radius:
+            ' This is the arc angle covered in one step, the distance v × DT2 over the radius:
             ' 2000 m/s at 6.4e6 m gives about 3.1e-8 rad. Phase 0 has v = 0, so there the angle is
             ' 0.
-            CalcParam.RotAngleCM = ((CalcParam.StatusBM.v * 0.0001) / VSizeD(CalcParam.StatusBM.pos)) '1t毎の移動角度 BombAimPointを求めるために使用
+            CalcParam.RotAngleCM = ((CalcParam.StatusBM.v * DT2) / VSizeD(CalcParam.StatusBM.pos)) '1t毎の移動角度 BombAimPointを求めるために使用
         Else
             CalcParam.FlagCM = False
             GraphParam.FlagCM = False
@@ -213,14 +213,14 @@ Partial Public Class FormSim
         End If
 
         'その他の状態初期化
-        CalcParam.dt = 0.0001 '0.0001秒でのシミュレーションに設定
+        CalcParam.dt = DT2 '0.0001秒でのシミュレーションに設定
         CalcParam.FlagPause = True '計算停止状態をセット
         CalcParam.FlagSimEnd = False
         CalcParam.TimeCount = 0
 
         ' This holds the square of the entered threshold, e.g. 50 gives 2500, so it must be
         ' compared with squared distances.
-        CalcParam.HitThreshSq = (NudArray(47).value) ^ 2
+        CalcParam.HitThreshSq = (NudArray(NUDINDEX_HITTHRESH).value) ^ 2
         GraphParam.HitThreshSq = CalcParam.HitThreshSq
 
         'バッファ配列計算
@@ -235,7 +235,7 @@ Partial Public Class FormSim
         GraphParam.ControlMode = CalcParam.ControlMode
 
         'シミュレーション管理変数初期化
-        CalcParam.CalcTime = NudArray(29).Value / 0.0001 'シミュレーション時間を10000倍値に変換
+        CalcParam.CalcTime = NudArray(NUDINDEX_RDCALC).Value / DT2 'シミュレーション時間を10000倍値に変換
         ReDim CalcParam.VtxRDR(1)
         ReDim CalcParam.RDRangeSq(1)
         ReDim CalcParam.FlagFound(1)
@@ -255,7 +255,7 @@ Partial Public Class FormSim
         ' the VtxRDSphere array itself.
         GraphParam.VtxRDSphere = VtxRDSphere
         ReDim GraphParam.RDRange(1)
-        GraphParam.RDRange(0) = 1000 * NudArray(22).value
+        GraphParam.RDRange(0) = 1000 * NudArray(NUDINDEX_RDRANGE1).value
         ' Stored squared like HitThreshSq; 300 km becomes 3e5 m and 9e10.
         CalcParam.RDRangeSq(0) = GraphParam.RDRange(0) * GraphParam.RDRange(0)
 
@@ -264,8 +264,8 @@ Partial Public Class FormSim
         GraphParam.Nvtl = Nvtl
         ' Index 1 of the radar arrays is filled only when ControlMode isn't 0; mode 0 leaves its
         ' range and squared range at 0.
-        If CalcParam.ControlMode <> 0 Then 'RD航法の場合（IMレーダー探知時）
-            GraphParam.RDRange(1) = 1000 * NudArray(28).value
+        If CalcParam.ControlMode <> CONTROLMODE_DIRECT Then 'RD航法の場合（IMレーダー探知時）
+            GraphParam.RDRange(1) = 1000 * NudArray(NUDINDEX_RDRANGE2).value
             CalcParam.RDRangeSq(1) = GraphParam.RDRange(1) * GraphParam.RDRange(1)
         Else
             GraphParam.RDRange(1) = 0
@@ -326,20 +326,20 @@ Partial Public Class FormSim
 
         CBoxMoveSpeed.SelectedIndex = 2
 
-        If CalcParam.ControlMode = 0 Then
+        If CalcParam.ControlMode = CONTROLMODE_DIRECT Then
             RButtonCam5.Enabled = False
             RButtonGaze6.Enabled = False
             ' ChkBoxArray is a 1-based Collection in the order of the Add calls: 4 is CHKBoxMarkerRE,
             ' 10 CHKBoxRSphereE, 18 CHKBoxAltRE, 24 CHKBoxDistanceRE. Reordering the Adds
             ' changes which boxes these lines clear.
-            ChkBoxArray(4).checked = False
-            ChkBoxArray(10).checked = False
-            ChkBoxArray(18).checked = False
-            ChkBoxArray(24).checked = False
-            ChkBoxArray(4).enabled = False
-            ChkBoxArray(10).enabled = False
-            ChkBoxArray(18).enabled = False
-            ChkBoxArray(24).enabled = False
+            ChkBoxArray(CHKINDEX_MARKER_RDE).checked = False
+            ChkBoxArray(CHKINDEX_RSPHERE_RE).checked = False
+            ChkBoxArray(CHKINDEX_ALT_RE).checked = False
+            ChkBoxArray(CHKINDEX_DISTANCE_RE).checked = False
+            ChkBoxArray(CHKINDEX_MARKER_RDE).enabled = False
+            ChkBoxArray(CHKINDEX_RSPHERE_RE).enabled = False
+            ChkBoxArray(CHKINDEX_ALT_RE).enabled = False
+            ChkBoxArray(CHKINDEX_DISTANCE_RE).enabled = False
         Else
             RButtonCam5.Enabled = True
             RButtonGaze6.Enabled = True
@@ -355,7 +355,7 @@ Partial Public Class FormSim
 
         'セーブデータ用変数にシミュレーション開始時の設定データを記録
         SimSetting = FormStart.GetSimConfig()
-        If CalcParam.ControlMode = 0 Then
+        If CalcParam.ControlMode = CONTROLMODE_DIRECT Then
             ' ノーズカメラの場合は、外部レーダーを設置できないので非アクティブとする
 
             外部レーダーの位置を始点にするToolStripMenuItem.Enabled = False

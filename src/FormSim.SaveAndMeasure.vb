@@ -221,7 +221,7 @@ Partial Public Class FormSim
                     ' writes booster values at 229 instead.
                     If (Not CalcParam.FlagCM And CalcParam.Phase <> 0) Or CalcParam.FlagCM Then
                         Write(fn, "配置高度(km)")
-                        WriteLine(fn, (0.001 * (VSizeD(SimRecordTotal(0).StatBM.pos) - 6371000.789927244)).ToString("0.000"))
+                        WriteLine(fn, (0.001 * (VSizeD(SimRecordTotal(0).StatBM.pos) - RADIUS)).ToString("0.000"))
                         Write(fn, "初期速度(km/s)")
                         WriteLine(fn, (0.001 * SimSetting.BMVlc).ToString("0.000"))
                     End If
@@ -285,7 +285,7 @@ Partial Public Class FormSim
                             ' of consecutive records (radius times the angle from the cosine). It
                             ' runs for every record, not only the ones written, so the total does
                             ' not depend on the CSV interval.
-                            DGL += 6371000.789927244 * Math.Acos(VGetCosD(SimRecordTotal(i - 1).StatBM.pos, SimRecordTotal(i).StatBM.pos))
+                            DGL += RADIUS * Math.Acos(VGetCosD(SimRecordTotal(i - 1).StatBM.pos, SimRecordTotal(i).StatBM.pos))
                         End If
                         ' A row is written for the first record, every iv-th record and the last
                         ' record, so the report always has both ends of the trajectory whatever
@@ -293,9 +293,9 @@ Partial Public Class FormSim
                         If i = 0 Or i Mod iv = 0 Or i = BufferRecordPos Then
 
 
-                            ' TimeCount is in cycles, and 0.0001 turns it into seconds: 12345
+                            ' TimeCount is in cycles, and DT2 turns it into seconds: 12345
                             ' cycles is 1.2345 s.
-                            Write(fn, SimRecordTotal(i).TimeCount * 0.0001)
+                            Write(fn, SimRecordTotal(i).TimeCount * DT2)
                             Write(fn, CalcArgForVec(SimRecordTotal(i).StatBM.pos).argv * (180.0# / Math.PI))
                             Write(fn, CalcArgForVec(SimRecordTotal(i).StatBM.pos).argh * (180.0# / Math.PI))
                             ' This is the straight downrange from the first record. Column 281 is
@@ -306,7 +306,7 @@ Partial Public Class FormSim
                             ' The same reference radius is subtracted at 218 and added at 272. All
                             ' three must stay equal or altitude and ground distance will not
                             ' agree.
-                            Write(fn, (VSizeD(SimRecordTotal(i).StatBM.pos) - 6371000.789927244) * 0.001)
+                            Write(fn, (VSizeD(SimRecordTotal(i).StatBM.pos) - RADIUS) * 0.001)
                             Write(fn, VSizeD(SimRecordTotal(i).StatBM.vecv) * 0.001)
                             ax_obl = CalcArgAgainstSurface(SimRecordTotal(i).StatBM.pos, SimRecordTotal(i).StatBM.vecv).argv
                             ' Horizontal speed is speed times the cosine of the angle against the
@@ -327,18 +327,18 @@ Partial Public Class FormSim
                             V_obl = VAddD(V_obl, SimRecordTotal(i).VecGBM)
                             V_obl = VAddD(V_obl, SimRecordTotal(i).StatBM.hdgthrust)
 
-                            ' Each magnitude is multiplied by 10000, the reciprocal of the 0.0001
-                            ' used at 277, then divided by 9.80665 m/s², standard gravity, to be
+                            ' Each magnitude is multiplied by DT2_INVERSE, the reciprocal of the DT2
+                            ' used at 277, then divided by GRAVITY, standard gravity, to be
                             ' printed in G. A value of 0.00098 becomes 1.0 G.
-                            Write(fn, VSizeD(V_obl) * 10000 / 9.80665)
-                            Write(fn, VSizeD(SimRecordTotal(i).StatBM.hdgthrust) * 10000 / 9.80665)
-                            Write(fn, VSizeD(SimRecordTotal(i).VecGBM) * 10000 / 9.80665)
-                            Write(fn, VSizeD(SimRecordTotal(i).VecCoriolis) * 10000 / 9.80665)
-                            Write(fn, VSizeD(SimRecordTotal(i).VecCentri) * 10000 / 9.80665)
-                            Write(fn, VSizeD(SimRecordTotal(i).VecABM) * 10000 / 9.80665)
-                            Write(fn, VSizeD(SimRecordTotal(i).VecBstH) * 10000 / 9.80665)
-                            Write(fn, VSizeD(SimRecordTotal(i).VecBstS) * 10000 / 9.80665)
-                            WriteLine(fn, VSizeD(SimRecordTotal(i).VecBstU) * 10000 / 9.80665)
+                            Write(fn, VSizeD(V_obl) * DT2_INVERSE / GRAVITY)
+                            Write(fn, VSizeD(SimRecordTotal(i).StatBM.hdgthrust) * DT2_INVERSE / GRAVITY)
+                            Write(fn, VSizeD(SimRecordTotal(i).VecGBM) * DT2_INVERSE / GRAVITY)
+                            Write(fn, VSizeD(SimRecordTotal(i).VecCoriolis) * DT2_INVERSE / GRAVITY)
+                            Write(fn, VSizeD(SimRecordTotal(i).VecCentri) * DT2_INVERSE / GRAVITY)
+                            Write(fn, VSizeD(SimRecordTotal(i).VecABM) * DT2_INVERSE / GRAVITY)
+                            Write(fn, VSizeD(SimRecordTotal(i).VecBstH) * DT2_INVERSE / GRAVITY)
+                            Write(fn, VSizeD(SimRecordTotal(i).VecBstS) * DT2_INVERSE / GRAVITY)
+                            WriteLine(fn, VSizeD(SimRecordTotal(i).VecBstU) * DT2_INVERSE / GRAVITY)
 
                         End If
 
@@ -370,18 +370,18 @@ Partial Public Class FormSim
                 Select Case ModeDistance
                     Case 1
                         GraphParam.VtxMeasure(0) = PosCursor3D
-                        ModeDistance = 2
+                        ModeDistance = DISTANCE_POS1
                         ' A DistanceModePoint of 0 marks a point taken from a click. Codes 1 to 7
                         ' are set by the context menu items below.
                         DistanceModePoint(0) = 0
                         FlagMeasureContext(0) = False
                     Case 2
                         GraphParam.VtxMeasure(1) = PosCursor3D
-                        ModeDistance = 3
+                        ModeDistance = DISTANCE_POS2
                         DistanceModePoint(1) = 0
                         FlagMeasureContext(1) = False
                     Case 3
-                        ModeDistance = 1
+                        ModeDistance = DISTANCE_NOPOS
                         GraphParam.VtxMeasure(0) = VGetD(0.0#, 0.0#, 0.0#)
                         GraphParam.VtxMeasure(1) = VGetD(0.0#, 0.0#, 0.0#)
                         FlagMeasureContext(0) = False
@@ -399,11 +399,11 @@ Partial Public Class FormSim
 #Region "距離計算"
 
     Private Sub RClickMenuPntStart_Click(sender As System.Object, e As System.EventArgs) Handles RClickMenuPntStart.Click
-        ModeDistance = 1
+        ModeDistance = DISTANCE_NOPOS
     End Sub
 
     Private Sub 迎撃ミサイルの位置を始点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 迎撃ミサイルの位置を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         ' Each menu item stores its own code (1 to 7) for the start point and sets
         ' FlagMeasureContext so the point comes from that object. The end-point items at 410
         ' onward use the same codes.
@@ -412,37 +412,37 @@ Partial Public Class FormSim
     End Sub
 
     Private Sub 標的ミサイルの位置を始点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 標的ミサイルの位置を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         DistanceModePoint(0) = 2
         FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 自己レーダーの位置を始点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 自己レーダーの位置を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         DistanceModePoint(0) = 3
         FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 外部レーダーの位置を始点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 外部レーダーの位置を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         DistanceModePoint(0) = 4
         FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 迎撃ミサイルの発射地点を始点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 迎撃ミサイルの発射地点を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         DistanceModePoint(0) = 5
         FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 標的ミサイルの発射地点を始点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 標的ミサイルの発射地点を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         DistanceModePoint(0) = 6
         FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 標的ミサイルの着弾点を始点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 標的ミサイルの着弾点を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         DistanceModePoint(0) = 7
         FlagMeasureContext(0) = True
     End Sub
@@ -452,61 +452,61 @@ Partial Public Class FormSim
     ''' object-linked points.
     ''' </summary>
     Private Sub 距離方位測定モード終了ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 距離方位測定モード終了ToolStripMenuItem.Click
-        ModeDistance = 0
+        ModeDistance = DISTANCE_NOMODE
         FlagMeasureContext(0) = False
         FlagMeasureContext(1) = False
     End Sub
 
     Private Sub 迎撃ミサイルの位置を終点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 迎撃ミサイルの位置を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         DistanceModePoint(1) = 1
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 標的ミサイルの位置を終点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 標的ミサイルの位置を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         DistanceModePoint(1) = 2
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 自己レーダーの位置を終点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 自己レーダーの位置を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         DistanceModePoint(1) = 3
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 外部レーダーの位置を終点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 外部レーダーの位置を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         DistanceModePoint(1) = 4
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 迎撃ミサイルの発射地点を終点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 迎撃ミサイルの発射地点を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         DistanceModePoint(1) = 5
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 標的ミサイルの発射地点を終点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 標的ミサイルの発射地点を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         DistanceModePoint(1) = 6
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 標的ミサイルの着弾点を終点にするToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 標的ミサイルの着弾点を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         DistanceModePoint(1) = 7
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 距離方位測定モード終了ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles 距離方位測定モード終了ToolStripMenuItem1.Click
-        ModeDistance = 0
+        ModeDistance = DISTANCE_NOMODE
         FlagMeasureContext(0) = False
         FlagMeasureContext(1) = False
     End Sub
 
     Private Sub 距離方位測定モード終了ToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs) Handles 距離方位測定モード終了ToolStripMenuItem2.Click
-        ModeDistance = 0
+        ModeDistance = DISTANCE_NOMODE
         FlagMeasureContext(0) = False
         FlagMeasureContext(1) = False
     End Sub

@@ -211,14 +211,14 @@ Partial Public Class FormSim
         '視点位置設定
         GraphParam.CamMode = IdxCam 'モードを記録
 
-        If GraphParam.CamMode = 0 Then 'Cameraモード1のとき
+        If GraphParam.CamMode = CAMMODE_ROT Then 'Cameraモード1のとき
             TrackBarZoom.Enabled = True
         Else
             TrackBarZoom.Enabled = False
         End If
 
         ' ButtonCamReset acts only when both the camera and the gaze are in free mode 0.
-        If GraphParam.CamMode = 0 And GraphParam.GazeMode = 0 Then 'Gazeモード1 AND Cameraモード1のとき
+        If GraphParam.CamMode = CAMMODE_ROT And GraphParam.GazeMode = GAZEMODE_GND Then 'Gazeモード1 AND Cameraモード1のとき
             ButtonCamReset.Enabled = True
         Else
             ButtonCamReset.Enabled = False
@@ -343,7 +343,7 @@ Partial Public Class FormSim
                         GraphParam.VtxMeasure(1) = GraphParam.VtxBMTgt
                 End Select
         End Select
-        If ModeDistance = 2 Then
+        If ModeDistance = DISTANCE_POS1 Then
             ' Once FlagMeasureContext(1) is True the end point is frozen and no longer tracks the
             ' mouse.
             If FlagMeasureContext(1) = False Then '距離モードが更新中のみ

@@ -16,14 +16,14 @@ Partial Public Class FormStart
         End If
     End Sub
     Private Sub CHKBoxCruise_CheckedChanged(sender As Object, e As EventArgs) Handles CHKBoxCruise.CheckedChanged
-        ' Setting phase 1 here fires the phase handler, which sets type 7 again. NudArray(45)
+        ' Setting phase 1 here fires the phase handler, which sets type 7 again. NudArray(NUDINDEX_BMLA)
         ' stays locked while the box is checked.
         If Me.CHKBoxCruise.Checked Then
             Me.CBoxBM.SelectedIndex = 7
             Me.CBoxBMPhase.SelectedIndex = 1
-            NudArray(45L).Enabled = False
+            NudArray(NUDINDEX_BMLA).Enabled = False
         Else
-            NudArray(45L).enabled = True
+            NudArray(NUDINDEX_BMLA).enabled = True
         End If
     End Sub
     Private Sub CBoxMoveMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxMoveMode.SelectedIndexChanged
@@ -42,10 +42,10 @@ Partial Public Class FormStart
         ' Only click mode 3 measures distance. Leaving it turns measuring off and disables the
         ' context menu.
         If Me.CBoxClickMode.SelectedIndex <> 3 Then
-            ModeDistance = 0
+            ModeDistance = DISTANCE_NOMODE
             Me.ContextMenuStrip1.Enabled = False
         Else
-            ModeDistance = 1
+            ModeDistance = DISTANCE_NOPOS
             Me.ContextMenuStrip1.Enabled = True
         End If
     End Sub
@@ -72,8 +72,8 @@ Partial Public Class FormStart
         Select Case ObjHandle
             Case 0, 2
                 'IM打上位置,IM射点
-                lat = (NudArray(1L).Value + NudArray(2L).value / 60) * D2R
-                lon = (NudArray(3L).value + NudArray(4L).value / 60) * D2R
+                lat = (NudArray(NUDINDEX_IMLAT1).Value + NudArray(NUDINDEX_IMLAT2).value / 60) * D2R
+                lon = (NudArray(NUDINDEX_IMLON1).value + NudArray(NUDINDEX_IMLON2).value / 60) * D2R
                 If Me.CBoxIMLat.SelectedIndex = 1 Then
                     lat = -lat
                 End If
@@ -87,32 +87,32 @@ Partial Public Class FormStart
                 VtxRDR(0) = VRotQD(VtxIMIni, Vector, 1.5696121111474856E-06)
             Case 1
                 'BM打上位置,BM射点
-                lat = (NudArray(30L).Value + NudArray(31L).value / 60) * D2R
-                lon = (NudArray(32L).value + NudArray(33L).value / 60) * D2R
+                lat = (NudArray(NUDINDEX_BMLAT1).Value + NudArray(NUDINDEX_BMLAT2).value / 60) * D2R
+                lon = (NudArray(NUDINDEX_BMLON1).value + NudArray(NUDINDEX_BMLON2).value / 60) * D2R
                 If Me.CBoxBMLat.SelectedIndex = 1 Then
                     lat = -lat
                 End If
                 If Me.CBoxBMLon.SelectedIndex = 1 Then
                     lon = -lon
                 End If
-                ' Phase 0 puts the target on the surface radius. Any other phase adds NudArray(34)
+                ' Phase 0 puts the target on the surface radius. Any other phase adds NudArray(NUDINDEX_BMALT)
                 ' scaled by 1000, e.g. 12 adds 12000.
                 If Me.CBoxBMPhase.SelectedIndex = 0 Then
                     VtxBMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244)
                 Else
-                    VtxBMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(34L).Value)
+                    VtxBMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(NUDINDEX_BMALT).Value)
                 End If
             Case 3
                 'IM迎撃開始位置,IM迎撃可能範囲
-                lat = (NudArray(23L).value + NudArray(24L).value / 60) * D2R
-                lon = (NudArray(25L).value + NudArray(26L).value / 60) * D2R
+                lat = (NudArray(NUDINDEX_RDLAT1).value + NudArray(NUDINDEX_RDLAT2).value / 60) * D2R
+                lon = (NudArray(NUDINDEX_RDLON1).value + NudArray(NUDINDEX_RDLON2).value / 60) * D2R
                 If Me.CBoxRDLat.SelectedIndex = 1 Then
                     lat = -lat
                 End If
                 If Me.CBoxRDLon.SelectedIndex = 1 Then
                     lon = -lon
                 End If
-                VtxRDR(1) = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(27L).value)
+                VtxRDR(1) = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(NUDINDEX_RDALT).value)
         End Select
     End Sub
     Private Sub MiniMap_Click(sender As Object, e As MouseEventArgs) Handles MiniMap.MouseClick
@@ -123,11 +123,11 @@ Partial Public Class FormStart
                 Dim Head = CalcArgForVec(PosCursor3D)
                 Select Case Me.CBoxClickMode.SelectedIndex
                     Case 0
-                        NudArray(1L).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
+                        NudArray(NUDINDEX_IMLAT1).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
                         ' Minutes come from what is left after subtracting the whole degrees just
                         ' written, so the degree field must be set first. Example: 35.75 gives 35
                         ' and 45; seconds are truncated away.
-                        NudArray(2L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(1L).value)))
+                        NudArray(NUDINDEX_IMLAT2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(NUDINDEX_IMLAT1).value)))
                         ' The sign goes to the combo box (0 for non-negative, 1 for negative),
                         ' matching how SetObjPosFromNUD negates the value when index 1 is chosen.
                         If Head.argv >= 0.0# Then
@@ -135,23 +135,23 @@ Partial Public Class FormStart
                         Else
                             Me.CBoxIMLat.SelectedIndex = 1
                         End If
-                        NudArray(3L).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
-                        NudArray(4L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(3L).value)))
+                        NudArray(NUDINDEX_IMLON1).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
+                        NudArray(NUDINDEX_IMLON2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(NUDINDEX_IMLON1).value)))
                         If Head.argh >= 0.0# Then
                             Me.CBoxIMLon.SelectedIndex = 0
                         Else
                             Me.CBoxIMLon.SelectedIndex = 1
                         End If
                     Case 1
-                        NudArray(30L).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
-                        NudArray(31L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(30L).value)))
+                        NudArray(NUDINDEX_BMLAT1).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
+                        NudArray(NUDINDEX_BMLAT2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(NUDINDEX_BMLAT1).value)))
                         If Head.argv >= 0.0# Then
                             Me.CBoxBMLat.SelectedIndex = 0
                         Else
                             Me.CBoxBMLat.SelectedIndex = 1
                         End If
-                        NudArray(32L).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
-                        NudArray(33L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(32L).value)))
+                        NudArray(NUDINDEX_BMLON1).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
+                        NudArray(NUDINDEX_BMLON2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(NUDINDEX_BMLON1).value)))
                         If Head.argh >= 0.0# Then
                             Me.CBoxBMLon.SelectedIndex = 0
                         Else
@@ -163,15 +163,15 @@ Partial Public Class FormStart
                         If Me.CBoxIMControl.SelectedIndex = 0 Then
                             Exit Select
                         End If
-                        NudArray(23L).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
-                        NudArray(24L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(23L).value)))
+                        NudArray(NUDINDEX_RDLAT1).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
+                        NudArray(NUDINDEX_RDLAT2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(NUDINDEX_RDLAT1).value)))
                         If Head.argv >= 0.0# Then
                             Me.CBoxRDLat.SelectedIndex = 0
                         Else
                             Me.CBoxRDLat.SelectedIndex = 1
                         End If
-                        NudArray(25L).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
-                        NudArray(26L).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(25L).value)))
+                        NudArray(NUDINDEX_RDLON1).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
+                        NudArray(NUDINDEX_RDLON2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(NUDINDEX_RDLON1).value)))
                         If Head.argh >= 0.0# Then
                             Me.CBoxRDLon.SelectedIndex = 0
                         Else
@@ -187,14 +187,14 @@ Partial Public Class FormStart
                                 Select Case ModeDistance
                                     Case 1
                                         VtxMeasure(0) = PosCursor3D
-                                        ModeDistance = 2
+                                        ModeDistance = DISTANCE_POS1
                                         FlagMeasureContext(0) = False
                                     Case 2
                                         VtxMeasure(1) = PosCursor3D
-                                        ModeDistance = 3
+                                        ModeDistance = DISTANCE_POS2
                                         FlagMeasureContext(1) = False
                                     Case 3
-                                        ModeDistance = 1
+                                        ModeDistance = DISTANCE_NOPOS
                                         VtxMeasure(0) = VGetD(0.0#, 0.0#, 0.0#)
                                         VtxMeasure(1) = VGetD(0.0#, 0.0#, 0.0#)
                                         FlagMeasureContext(0) = False
@@ -207,7 +207,7 @@ Partial Public Class FormStart
                         Dim PosOld As VECTOR_D
                         PosOld = PosGaze
                         ' Head angles are in radians here; LatGaze and LonGaze keep degrees.
-                        PosGaze = CalcPosFromLatLon(Head.argv, Head.argh, 6371000.789927244)
+                        PosGaze = CalcPosFromLatLon(Head.argv, Head.argh, RADIUS)
                         LatGaze = Head.argv * R2D
                         LonGaze = Head.argh * R2D
                         ' The camera and heading turn by the same rotation that carries the old
@@ -269,25 +269,25 @@ Partial Public Class FormStart
     Private Sub 迎撃ミサイルの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 迎撃ミサイルの位置を始点にするToolStripMenuItem.Click
         ' The context menu skips the click for the start point and jumps straight to picking the
         ' end. The context flag marks the point as taken from an object.
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         VtxMeasure(0) = VtxIMIni
         FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 標的ミサイルの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの位置を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         VtxMeasure(0) = VtxBMIni
         FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 外部レーダーの位置を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 外部レーダーの位置を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         VtxMeasure(0) = VtxRDR(1)
         FlagMeasureContext(0) = True
     End Sub
 
     Private Sub 標的ミサイルの着弾点を始点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの着弾点を始点にするToolStripMenuItem.Click
-        ModeDistance = 2
+        ModeDistance = DISTANCE_POS1
         ' This needs a finished trajectory: VtxBMCourse is filled only when the worker completes,
         ' and its last point is the ground-track end.
         VtxMeasure(0) = CnvVecFtoD(VtxBMCourse(VtxBMCourse.Length - 1).pos)
@@ -295,25 +295,25 @@ Partial Public Class FormStart
     End Sub
 
     Private Sub 迎撃ミサイルの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 迎撃ミサイルの位置を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         VtxMeasure(1) = VtxIMIni
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 標的ミサイルの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの位置を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         VtxMeasure(1) = VtxBMIni
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 外部レーダーの位置を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 外部レーダーの位置を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         VtxMeasure(1) = VtxRDR(1)
         FlagMeasureContext(1) = True
     End Sub
 
     Private Sub 標的ミサイルの着弾点を終点にするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 標的ミサイルの着弾点を終点にするToolStripMenuItem.Click
-        ModeDistance = 3
+        ModeDistance = DISTANCE_POS2
         VtxMeasure(1) = CnvVecFtoD(VtxBMCourse(VtxBMCourse.Length - 1).pos)
         FlagMeasureContext(1) = True
     End Sub

@@ -277,13 +277,13 @@ Partial Public Class FormStart
         FlagCalcTrajectoryFinish = False
 
         ' 1001 points at 0.36 degree steps cover 0 to 360 degrees, so point 1000 lands on point 0
-        ' and closes the ring. The radius is 1 m more than the 6371000.789927244 used for cities
+        ' and closes the ring. The radius is 1 m more than the RADIUS used for cities
         ' and the gaze point, so the ring sits just above those points. Each vertex reads
         ' MD.VecNorm, so that must be set first. VtxEq needs at least 1001 slots.
         For i As Long = 0 To 1000
-            MD.VtxEq(i).pos.x = 6371001.789927244 * Math.Cos(0.36 * i * (Math.PI / 180))
+            MD.VtxEq(i).pos.x = 6371001.789927244 * Math.Cos(0.36 * i * MD.D2R)
             MD.VtxEq(i).pos.y = 0
-            MD.VtxEq(i).pos.z = 6371001.789927244 * Math.Sin(0.36 * i * (Math.PI / 180))
+            MD.VtxEq(i).pos.z = 6371001.789927244 * Math.Sin(0.36 * i * MD.D2R)
             MD.VtxEq(i).norm = MD.VecNorm
             MD.VtxEq(i).dif = GetColorU8(255, 0, 0, 255)
         Next
@@ -412,10 +412,10 @@ Partial Public Class FormStart
         MD.CityLatLon(39).argv = 0.23649211364523168
         MD.CityLatLon(39).argh = 2.527760355663388
 
-        ' The bound 39 must match the 40 entries of CityName and CityLatLon. Markers use the
-        ' 6371000.789927244 radius, 1 m below the equator ring.
+        ' The bound 39 must match the 40 entries of CityName and CityLatLon. Markers use
+        ' RADIUS, 1 m below the equator ring.
         For i As Long = 0 To 39
-            MD.VtxCity(i) = MD.CalcPosFromLatLon(MD.CityLatLon(i).argv, MD.CityLatLon(i).argh, 6371000.789927244)
+            MD.VtxCity(i) = MD.CalcPosFromLatLon(MD.CityLatLon(i).argv, MD.CityLatLon(i).argh, MD.RADIUS)
         Next
 
         '視線移動フラグ初期化'
@@ -428,7 +428,7 @@ Partial Public Class FormStart
         ' 1 / 60 is floating division in VB, about 0.0167.
         MD.GazeMove = 1 / 60
         MD.GazeMoveMode = CBoxMoveMode.SelectedIndex
-        MD.ModeDistance = 1
+        MD.ModeDistance = MD.DISTANCE_NOPOS
 
         '距離測定モード用初期化'
         MD.FlagMeasureContext(0) = False
@@ -437,19 +437,19 @@ Partial Public Class FormStart
         MD.FlagFormLoad = False
 
         '初期カメラ位置、視線、上ベクトル設定'
-        MD.CamDist = 3185500.394963622
+        MD.CamDist = MD.CAM_DIST_DEFAULT
         MD.AngCVCam = 44.0
         MD.AngCHCam = 0.0
         MD.LatGaze = 35.0
         MD.LonGaze = 135.0
         ' Gaze latitude and longitude are kept in degrees and converted to radians here. PosGaze
         ' must be set before GazeHdg, CamUpVec and PosCam, which are all derived from it.
-        MD.PosGaze = MD.CalcPosFromLatLon(MD.LatGaze * (Math.PI / 180), MD.LonGaze * (Math.PI / 180), 6371000.789927244)
+        MD.PosGaze = MD.CalcPosFromLatLon(MD.LatGaze * MD.D2R, MD.LonGaze * MD.D2R, MD.RADIUS)
         MD.GazeHdg = MD.CalcLaunchVec(MD.PosGaze, 0, 0)
         MD.CamUpVec = MD.VNormD(MD.PosGaze)
         ' The camera is offset from the gaze point by CamDist along the vector CalcLaunchVec
         ' returns for heading pi and AngCVCam (44 degrees) converted to radians.
-        MD.PosCam = MD.VAddD(MD.PosGaze, MD.VScaleD(MD.CalcLaunchVec(MD.PosGaze, Math.PI, MD.AngCVCam * (Math.PI / 180)), MD.CamDist))
+        MD.PosCam = MD.VAddD(MD.PosGaze, MD.VScaleD(MD.CalcLaunchVec(MD.PosGaze, Math.PI, MD.AngCVCam * MD.D2R), MD.CamDist))
 
         '描写クリップ範囲設定'
         ReDim MD.ClipDist(3)

@@ -40,53 +40,53 @@ Partial Public Class FormStart
         End Try
 
         Try
-            NudArray(1L).value = SimConfigDATA.IMLat1 'IM着弾地点緯度
-            NudArray(2L).value = SimConfigDATA.IMLat2 'IM着弾地点緯度
-            NudArray(3L).value = SimConfigDATA.IMLon1 'IM着弾地点経度
-            NudArray(4L).value = SimConfigDATA.IMLon2 'IM着弾地点経度
-            NudArray(5L).value = SimConfigDATA.IMDia 'IM直径
-            NudArray(6L).value = SimConfigDATA.IMMass 'IM質量
-            NudArray(7L).value = SimConfigDATA.IMCd 'IM抗力係数
-            NudArray(8L).value = SimConfigDATA.IMBstG 'IM加速度
-            NudArray(9L).value = SimConfigDATA.IMBstTime 'IM加速時間
-            NudArray(10L).value = SimConfigDATA.IMNGTime '惰性飛行時間
-            NudArray(11L).value = SimConfigDATA.IMTurnG1 '旋回段階1加速度
-            NudArray(12L).value = SimConfigDATA.IMTurnG2 '旋回段階2加速度
-            NudArray(13L).value = SimConfigDATA.IMTurnG3 '旋回段階3加速度
-            NudArray(14L).value = SimConfigDATA.IMSKRange '誘導開始距離
-            NudArray(15L).value = SimConfigDATA.IMSKSight '誘導角度
-            NudArray(16L).value = SimConfigDATA.IMSKAlt '誘導高度
-            NudArray(17L).value = SimConfigDATA.IMHA 'IM発射方向方位角
-            NudArray(18L).value = SimConfigDATA.IMLA 'IM発射方向迎角
-            NudArray(19L).value = SimConfigDATA.IMCNAV '誘導補正係数
-            NudArray(20L).value = SimConfigDATA.IMDelay 'IM迎撃反応時間
-            NudArray(21L).value = SimConfigDATA.IMSmpItv '誘導変更時間
-            NudArray(22L).value = SimConfigDATA.RDRange1 'レーダー最大探知距離
-            NudArray(23L).value = SimConfigDATA.RDLat1 'レーダー設置場所緯度
-            NudArray(24L).value = SimConfigDATA.RDLat2 'レーダー設置場所緯度
-            NudArray(25L).value = SimConfigDATA.RDLon1 'レーダー設置場所経度
-            NudArray(26L).value = SimConfigDATA.RDLon2 'レーダー設置場所経度
-            NudArray(27L).value = SimConfigDATA.RDAlt 'レーダー設置場所高度
-            NudArray(28L).value = SimConfigDATA.RDRange2 'レーダー走査距離
-            NudArray(29L).value = SimConfigDATA.RDCalc 'レーダー処理時間
-            NudArray(30L).value = SimConfigDATA.BMLat1 '弾道ミサイル発射地点緯度
-            NudArray(31L).value = SimConfigDATA.BMLat2 '弾道ミサイル発射地点緯度
-            NudArray(32L).value = SimConfigDATA.BMLon1 '弾道ミサイル発射地点経度
-            NudArray(33L).value = SimConfigDATA.BMLon2 '弾道ミサイル発射地点経度
-            NudArray(34L).value = SimConfigDATA.BMAlt 'BM発射地点高度
-            NudArray(35L).value = SimConfigDATA.BMVlc 'BM発射速度（初速）
-            NudArray(36L).value = SimConfigDATA.BMDia 'BM直径
-            NudArray(37L).value = SimConfigDATA.BMMass 'BM質量
-            NudArray(38L).value = SimConfigDATA.BMCd 'BM抗力係数
-            NudArray(39L).value = SimConfigDATA.BMBstG 'BM加速度
-            NudArray(40L).value = SimConfigDATA.BMBstTime 'BM加速時間
-            NudArray(41L).value = SimConfigDATA.BMThrustGLRUD
-            NudArray(42L).value = SimConfigDATA.BMThrustForward
-            NudArray(43L).value = SimConfigDATA.BMThrustBackward
-            NudArray(44L).value = SimConfigDATA.BMHA 'BM発射方向方位角
-            NudArray(45L).value = SimConfigDATA.BMLA 'BM発射方向迎角
+            NudArray(NUDINDEX_IMLAT1).value = SimConfigDATA.IMLat1 'IM着弾地点緯度
+            NudArray(NUDINDEX_IMLAT2).value = SimConfigDATA.IMLat2 'IM着弾地点緯度
+            NudArray(NUDINDEX_IMLON1).value = SimConfigDATA.IMLon1 'IM着弾地点経度
+            NudArray(NUDINDEX_IMLON2).value = SimConfigDATA.IMLon2 'IM着弾地点経度
+            NudArray(NUDINDEX_IMDIA).value = SimConfigDATA.IMDia 'IM直径
+            NudArray(NUDINDEX_IMMASS).value = SimConfigDATA.IMMass 'IM質量
+            NudArray(NUDINDEX_IMCD).value = SimConfigDATA.IMCd 'IM抗力係数
+            NudArray(NUDINDEX_IMBSTG).value = SimConfigDATA.IMBstG 'IM加速度
+            NudArray(NUDINDEX_IMBSTTIME).value = SimConfigDATA.IMBstTime 'IM加速時間
+            NudArray(NUDINDEX_IMNGTIME).value = SimConfigDATA.IMNGTime '惰性飛行時間
+            NudArray(NUDINDEX_IMTURNG1).value = SimConfigDATA.IMTurnG1 '旋回段階1加速度
+            NudArray(NUDINDEX_IMTURNG2).value = SimConfigDATA.IMTurnG2 '旋回段階2加速度
+            NudArray(NUDINDEX_IMKWG).value = SimConfigDATA.IMTurnG3 '旋回段階3加速度
+            NudArray(NUDINDEX_IMSRANGE).value = SimConfigDATA.IMSKRange '誘導開始距離
+            NudArray(NUDINDEX_IMSSIGHT).value = SimConfigDATA.IMSKSight '誘導角度
+            NudArray(NUDINDEX_IMSALT).value = SimConfigDATA.IMSKAlt '誘導高度
+            NudArray(NUDINDEX_IMHA).value = SimConfigDATA.IMHA 'IM発射方向方位角
+            NudArray(NUDINDEX_IMLA).value = SimConfigDATA.IMLA 'IM発射方向迎角
+            NudArray(NUDINDEX_IMNAV).value = SimConfigDATA.IMCNAV '誘導補正係数
+            NudArray(NUDINDEX_IMDELAY).value = SimConfigDATA.IMDelay 'IM迎撃反応時間
+            NudArray(NUDINDEX_IMSMPITV).value = SimConfigDATA.IMSmpItv '誘導変更時間
+            NudArray(NUDINDEX_RDRANGE1).value = SimConfigDATA.RDRange1 'レーダー最大探知距離
+            NudArray(NUDINDEX_RDLAT1).value = SimConfigDATA.RDLat1 'レーダー設置場所緯度
+            NudArray(NUDINDEX_RDLAT2).value = SimConfigDATA.RDLat2 'レーダー設置場所緯度
+            NudArray(NUDINDEX_RDLON1).value = SimConfigDATA.RDLon1 'レーダー設置場所経度
+            NudArray(NUDINDEX_RDLON2).value = SimConfigDATA.RDLon2 'レーダー設置場所経度
+            NudArray(NUDINDEX_RDALT).value = SimConfigDATA.RDAlt 'レーダー設置場所高度
+            NudArray(NUDINDEX_RDRANGE2).value = SimConfigDATA.RDRange2 'レーダー走査距離
+            NudArray(NUDINDEX_RDCALC).value = SimConfigDATA.RDCalc 'レーダー処理時間
+            NudArray(NUDINDEX_BMLAT1).value = SimConfigDATA.BMLat1 '弾道ミサイル発射地点緯度
+            NudArray(NUDINDEX_BMLAT2).value = SimConfigDATA.BMLat2 '弾道ミサイル発射地点緯度
+            NudArray(NUDINDEX_BMLON1).value = SimConfigDATA.BMLon1 '弾道ミサイル発射地点経度
+            NudArray(NUDINDEX_BMLON2).value = SimConfigDATA.BMLon2 '弾道ミサイル発射地点経度
+            NudArray(NUDINDEX_BMALT).value = SimConfigDATA.BMAlt 'BM発射地点高度
+            NudArray(NUDINDEX_BMVLC).value = SimConfigDATA.BMVlc 'BM発射速度（初速）
+            NudArray(NUDINDEX_BMDIA).value = SimConfigDATA.BMDia 'BM直径
+            NudArray(NUDINDEX_BMMASS).value = SimConfigDATA.BMMass 'BM質量
+            NudArray(NUDINDEX_BMCD).value = SimConfigDATA.BMCd 'BM抗力係数
+            NudArray(NUDINDEX_BMBSTG).value = SimConfigDATA.BMBstG 'BM加速度
+            NudArray(NUDINDEX_BMBSTTIME).value = SimConfigDATA.BMBstTime 'BM加速時間
+            NudArray(NUDINDEX_BMTURNG).value = SimConfigDATA.BMThrustGLRUD
+            NudArray(NUDINDEX_BMACCELG).value = SimConfigDATA.BMThrustForward
+            NudArray(NUDINDEX_BMBRAKEG).value = SimConfigDATA.BMThrustBackward
+            NudArray(NUDINDEX_BMHA).value = SimConfigDATA.BMHA 'BM発射方向方位角
+            NudArray(NUDINDEX_BMLA).value = SimConfigDATA.BMLA 'BM発射方向迎角
             ' Index 46 is not part of the loaded settings, so it keeps its current value.
-            NudArray(47L).value = SimConfigDATA.HitThreshold '命中判定距離
+            NudArray(NUDINDEX_HITTHRESH).value = SimConfigDATA.HitThreshold '命中判定距離
 
             ' SelectedIndex throws for an index outside the list. The catch then skips every
             ' assignment after it, so those controls keep their current values.
@@ -125,52 +125,52 @@ Partial Public Class FormStart
     ''' <summary>The current settings, as a run and a settings file keep them.</summary>
     Friend Function GetSimConfig() As SimConfig
         Dim SimSetting As SimConfig
-        SimSetting.IMLat1 = NudArray(1).value
-        SimSetting.IMLat2 = NudArray(2).value
-        SimSetting.IMLon1 = NudArray(3).value
-        SimSetting.IMLon2 = NudArray(4).value
-        SimSetting.IMDia = NudArray(5).value
-        SimSetting.IMMass = NudArray(6).value
-        SimSetting.IMCd = NudArray(7).value
-        SimSetting.IMBstG = NudArray(8).value
-        SimSetting.IMBstTime = NudArray(9).value
-        SimSetting.IMNGTime = NudArray(10).value
-        SimSetting.IMTurnG1 = NudArray(11).value
-        SimSetting.IMTurnG2 = NudArray(12).value
-        SimSetting.IMTurnG3 = NudArray(13).value
-        SimSetting.IMSKRange = NudArray(14).value
-        SimSetting.IMSKSight = NudArray(15).value
-        SimSetting.IMSKAlt = NudArray(16).value
-        SimSetting.IMHA = NudArray(17).value
-        SimSetting.IMLA = NudArray(18).value
-        SimSetting.IMCNAV = NudArray(19).value
-        SimSetting.IMDelay = NudArray(20).value
-        SimSetting.IMSmpItv = NudArray(21).value
-        SimSetting.RDRange1 = NudArray(22).value
-        SimSetting.RDLat1 = NudArray(23).value
-        SimSetting.RDLat2 = NudArray(24).value
-        SimSetting.RDLon1 = NudArray(25).value
-        SimSetting.RDLon2 = NudArray(26).value
-        SimSetting.RDAlt = NudArray(27).value
-        SimSetting.RDRange2 = NudArray(28).value
-        SimSetting.RDCalc = NudArray(29).value
-        SimSetting.BMLat1 = NudArray(30).value
-        SimSetting.BMLat2 = NudArray(31).value
-        SimSetting.BMLon1 = NudArray(32).value
-        SimSetting.BMLon2 = NudArray(33).value
-        SimSetting.BMAlt = NudArray(34).value
-        SimSetting.BMVlc = NudArray(35).value
-        SimSetting.BMDia = NudArray(36).value
-        SimSetting.BMMass = NudArray(37).value
-        SimSetting.BMCd = NudArray(38).value
-        SimSetting.BMBstG = NudArray(39).value
-        SimSetting.BMBstTime = NudArray(40).value
-        SimSetting.BMThrustGLRUD = NudArray(41).value
-        SimSetting.BMThrustForward = NudArray(42).value
-        SimSetting.BMThrustBackward = NudArray(43).value
-        SimSetting.BMHA = NudArray(44).value
-        SimSetting.BMLA = NudArray(45).value
-        SimSetting.HitThreshold = NudArray(47).value
+        SimSetting.IMLat1 = NudArray(NUDINDEX_IMLAT1).value
+        SimSetting.IMLat2 = NudArray(NUDINDEX_IMLAT2).value
+        SimSetting.IMLon1 = NudArray(NUDINDEX_IMLON1).value
+        SimSetting.IMLon2 = NudArray(NUDINDEX_IMLON2).value
+        SimSetting.IMDia = NudArray(NUDINDEX_IMDIA).value
+        SimSetting.IMMass = NudArray(NUDINDEX_IMMASS).value
+        SimSetting.IMCd = NudArray(NUDINDEX_IMCD).value
+        SimSetting.IMBstG = NudArray(NUDINDEX_IMBSTG).value
+        SimSetting.IMBstTime = NudArray(NUDINDEX_IMBSTTIME).value
+        SimSetting.IMNGTime = NudArray(NUDINDEX_IMNGTIME).value
+        SimSetting.IMTurnG1 = NudArray(NUDINDEX_IMTURNG1).value
+        SimSetting.IMTurnG2 = NudArray(NUDINDEX_IMTURNG2).value
+        SimSetting.IMTurnG3 = NudArray(NUDINDEX_IMKWG).value
+        SimSetting.IMSKRange = NudArray(NUDINDEX_IMSRANGE).value
+        SimSetting.IMSKSight = NudArray(NUDINDEX_IMSSIGHT).value
+        SimSetting.IMSKAlt = NudArray(NUDINDEX_IMSALT).value
+        SimSetting.IMHA = NudArray(NUDINDEX_IMHA).value
+        SimSetting.IMLA = NudArray(NUDINDEX_IMLA).value
+        SimSetting.IMCNAV = NudArray(NUDINDEX_IMNAV).value
+        SimSetting.IMDelay = NudArray(NUDINDEX_IMDELAY).value
+        SimSetting.IMSmpItv = NudArray(NUDINDEX_IMSMPITV).value
+        SimSetting.RDRange1 = NudArray(NUDINDEX_RDRANGE1).value
+        SimSetting.RDLat1 = NudArray(NUDINDEX_RDLAT1).value
+        SimSetting.RDLat2 = NudArray(NUDINDEX_RDLAT2).value
+        SimSetting.RDLon1 = NudArray(NUDINDEX_RDLON1).value
+        SimSetting.RDLon2 = NudArray(NUDINDEX_RDLON2).value
+        SimSetting.RDAlt = NudArray(NUDINDEX_RDALT).value
+        SimSetting.RDRange2 = NudArray(NUDINDEX_RDRANGE2).value
+        SimSetting.RDCalc = NudArray(NUDINDEX_RDCALC).value
+        SimSetting.BMLat1 = NudArray(NUDINDEX_BMLAT1).value
+        SimSetting.BMLat2 = NudArray(NUDINDEX_BMLAT2).value
+        SimSetting.BMLon1 = NudArray(NUDINDEX_BMLON1).value
+        SimSetting.BMLon2 = NudArray(NUDINDEX_BMLON2).value
+        SimSetting.BMAlt = NudArray(NUDINDEX_BMALT).value
+        SimSetting.BMVlc = NudArray(NUDINDEX_BMVLC).value
+        SimSetting.BMDia = NudArray(NUDINDEX_BMDIA).value
+        SimSetting.BMMass = NudArray(NUDINDEX_BMMASS).value
+        SimSetting.BMCd = NudArray(NUDINDEX_BMCD).value
+        SimSetting.BMBstG = NudArray(NUDINDEX_BMBSTG).value
+        SimSetting.BMBstTime = NudArray(NUDINDEX_BMBSTTIME).value
+        SimSetting.BMThrustGLRUD = NudArray(NUDINDEX_BMTURNG).value
+        SimSetting.BMThrustForward = NudArray(NUDINDEX_BMACCELG).value
+        SimSetting.BMThrustBackward = NudArray(NUDINDEX_BMBRAKEG).value
+        SimSetting.BMHA = NudArray(NUDINDEX_BMHA).value
+        SimSetting.BMLA = NudArray(NUDINDEX_BMLA).value
+        SimSetting.HitThreshold = NudArray(NUDINDEX_HITTHRESH).value
         SimSetting.CBoxIMSelect = CBoxIM.SelectedIndex
         SimSetting.CBoxIMLatSelect = CBoxIMLat.SelectedIndex
         SimSetting.CBoxIMLonSelect = CBoxIMLon.SelectedIndex
@@ -241,7 +241,7 @@ Partial Public Class FormStart
         tmpCamDist = CamDist
         tmpGazeMoveMode = GazeMoveMode
 
-        ModeDistance = 1
+        ModeDistance = DISTANCE_NOPOS
         ' The timers are stopped before DxLib is torn down, so no tick runs while the library is
         ' between ending and restarting.
         Timer1.Enabled = False
@@ -275,7 +275,7 @@ Partial Public Class FormStart
         ChkBoxArray.Clear()
 
         '早く表示ができるように、スケールを小さくする
-        ModeDistance = 1
+        ModeDistance = DISTANCE_NOPOS
         ' These are four clip bounds spaced evenly on a log scale, with each one about 464 times
         ' the next. For example, i=0 gives 1e8, i=1 gives about 215443, i=2 gives about 464, and
         ' i=3 gives 1.
@@ -289,15 +289,15 @@ Partial Public Class FormStart
         AngCHCam = tmpAngCHCam
         PosGaze = tmpPosGaze
         ' Converts radians to degrees. For example, an argh of π/2 gives a longitude of 90.
-        LonGaze = CalcArgForVec(PosGaze).argh * (180 / Math.PI)
-        LatGaze = CalcArgForVec(PosGaze).argv * (180 / Math.PI)
+        LonGaze = CalcArgForVec(PosGaze).argh * R2D
+        LatGaze = CalcArgForVec(PosGaze).argv * R2D
         GazeHdg = tmpGazeHDG
         ' The globe model is placed at the origin, so the normalized gaze position is the local
         ' vertical there.
         CamUpVec = VNormD(PosGaze)
         ' The camera sits CamDist away from the gaze point, along the vector CalcLaunchVec gives
         ' for azimuth π and the vertical camera angle converted to radians.
-        PosCam = VAddD(PosGaze, VScaleD(CalcLaunchVec(PosGaze, Math.PI, AngCVCam * (Math.PI / 180)), CamDist))
+        PosCam = VAddD(PosGaze, VScaleD(CalcLaunchVec(PosGaze, Math.PI, AngCVCam * D2R), CamDist))
         GazeMoveMode = tmpGazeMoveMode
         CBoxMoveMode.SelectedIndex = GazeMoveMode
 
@@ -351,40 +351,40 @@ Partial Public Class FormStart
         CBoxIMLon.SelectedIndex = 0
         ' Only the launch, radar, target and hit-threshold fields are reset here. Indices 5 to 16,
         ' 19 to 21 and 36 to 43 keep their current values.
-        NudArray(1L).value = 33 'IM着弾地点緯度
-        NudArray(2L).value = 0 'IM着弾地点緯度
-        NudArray(3L).value = 136 'IM着弾地点経度
-        NudArray(4L).value = 0 'IM着弾地点経度
-        NudArray(17L).value = 0 'IM発射方向方位角
-        NudArray(18L).value = 90 'IM発射方向迎角
+        NudArray(NUDINDEX_IMLAT1).value = 33 'IM着弾地点緯度
+        NudArray(NUDINDEX_IMLAT2).value = 0 'IM着弾地点緯度
+        NudArray(NUDINDEX_IMLON1).value = 136 'IM着弾地点経度
+        NudArray(NUDINDEX_IMLON2).value = 0 'IM着弾地点経度
+        NudArray(NUDINDEX_IMHA).value = 0 'IM発射方向方位角
+        NudArray(NUDINDEX_IMLA).value = 90 'IM発射方向迎角
         CBoxIMLaunch.SelectedIndex = 0
         CBoxIMControl.SelectedIndex = 0
-        NudArray(22L).value = 1000 'レーダー最大探知距離
+        NudArray(NUDINDEX_RDRANGE1).value = 1000 'レーダー最大探知距離
         CBoxRDLat.SelectedIndex = 0
         CBoxRDLon.SelectedIndex = 0
-        NudArray(23L).value = 31 'レーダー設置場所緯度
-        NudArray(24L).value = 42 'レーダー設置場所緯度
-        NudArray(25L).value = 129 'レーダー設置場所経度
-        NudArray(26L).value = 43 'レーダー設置場所経度
-        NudArray(27L).value = 0.6 'レーダー設置場所高度
-        NudArray(28L).value = 2000 'レーダー走査距離
-        NudArray(29L).value = 60 'レーダー処理時間
+        NudArray(NUDINDEX_RDLAT1).value = 31 'レーダー設置場所緯度
+        NudArray(NUDINDEX_RDLAT2).value = 42 'レーダー設置場所緯度
+        NudArray(NUDINDEX_RDLON1).value = 129 'レーダー設置場所経度
+        NudArray(NUDINDEX_RDLON2).value = 43 'レーダー設置場所経度
+        NudArray(NUDINDEX_RDALT).value = 0.6 'レーダー設置場所高度
+        NudArray(NUDINDEX_RDRANGE2).value = 2000 'レーダー走査距離
+        NudArray(NUDINDEX_RDCALC).value = 60 'レーダー処理時間
         CBoxBM.SelectedIndex = 2
         CBoxBMLat.SelectedIndex = 0
         CBoxBMLon.SelectedIndex = 0
-        NudArray(30L).value = 40 'BM発射地点緯度
-        NudArray(31L).value = 0 'BM発射地点緯度
-        NudArray(32L).value = 126 'BM発射地点経度
-        NudArray(33L).value = 0 'BM発射地点経度
-        NudArray(34L).value = 100.0 'BM発射地点高度
-        NudArray(35L).value = 3000 'BM発射速度
-        NudArray(44L).value = 105.6 'BM発射方向方位角
-        NudArray(45L).value = 6.9 'BM発射方向迎角
+        NudArray(NUDINDEX_BMLAT1).value = 40 'BM発射地点緯度
+        NudArray(NUDINDEX_BMLAT2).value = 0 'BM発射地点緯度
+        NudArray(NUDINDEX_BMLON1).value = 126 'BM発射地点経度
+        NudArray(NUDINDEX_BMLON2).value = 0 'BM発射地点経度
+        NudArray(NUDINDEX_BMALT).value = 100.0 'BM発射地点高度
+        NudArray(NUDINDEX_BMVLC).value = 3000 'BM発射速度
+        NudArray(NUDINDEX_BMHA).value = 105.6 'BM発射方向方位角
+        NudArray(NUDINDEX_BMLA).value = 6.9 'BM発射方向迎角
         CBoxBMPhase.SelectedIndex = 0
         CHKBoxCruise.Checked = False
         CHKBoxDrag.Checked = True
         CHKBoxRotation.Checked = True
-        NudArray(47L).value = 1.0 '命中判定距離
+        NudArray(NUDINDEX_HITTHRESH).value = 1.0 '命中判定距離
     End Sub
 
 End Class

@@ -11,17 +11,17 @@ Partial Public Class FormStart
         ' magnitude goes to the numeric fields.
         With CalcArgForVec(VtxMeasure(1))
             'NUDコントロールにセット
-            NudArray(1L).Value = CInt(Truncate(GetAbs(.argv * (180 / PI))))
-            ' Minutes come from the whole degrees already stored in NudArray(1), so that line must
+            NudArray(NUDINDEX_IMLAT1).Value = CInt(Truncate(GetAbs(.argv * R2D)))
+            ' Minutes come from the whole degrees already stored in NudArray(NUDINDEX_IMLAT1), so that line must
             ' run first. For example, 35.5° gives 35 degrees and 30 minutes.
-            NudArray(2L).Value = CInt(Truncate(60 * (GetAbs(.argv * (180 / PI)) - NudArray(1L).Value)))
+            NudArray(NUDINDEX_IMLAT2).Value = CInt(Truncate(60 * (GetAbs(.argv * R2D) - NudArray(NUDINDEX_IMLAT1).Value)))
             If .argv >= 0 Then
                 CBoxIMLat.SelectedIndex = 0
             Else
                 CBoxIMLat.SelectedIndex = 1
             End If
-            NudArray(3L).Value = CInt(Truncate(GetAbs(.argh * (180 / PI))))
-            NudArray(4L).Value = CInt(Truncate(60 * (GetAbs(.argh * (180 / PI)) - NudArray(3L).Value)))
+            NudArray(NUDINDEX_IMLON1).Value = CInt(Truncate(GetAbs(.argh * R2D)))
+            NudArray(NUDINDEX_IMLON2).Value = CInt(Truncate(60 * (GetAbs(.argh * R2D) - NudArray(NUDINDEX_IMLON1).Value)))
             If .argh >= 0 Then
                 CBoxIMLon.SelectedIndex = 0
             Else
@@ -32,22 +32,22 @@ Partial Public Class FormStart
         '計測モードをオフに
         FlagMeasureContext(0) = False
         FlagMeasureContext(1) = False
-        ModeDistance = 1
+        ModeDistance = DISTANCE_NOPOS
     End Sub
     Private Sub 終点に標的ミサイルを配置ToolStripMenuItem_Click( _
             ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終点に標的ミサイルを配置ToolStripMenuItem.Click
 
         With CalcArgForVec(VtxMeasure(1))
             'NUDコントロールにセット
-            NudArray(30L).Value = CInt(Truncate(GetAbs(.argv * (180 / PI))))
-            NudArray(31L).Value = CInt(Truncate(60 * (GetAbs(.argv * (180 / PI)) - NudArray(30L).Value)))
+            NudArray(NUDINDEX_BMLAT1).Value = CInt(Truncate(GetAbs(.argv * R2D)))
+            NudArray(NUDINDEX_BMLAT2).Value = CInt(Truncate(60 * (GetAbs(.argv * R2D) - NudArray(NUDINDEX_BMLAT1).Value)))
             If .argv >= 0 Then
                 CBoxBMLat.SelectedIndex = 0
             Else
                 CBoxBMLat.SelectedIndex = 1
             End If
-            NudArray(32L).Value = CInt(Truncate(GetAbs(.argh * (180 / PI))))
-            NudArray(33L).Value = CInt(Truncate(60 * (GetAbs(.argh * (180 / PI)) - NudArray(32L).Value)))
+            NudArray(NUDINDEX_BMLON1).Value = CInt(Truncate(GetAbs(.argh * R2D)))
+            NudArray(NUDINDEX_BMLON2).Value = CInt(Truncate(60 * (GetAbs(.argh * R2D) - NudArray(NUDINDEX_BMLON1).Value)))
             If .argh >= 0 Then
                 CBoxBMLon.SelectedIndex = 0
             Else
@@ -58,7 +58,7 @@ Partial Public Class FormStart
         '計測モードをオフに
         FlagMeasureContext(0) = False
         FlagMeasureContext(1) = False
-        ModeDistance = 1
+        ModeDistance = DISTANCE_NOPOS
     End Sub
     Private Sub 終点に外部レーダーを配置ToolStripMenuItem_Click( _
             ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終点に外部レーダーを配置ToolStripMenuItem.Click
@@ -66,15 +66,15 @@ Partial Public Class FormStart
         With CalcArgForVec(VtxMeasure(1))
             'NUDコントロールにセット
             If CBoxIMControl.SelectedIndex <> CONTROLMODE_DIRECT Then
-                NudArray(23L).Value = CInt(Truncate(GetAbs(.argv * (180 / PI))))
-                NudArray(24L).Value = CInt(Truncate(60 * (GetAbs(.argv * (180 / PI)) - NudArray(23L).Value)))
+                NudArray(NUDINDEX_RDLAT1).Value = CInt(Truncate(GetAbs(.argv * R2D)))
+                NudArray(NUDINDEX_RDLAT2).Value = CInt(Truncate(60 * (GetAbs(.argv * R2D) - NudArray(NUDINDEX_RDLAT1).Value)))
                 If .argv >= 0 Then
                     CBoxRDLat.SelectedIndex = 0
                 Else
                     CBoxRDLat.SelectedIndex = 1
                 End If
-                NudArray(25L).Value = CInt(Truncate(GetAbs(.argh * (180 / PI))))
-                NudArray(26L).Value = CInt(Truncate(60 * (GetAbs(.argh * (180 / PI)) - NudArray(25L).Value)))
+                NudArray(NUDINDEX_RDLON1).Value = CInt(Truncate(GetAbs(.argh * R2D)))
+                NudArray(NUDINDEX_RDLON2).Value = CInt(Truncate(60 * (GetAbs(.argh * R2D) - NudArray(NUDINDEX_RDLON1).Value)))
                 If .argh >= 0 Then
                     CBoxRDLon.SelectedIndex = 0
                 Else
@@ -86,7 +86,7 @@ Partial Public Class FormStart
         '計測モードをオフに
         FlagMeasureContext(0) = False
         FlagMeasureContext(1) = False
-        ModeDistance = 1
+        ModeDistance = DISTANCE_NOPOS
     End Sub
 
 #End Region
@@ -100,7 +100,7 @@ Partial Public Class FormStart
         Dim angch_bak As Double = AngCHCam
         Dim camd_bak As Double = CamDist
         Dim mode_bak As Long = GazeMoveMode
-        ModeDistance = 1
+        ModeDistance = DISTANCE_NOPOS
 
         Timer1.Enabled = False
         Timer2.Enabled = False
@@ -122,7 +122,7 @@ Partial Public Class FormStart
         '変数の書き込み処理
         FlagFormLoad = False
         ChkBoxArray.Clear()
-        ModeDistance = 1
+        ModeDistance = DISTANCE_NOPOS
         ReDim ClipDist(3)
         Dim i As Long
         For i = 0 To 3
@@ -133,14 +133,14 @@ Partial Public Class FormStart
         AngCVCam = angcv_bak
         AngCHCam = angch_bak
         PosGaze = posg_bak
-        LonGaze = CalcArgForVec(PosGaze).argh * (180 / PI)
-        LatGaze = CalcArgForVec(PosGaze).argv * (180 / PI)
+        LonGaze = CalcArgForVec(PosGaze).argh * R2D
+        LatGaze = CalcArgForVec(PosGaze).argv * R2D
         GazeHdg = hdgg_bak
         ' The gaze longitude, latitude, up vector and camera position are rebuilt from the
         ' restored values, not restored from copies.
         CamUpVec = VNormD(PosGaze)
         PosCam = VAddD(PosGaze, _
-            VScaleD(CalcLaunchVec(PosGaze, PI, AngCVCam * (PI / 180)), CamDist))
+            VScaleD(CalcLaunchVec(PosGaze, PI, AngCVCam * D2R), CamDist))
         GazeMoveMode = mode_bak
         CBoxMoveMode.SelectedIndex = GazeMoveMode
 

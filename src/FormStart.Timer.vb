@@ -11,9 +11,6 @@ Partial Public Class FormStart
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As System.EventArgs) Handles Timer1.Tick
 
-        Const ToRad As Double = System.Math.PI / 180
-        Const ToDeg As Double = 180 / System.Math.PI
-        Const EarthRadius As Double = 6371000.789927244
 
         'それぞれのベクトル、スカラーの宣言
         Dim TmpMsg(6) As String, VtxTmpR_IM(1) As Double
@@ -128,14 +125,14 @@ Partial Public Class FormStart
         End If
 
         ' Ranges are entered in km, and the shells are built in metres.
-        VtxTmpR_IM(0) = NudArray(22L).Value * 1000
+        VtxTmpR_IM(0) = NudArray(NUDINDEX_RDRANGE1).Value * 1000
         Select Case CBoxIMControl.SelectedIndex
             Case 0
                 ' In control mode 0 the external radar's shell radius is zero, and its shell is
                 ' not drawn.
                 VtxTmpR_IM(1) = 0
             Case Else
-                VtxTmpR_IM(1) = NudArray(28L).value * 1000
+                VtxTmpR_IM(1) = NudArray(NUDINDEX_RDRANGE2).value * 1000
         End Select
 
         CalcRDSphere(VtxTmpR_IM)
@@ -150,13 +147,13 @@ Partial Public Class FormStart
         '弾道の計算
         If CalcTrajectory.IsBusy = False Then
             Dim PrmCalc As MData
-            PrmCalc.Largv = NudArray(45L).value * ToRad
-            ' The input is in multiples of standard gravity, 9.80665 m/s².
-            PrmCalc.BstG = NudArray(39L).value * 9.80665
-            PrmCalc.BstTime = NudArray(40L).value
-            PrmCalc.Cd = NudArray(38L).value
-            PrmCalc.Diameter = NudArray(36L).value / 100
-            PrmCalc.Largh = NudArray(44L).value * ToRad
+            PrmCalc.Largv = NudArray(NUDINDEX_BMLA).value * D2R
+            ' The input is in multiples of standard gravity, GRAVITY.
+            PrmCalc.BstG = NudArray(NUDINDEX_BMBSTG).value * GRAVITY
+            PrmCalc.BstTime = NudArray(NUDINDEX_BMBSTTIME).value
+            PrmCalc.Cd = NudArray(NUDINDEX_BMCD).value
+            PrmCalc.Diameter = NudArray(NUDINDEX_BMDIA).value / 100
+            PrmCalc.Largh = NudArray(NUDINDEX_BMHA).value * D2R
 
             If CHKBoxCruise.Checked = True Then
                 PrmCalc.FlagCM = True
@@ -174,9 +171,9 @@ Partial Public Class FormStart
                 PrmCalc.FlagEarthRot = False
             End If
 
-            PrmCalc.InitialVlc = CDbl(NudArray(35L).value)
+            PrmCalc.InitialVlc = CDbl(NudArray(NUDINDEX_BMVLC).value)
 
-            PrmCalc.Mass = CDbl(NudArray(37L).value)
+            PrmCalc.Mass = CDbl(NudArray(NUDINDEX_BMMASS).value)
 
             PrmCalc.Phase = CBoxBMPhase.SelectedIndex
 
@@ -200,7 +197,7 @@ Partial Public Class FormStart
         'ミニマップのdxlibのカメラの中心を設定
         SetCameraScreenCenterD(MiniMap.Size.Width * 0.5, (MiniMap.Size.Height - 120) * 0.5)
 
-        SetupCamera_Perspective(CSng(45 * ToRad))
+        SetupCamera_Perspective(CSng(45 * D2R))
 
         ' An all-zero vector is treated as the cursor being off the globe. The menu, the end point
         ' and the cursor readouts all test for it.
@@ -269,7 +266,7 @@ Partial Public Class FormStart
             End If
         End If
 
-        If CBoxClickMode.SelectedIndex = 3 And ModeDistance = 2 Then
+        If CBoxClickMode.SelectedIndex = 3 And ModeDistance = DISTANCE_POS1 Then
             ' While the end point is being picked, it follows the cursor unless
             ' FlagMeasureContext(1) is set, so the great circle and the readouts update live.
             If FlagMeasureContext(1) = False Then VtxMeasure(1) = PosCursor3D
@@ -293,14 +290,14 @@ Partial Public Class FormStart
 
                 'ミニマップのdxlibのカメラの中心を設定
                 SetCameraScreenCenterD(MiniMap.Size.Width * 0.5, (MiniMap.Size.Height - 120) * 0.5)
-                SetupCamera_Perspective(CSng(45 * ToRad))
+                SetupCamera_Perspective(CSng(45 * D2R))
 
                 MV1DrawModel(ModelEarth)
                 DrawPrimitive3D(VtxEq, VtxEq.Length, DX_PRIMTYPE_LINESTRIP, DX_NONE_GRAPH, 0)
 
                 If CHKBoxCity.Checked = True Then DrawCity(VtxCity, CityName, PosCam, PosGaze, ModelEarth)
 
-                DrawLine3DD(VGetD(0, 2 * EarthRadius, 0), VGetD(0, -2 * EarthRadius, 0), &H800000UI)
+                DrawLine3DD(VGetD(0, 2 * RADIUS, 0), VGetD(0, -2 * RADIUS, 0), &H800000UI)
 
                 SetDrawBlendMode(DX_BLENDMODE_ALPHA, 160)
                 DrawLine3DD(VtxRDR(1), VGetD(0, 0, 0), &HFF00UI)    '外部レーダーから地球の中心へ線を引く
@@ -347,7 +344,7 @@ Partial Public Class FormStart
                     If FlagCMforCalc = False Then
                         DrawCross3D(VtxTrajectTop, PosCam, PosGaze, &HFF7F00, 0)    '頂点表示
                         '頂点の高度を表示
-                        DrawStringWithFont3D(VtxTrajectTop, 5, -5, PosCam, PosGaze, ((VSizeD(VtxTrajectTop) - EarthRadius) * 0.001).ToString("0"), Font2, &HFF7F00, 0, ModelEarth)
+                        DrawStringWithFont3D(VtxTrajectTop, 5, -5, PosCam, PosGaze, ((VSizeD(VtxTrajectTop) - RADIUS) * 0.001).ToString("0"), Font2, &HFF7F00, 0, ModelEarth)
                     End If
                 End If
                 DrawCircle3D(VtxBMIni, PosCam, PosGaze, 1, &HFFFF00, 0)
@@ -403,7 +400,7 @@ Partial Public Class FormStart
                 Else
                     DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 37, "射程:N/A", &HFFFFFFUI, Font2)
                 End If
-                DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 49, "高度:" & ((VSizeD(VtxTrajectTop) - EarthRadius) * 0.001).ToString("0.000") & "km", &HFFFFFFUI, Font2)
+                DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 49, "高度:" & ((VSizeD(VtxTrajectTop) - RADIUS) * 0.001).ToString("0.000") & "km", &HFFFFFFUI, Font2)
                 DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 61, "飛翔時間:" & FlightTime.ToString("0.0") & "秒", &HFFFFFFUI, Font2)
             End If
             DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 25, "中心の位置", &HFFFFFFUI, Font2)
@@ -416,15 +413,15 @@ Partial Public Class FormStart
             End If
             DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 85, "始点から終点までの方位と距離", &HFFFFFFUI, Font2)
             If CBoxClickMode.SelectedIndex = 3 Then
-                If ModeDistance <> 1 Then
+                If ModeDistance <> DISTANCE_NOPOS Then
                     Select Case ModeDistance
                         Case 2
                             If PosCursor3D.x <> 0.0# Or PosCursor3D.y <> 0.0# Or PosCursor3D.z <> 0.0# Then
-                                DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 97, "方位:" & (GetDirectionFrom1to2(VtxMeasure(0), VtxMeasure(1)) * ToDeg).ToString("0.0") & "度", &HFFFFFFUI, Font2)
+                                DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 97, "方位:" & (GetDirectionFrom1to2(VtxMeasure(0), VtxMeasure(1)) * R2D).ToString("0.0") & "度", &HFFFFFFUI, Font2)
                                 DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 109, "距離:" & (GetDownrangeBetween2Pnt(VtxMeasure(0), VtxMeasure(1)) * 0.001).ToString("0.0") & "km", &HFFFFFFUI, Font2)
                             End If
                         Case 3
-                            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 97, "方位:" & (GetDirectionFrom1to2(VtxMeasure(0), VtxMeasure(1)) * ToDeg).ToString("0.0") & "度", &HFFFFFFUI, Font2)
+                            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 97, "方位:" & (GetDirectionFrom1to2(VtxMeasure(0), VtxMeasure(1)) * R2D).ToString("0.0") & "度", &HFFFFFFUI, Font2)
                             DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 109, "距離:" & (GetDownrangeBetween2Pnt(VtxMeasure(0), VtxMeasure(1)) * 0.001).ToString("0.0") & "km", &HFFFFFFUI, Font2)
                     End Select
                 End If

@@ -348,9 +348,6 @@ Partial Public Class MD
     ''' VtxRDR(1) for the ranges in VtxTmpR_IM (metres; 0 draws no shell).
     ''' </summary>
     Public Shared Sub CalcRDSphere(ByVal VtxTmpR_IM() As Double)
-        Const ToRad As Double = System.Math.PI / 180
-        Const ToDeg As Double = 180 / System.Math.PI
-        Const EarthRadius As Double = 6371000.789927244
         Dim VtxTmpmag As Double, VtxTmpR As Double
         Dim VtxIM1 As Double
         Dim K As Long
@@ -363,7 +360,7 @@ Partial Public Class MD
             If VtxTmpmag <= 0.0# Then VtxTmpmag = 0.0#
             VtxTmpR = System.Math.Sqrt(VtxTmpmag)
             ' A shell whose radius is within VtxTmpR is built as a full sphere. A larger one is
-            ' cut off below the radar at the direction tangent to the EarthRadius sphere.
+            ' cut off below the radar at the direction tangent to the RADIUS sphere.
             If VtxTmpR_IM(I) <= VtxTmpR Then
                 Nvtl(I) = 10
                 ' And binds tighter than Or, so this reads I = 0 Or (I = 1 And Nvtl(1) > Nvtl(0)).
@@ -377,17 +374,17 @@ Partial Public Class MD
                 ' layout.
                 For J = 0 To Nvtl(I)
                     For K = 0 To 20
-                        VtxRDSphere(I, K, J) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), K * 18.0# * ToRad, (90.0# - J * 18.0#) * ToRad), VtxTmpR_IM(I)))
+                        VtxRDSphere(I, K, J) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), K * 18.0# * D2R, (90.0# - J * 18.0#) * D2R), VtxTmpR_IM(I)))
                     Next
                 Next
             Else     '条件に当てはまらない場合
                 ' This gives the angle in degrees from straight up to the line tangent to the
-                ' EarthRadius sphere. The ratio is capped at 1 so Acos stays defined when the
+                ' RADIUS sphere. The ratio is capped at 1 so Acos stays defined when the
                 ' radar is inside that sphere. Example: a radar on the surface gives 90; at twice
-                ' EarthRadius, Acos(0.5) = 60, giving 150.
-                VtxIM1 = EarthRadius / VSizeD(VtxRDR(I))
+                ' RADIUS, Acos(0.5) = 60, giving 150.
+                VtxIM1 = RADIUS / VSizeD(VtxRDR(I))
                 If VtxIM1 > 1 Then VtxIM1 = 1
-                VtxIM1 = 90 + System.Math.Acos(VtxIM1) * ToDeg
+                VtxIM1 = 90 + System.Math.Acos(VtxIM1) * R2D
                 ' The result ranges from 6 to 11 because VtxIM1 lies in 90..180. For 150:
                 ' Ceiling(8.33) + 1 = 10. Regular rings 0..8 reach -54°, ring 9 is at the tangent
                 ' elevation -60°, and ring 10 repeats that direction at the shorter length
@@ -398,11 +395,11 @@ Partial Public Class MD
                 For J = 0 To 20
                     For K = 0 To Nvtl(I)
                         If K < Nvtl(I) - 1 Then
-                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * ToRad, (90.0# - K * 18.0#) * ToRad), VtxTmpR_IM(I)))
+                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * D2R, (90.0# - K * 18.0#) * D2R), VtxTmpR_IM(I)))
                         ElseIf K = Nvtl(I) - 1 Then
-                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * ToRad, System.Math.PI / 2 - VtxIM1 * ToRad), VtxTmpR_IM(I)))
+                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * D2R, System.Math.PI / 2 - VtxIM1 * D2R), VtxTmpR_IM(I)))
                         Else
-                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * ToRad, System.Math.PI / 2 - VtxIM1 * ToRad), VtxTmpR))
+                            VtxRDSphere(I, J, K) = VAddD(VtxRDR(I), VScaleD(CalcLaunchVec(VtxRDR(I), J * 18.0# * D2R, System.Math.PI / 2 - VtxIM1 * D2R), VtxTmpR))
                         End If
                     Next
                 Next
