@@ -27,16 +27,16 @@ Partial Public Class MD
     ''' speed along a great circle.
     ''' </summary>
     Public Shared Function CalcBMCourse(ByVal BMParam As MData, ByVal TimeStep As Double) As BMResult
-        Dim DCam As Double                          '計算上の地球からの飛翔体の距離
+        Dim DistCenter As Double                          '計算上の地球からの飛翔体の距離
         Dim dAng As Double
-        Dim VWLp As DX.VECTOR_D                     '外積用一時格納変数
+        Dim PitchAxis As DX.VECTOR_D                     '外積用一時格納変数
         Dim VecLaunch As DX.VECTOR_D
         Dim VecCB, VecAB As DX.VECTOR_D
         Dim VecGravity, VecCentri, VecCoriolis, VecAero, VecAccel As DX.VECTOR_D
-        Dim GravityFactor, BrkC2 As Double
+        Dim GravityFactor, DragFactor As Double
         Dim DistTop As Double
         Dim TimeTop As Long
-        Dim BrkC1 As Long
+        Dim BoostSteps As Long
         Dim CalcTimes As Long
         Dim VTgt As DX.VECTOR_D
 
@@ -47,7 +47,7 @@ Partial Public Class MD
 
         CalcTimes = 0
         ' Number of boost steps; 60 s at a TimeStep of 0.1 is 600 steps.
-        BrkC1 = CLng(BMParam.BstTime / TimeStep)
+        BoostSteps = CLng(BMParam.BstTime / TimeStep)
 
         '初期位置
         CalcBMCourse.PosTjct(0) = BMParam.PosIni
@@ -61,25 +61,25 @@ Partial Public Class MD
             CalcBMCourse.PosTop = BMParam.PosIni
             ' dAng is the angle from vertical to the launch direction, shared over the boost
             ' steps. A 45-degree elevation over 600 steps turns the thrust 0.075 degrees per step.
-            dAng = Math.Acos(VGetCosD(CalcLaunchVec(BMParam.PosIni, 0, PI_HALF), CalcLaunchVec(BMParam.PosIni, BMParam.Largh, BMParam.Largv))) / BrkC1
+            dAng = Math.Acos(VGetCosD(CalcLaunchVec(BMParam.PosIni, 0, PI_HALF), CalcLaunchVec(BMParam.PosIni, BMParam.Largh, BMParam.Largv))) / BoostSteps
             ' The pitch-over axis is perpendicular to both the local vertical and the horizontal
             ' launch bearing.
-            VWLp = VCrossD(BMParam.PosIni, CalcLaunchVec(BMParam.PosIni, BMParam.Largh, 0))
-            ' BrkC2 = -(PI/8) d^2 Cd / m, i.e. -Cd*A/(2m) with A = PI d^2/4, and drag acceleration
-            ' is BrkC2 * density * v^2. For d = 1 m, Cd = 0.5 and m = 1000 kg at sea level and
+            PitchAxis = VCrossD(BMParam.PosIni, CalcLaunchVec(BMParam.PosIni, BMParam.Largh, 0))
+            ' DragFactor = -(PI/8) d^2 Cd / m, i.e. -Cd*A/(2m) with A = PI d^2/4, and drag acceleration
+            ' is DragFactor * density * v^2. For d = 1 m, Cd = 0.5 and m = 1000 kg at sea level and
             ' 1000 m/s, this is about -240 m/s^2.
-            BrkC2 = (-0.125 * PI * BMParam.Diameter * BMParam.Diameter * BMParam.Cd / BMParam.Mass)
+            DragFactor = (-0.125 * PI * BMParam.Diameter * BMParam.Diameter * BMParam.Cd / BMParam.Mass)
             ' A start after boost gets InitialVlc along the launch direction and no thrust. A
             ' boost start begins at rest with thrust BstG pointing straight up.
             If BMParam.Phase <> PHASE_BOOST Then
                 BMParam.BstG = 0
-                BrkC1 = 0
+                BoostSteps = 0
 
                 VecLaunch = CalcLaunchVec(BMParam.PosIni, BMParam.Largh, BMParam.Largv)
                 VecCB = VScaleD(VecLaunch, BMParam.InitialVlc)
             Else
                 VecCB = VGetD(0, 0, 0)
-                BrkC1 = CLng(BMParam.BstTime / TimeStep)    '時間[s] * 1/(ステップ数単位[s])= (時間数の単位変換)    
+                BoostSteps = CLng(BMParam.BstTime / TimeStep)    '時間[s] * 1/(ステップ数単位[s])= (時間数の単位変換)    
                 ' BstG is added to the acceleration unchanged, so it must be given in m/s^2.
                 VecAB = VScaleD(CalcLaunchVec(BMParam.PosIni, BMParam.Largh, PI_HALF), BMParam.BstG)
             End If
@@ -91,18 +91,18 @@ Partial Public Class MD
                     CalcBMCourse.PosSurface(CalcTimes) = GetSurfacePos(CalcBMCourse.PosTjct(CalcTimes))
                 End If
 
-                DCam = VSizeD(CalcBMCourse.PosTjct(CalcTimes))
+                DistCenter = VSizeD(CalcBMCourse.PosTjct(CalcTimes))
 
                 '頂点到達時の位置・時刻を更新
-                If DistTop < DCam Then
-                    DistTop = DCam                      '位置[m]
+                If DistTop < DistCenter Then
+                    DistTop = DistCenter                      '位置[m]
                     TimeTop = CalcTimes                 '時刻
                     CalcBMCourse.PosTop = CalcBMCourse.PosTjct(CalcTimes) '頂点位置
                 End If
 
                 VecAccel = VGetD(0, 0, 0)
                 ' -GM/r^3 times the position vector gives GM/r^2 toward the centre.
-                GravityFactor = -GM / (DCam * DCam * DCam)
+                GravityFactor = -GM / (DistCenter * DistCenter * DistCenter)
 
                 VecGravity = VScaleD(CalcBMCourse.PosTjct(CalcTimes), GravityFactor) '重力加速度項
 
@@ -116,25 +116,25 @@ Partial Public Class MD
                     VecCoriolis = VGetD(0, 0, 0)
                 End If
 
-                If BMParam.Phase = PHASE_BOOST AndAlso CalcTimes <= BrkC1 Then
+                If BMParam.Phase = PHASE_BOOST AndAlso CalcTimes <= BoostSteps Then
                     If CalcTimes > 0 Then
                         ' The thrust turns by dAng on every step after the first, reaching the
                         ' launch elevation at the last boost step.
-                        VecAB = VRotQD(VecAB, VWLp, dAng)
+                        VecAB = VRotQD(VecAB, PitchAxis, dAng)
                     End If
                     VecAero = VGetD(0, 0, 0)
 
                 Else
                     VecAB = VGetD(0, 0, 0)
                     ' Drag applies only after boost and only within the ATOMOSPHERE radius.
-                    If BMParam.FlagAeroBrake AndAlso DCam <= ATOMOSPHERE Then
+                    If BMParam.FlagAeroBrake AndAlso DistCenter <= ATOMOSPHERE Then
                         If CalcTimes > 0 Then
                             ' Drag acts against the velocity. At step 0 of a non-boost start the
                             ' launch direction stands in for it; boost starts never reach this
                             ' branch at step 0.
-                            VecAero = VScaleD(VNormD(VecCB), (BrkC2 * CalcDensity(DCam) * VSquareSizeD(VecCB)))
+                            VecAero = VScaleD(VNormD(VecCB), (DragFactor * CalcDensity(DistCenter) * VSquareSizeD(VecCB)))
                         Else
-                            VecAero = VScaleD(VecLaunch, (BrkC2 * CalcDensity(DCam) * VSquareSizeD(VecCB)))
+                            VecAero = VScaleD(VecLaunch, (DragFactor * CalcDensity(DistCenter) * VSquareSizeD(VecCB)))
                         End If
                     Else
                         VecAero = VGetD(0, 0, 0)
@@ -151,18 +151,18 @@ Partial Public Class MD
 
                 ' The loop stops at the first step at or below RADIUS, or at the step cap.
                 CalcTimes = CalcTimes + 1
-            Loop Until DCam <= RADIUS OrElse CalcTimes = MAX_FLIGHT_TIME + 1
+            Loop Until DistCenter <= RADIUS OrElse CalcTimes = MAX_FLIGHT_TIME + 1
         Else
             ' The cruise path keeps PosIni's radius and always runs to the step cap; FlagHit stays
             ' False.
-            VWLp = CalcLaunchVec(BMParam.PosIni, BMParam.Largh, 0)
-            VecAB = VCrossD(BMParam.PosIni, VWLp)
+            PitchAxis = CalcLaunchVec(BMParam.PosIni, BMParam.Largh, 0)
+            VecAB = VCrossD(BMParam.PosIni, PitchAxis)
             ' Angle turned per step: the arc length InitialVlc * TimeStep over the launch radius.
             ' At 250 m/s for 0.1 s near the surface this is about 3.9e-6 rad.
-            BrkC2 = (BMParam.InitialVlc * TimeStep / VSizeD(BMParam.PosIni))
+            DragFactor = (BMParam.InitialVlc * TimeStep / VSizeD(BMParam.PosIni))
             Do
                 If CalcTimes > 0 Then
-                    CalcBMCourse.PosTjct(CalcTimes) = VRotQD(CalcBMCourse.PosTjct((CalcTimes - 1)), VecAB, BrkC2)
+                    CalcBMCourse.PosTjct(CalcTimes) = VRotQD(CalcBMCourse.PosTjct((CalcTimes - 1)), VecAB, DragFactor)
                     CalcBMCourse.PosSurface(CalcTimes) = GetSurfacePos(CalcBMCourse.PosTjct(CalcTimes))
                 End If
 
@@ -181,18 +181,18 @@ Partial Public Class MD
 
         If Not BMParam.FlagCM Then
             If (CalcBMCourse.FlightTime > 0) Then
-                ' DammyA is the altitude of the last point above ground and DammyB that of the
+                ' AltAbove is the altitude of the last point above ground and AltBelow that of the
                 ' first point at or below it.
-                Dim DammyA As Double = VSizeD(CalcBMCourse.PosTjct((CalcBMCourse.FlightTime - 1))) - RADIUS
-                Dim DammyB As Double = VSizeD(CalcBMCourse.PosTjct(CalcBMCourse.FlightTime)) - RADIUS
-                If DammyB <= 0 Then     'Calc Terminal Position
-                    DammyB = -DammyB
+                Dim AltAbove As Double = VSizeD(CalcBMCourse.PosTjct((CalcBMCourse.FlightTime - 1))) - RADIUS
+                Dim AltBelow As Double = VSizeD(CalcBMCourse.PosTjct(CalcBMCourse.FlightTime)) - RADIUS
+                If AltBelow <= 0 Then     'Calc Terminal Position
+                    AltBelow = -AltBelow
                     ' The impact point is where altitude crosses zero, interpolated linearly
                     ' between those two points. With 30 m above and 10 m below, it lies three
                     ' quarters of the way from the earlier point to the later one.
-                    VTgt.x = ((CalcBMCourse.PosTjct((CalcBMCourse.FlightTime - 1)).x * DammyB) + (CalcBMCourse.PosTjct(CalcBMCourse.FlightTime).x * DammyA)) / (DammyA + DammyB)
-                    VTgt.y = ((CalcBMCourse.PosTjct((CalcBMCourse.FlightTime - 1)).y * DammyB) + (CalcBMCourse.PosTjct(CalcBMCourse.FlightTime).y * DammyA)) / (DammyA + DammyB)
-                    VTgt.z = ((CalcBMCourse.PosTjct((CalcBMCourse.FlightTime - 1)).z * DammyB) + (CalcBMCourse.PosTjct(CalcBMCourse.FlightTime).z * DammyA)) / (DammyA + DammyB)
+                    VTgt.x = ((CalcBMCourse.PosTjct((CalcBMCourse.FlightTime - 1)).x * AltBelow) + (CalcBMCourse.PosTjct(CalcBMCourse.FlightTime).x * AltAbove)) / (AltAbove + AltBelow)
+                    VTgt.y = ((CalcBMCourse.PosTjct((CalcBMCourse.FlightTime - 1)).y * AltBelow) + (CalcBMCourse.PosTjct(CalcBMCourse.FlightTime).y * AltAbove)) / (AltAbove + AltBelow)
+                    VTgt.z = ((CalcBMCourse.PosTjct((CalcBMCourse.FlightTime - 1)).z * AltBelow) + (CalcBMCourse.PosTjct(CalcBMCourse.FlightTime).z * AltAbove)) / (AltAbove + AltBelow)
                     CalcBMCourse.PosTjct(CalcBMCourse.FlightTime) = VTgt
                     CalcBMCourse.PosSurface(CalcBMCourse.FlightTime) = GetSurfacePos(CalcBMCourse.PosTjct(CalcBMCourse.FlightTime))
                     CalcBMCourse.FlagHit = True

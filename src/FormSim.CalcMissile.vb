@@ -63,7 +63,7 @@ Partial Public Class FormSim
         ' records at 8, 12 and 16.
         ReDim RecordResult.SimRecord(CType(vSim.SkipRate - 1, Integer))
         L2 = vSim.TimeCount + (LOOP_NUMBER * vSim.SkipRate) - 1
-        kAngV = CType(10000 / vSim.SampleItv, Double)
+        kAngV = DT2_INVERSE / vSim.SampleItv
         '#End Region '"DoWork_Initialization"
 
         '#Region "DoWork_MainLoop"
@@ -275,25 +275,25 @@ Partial Public Class FormSim
                 ' Pressing both keys of a pair cancels in the thrust vectors, so 0 is recorded for
                 ' that case too.
                 If vSim.FlagKeyUp = True And vSim.FlagKeyDown = False Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustud = 1
+                    RecordResult.SimRecord(j).StatBM.idxthrustud = BM_THRUST_UP
                 ElseIf vSim.FlagKeyUp = False And vSim.FlagKeyDown = True Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustud = CType(-1, Long)
+                    RecordResult.SimRecord(j).StatBM.idxthrustud = BM_THRUST_DOWN
                 Else
-                    RecordResult.SimRecord(j).StatBM.idxthrustud = 0
+                    RecordResult.SimRecord(j).StatBM.idxthrustud = BM_THRUST_NONE
                 End If
                 If vSim.FlagKeyLeft = True And vSim.FlagKeyRight = False Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustlr = 1
+                    RecordResult.SimRecord(j).StatBM.idxthrustlr = BM_THRUST_LEFT
                 ElseIf vSim.FlagKeyLeft = False And vSim.FlagKeyRight = True Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustlr = CType(-1, Long)
+                    RecordResult.SimRecord(j).StatBM.idxthrustlr = BM_THRUST_RIGHT
                 Else
-                    RecordResult.SimRecord(j).StatBM.idxthrustlr = 0
+                    RecordResult.SimRecord(j).StatBM.idxthrustlr = BM_THRUST_NONE
                 End If
                 If vSim.FlagKeyAccel = True And vSim.FlagKeyBrake = False Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustfb = 1
+                    RecordResult.SimRecord(j).StatBM.idxthrustfb = BM_THRUST_FORWARD
                 ElseIf vSim.FlagKeyAccel = False And vSim.FlagKeyBrake = True Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustfb = CType(-1, Long)
+                    RecordResult.SimRecord(j).StatBM.idxthrustfb = BM_THRUST_BACKWARD
                 Else
-                    RecordResult.SimRecord(j).StatBM.idxthrustfb = 0
+                    RecordResult.SimRecord(j).StatBM.idxthrustfb = BM_THRUST_NONE
                 End If
                 RecordResult.SimRecord(j).FlagEPFinish = m_FlagSKON
                 If m_FlagSKON = False Then
@@ -488,7 +488,7 @@ Partial Public Class FormSim
                 ' energy carried from here on, and after this only drag changes it.
                 If timecount = Timebstend Then  ''モーターの推力終了の瞬間
                     '-----燃え尽きたら大気による減速開始-----
-                    cFGroot = 0.5 * vSim.MassIM * vSim.StatusIM.v * vSim.StatusIM.v - vSim.MassIM * 3.986004418E+14 / kIM 'Mを掛けることによって運動エネルギーに変換
+                    cFGroot = 0.5 * vSim.MassIM * vSim.StatusIM.v * vSim.StatusIM.v - vSim.MassIM * GM / kIM 'Mを掛けることによって運動エネルギーに変換
                 ElseIf vSim.StatusIM.flagbst = False Then   '推力終了後
                     If vSim.FlagAeroBrake = True And kIM <= 6471000.789927244 Then
                         ' cDllFG is negative and has no mass in it, so cDllFG * CalcDensity * v^3
@@ -505,7 +505,7 @@ Partial Public Class FormSim
                     ' cFGroot ≈ -6.0823E+9, and at the same r this gives back about 1000. A
                     ' negative value under the root gives NaN, which is set to 0 so the low-speed
                     ' check at the end stops the run.
-                    vSim.StatusIM.v = Math.Sqrt(cFGroot * vSqToDivide + 2 * 3.986004418E+14 / kIM)
+                    vSim.StatusIM.v = Math.Sqrt(cFGroot * vSqToDivide + GM_DBL / kIM)
                     If Double.IsNaN(vSim.StatusIM.v) = True Then
                         vSim.StatusIM.v = 0
                     End If
@@ -758,25 +758,25 @@ Partial Public Class FormSim
                 RecordResult.SimRecord(j).StatIM = vSim.StatusIM
                 RecordResult.SimRecord(j).StatBM = vSim.StatusBM
                 If vSim.FlagKeyUp = True And vSim.FlagKeyDown = False Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustud = 1
+                    RecordResult.SimRecord(j).StatBM.idxthrustud = BM_THRUST_UP
                 ElseIf vSim.FlagKeyUp = False And vSim.FlagKeyDown = True Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustud = -1
+                    RecordResult.SimRecord(j).StatBM.idxthrustud = BM_THRUST_DOWN
                 Else
-                    RecordResult.SimRecord(j).StatBM.idxthrustud = 0
+                    RecordResult.SimRecord(j).StatBM.idxthrustud = BM_THRUST_NONE
                 End If
                 If vSim.FlagKeyLeft = True And vSim.FlagKeyRight = False Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustlr = 1
+                    RecordResult.SimRecord(j).StatBM.idxthrustlr = BM_THRUST_LEFT
                 ElseIf vSim.FlagKeyLeft = False And vSim.FlagKeyRight = True Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustlr = -1
+                    RecordResult.SimRecord(j).StatBM.idxthrustlr = BM_THRUST_RIGHT
                 Else
-                    RecordResult.SimRecord(j).StatBM.idxthrustlr = 0
+                    RecordResult.SimRecord(j).StatBM.idxthrustlr = BM_THRUST_NONE
                 End If
                 If vSim.FlagKeyAccel = True And vSim.FlagKeyBrake = False Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustfb = 1
+                    RecordResult.SimRecord(j).StatBM.idxthrustfb = BM_THRUST_FORWARD
                 ElseIf vSim.FlagKeyAccel = False And vSim.FlagKeyBrake = True Then
-                    RecordResult.SimRecord(j).StatBM.idxthrustfb = -1
+                    RecordResult.SimRecord(j).StatBM.idxthrustfb = BM_THRUST_BACKWARD
                 Else
-                    RecordResult.SimRecord(j).StatBM.idxthrustfb = 0
+                    RecordResult.SimRecord(j).StatBM.idxthrustfb = BM_THRUST_NONE
                 End If
                 RecordResult.SimRecord(j).AngularV = AngularV
                 RecordResult.SimRecord(j).NearestDistSq = DistNearest

@@ -195,7 +195,7 @@ Partial Public Class FormStart
         SetCameraNearFar(CSng((ClipDist(ClipDist.Length - 1))), CSng(ClipDist(0)))
 
         'ミニマップのdxlibのカメラの中心を設定
-        SetCameraScreenCenterD(MiniMap.Size.Width * 0.5, (MiniMap.Size.Height - 120) * 0.5)
+        SetCameraScreenCenterD(MiniMap.Size.Width * 0.5, (MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP) * 0.5)
 
         SetupCamera_Perspective(CSng(45 * D2R))
 
@@ -289,7 +289,7 @@ Partial Public Class FormStart
                 SetCameraNearFar(CSng(ClipDist(J2 + 1)), CSng(ClipDist(J2)))
 
                 'ミニマップのdxlibのカメラの中心を設定
-                SetCameraScreenCenterD(MiniMap.Size.Width * 0.5, (MiniMap.Size.Height - 120) * 0.5)
+                SetCameraScreenCenterD(MiniMap.Size.Width * 0.5, (MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP) * 0.5)
                 SetupCamera_Perspective(CSng(45 * D2R))
 
                 MV1DrawModel(ModelEarth)
@@ -366,63 +366,63 @@ Partial Public Class FormStart
 
             ' This is the text panel background; the row offsets below are measured from its top
             ' edge.
-            DxLibDLL.DX.DrawBox(0, MiniMap.Size.Height - 120, MiniMap.Size.Width, MiniMap.Size.Height, &H646464UI, 1)
+            DxLibDLL.DX.DrawBox(0, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP, MiniMap.Size.Width, MiniMap.Size.Height, &H646464UI, 1)
 
             '各種諸元等を表示
             Select Case CBoxClickMode.SelectedIndex
                 Case 0, 1
                     ' TmpMsg index: modes 0-2 use their own index, mode 3 adds ModeDistance - 1
                     ' (giving 3, 4 or 5), and mode 4 uses 6.
-                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 1, TmpMsg(CBoxClickMode.SelectedIndex), &HFFFFFFUI, Font2)
+                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 1, TmpMsg(CBoxClickMode.SelectedIndex), &HFFFFFFUI, Font2)
                 Case 2
                     If CBoxIMControl.SelectedIndex <> 0 Then
-                        DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 1, TmpMsg(CBoxClickMode.SelectedIndex), &HFFFFFFUI, Font2)
+                        DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 1, TmpMsg(CBoxClickMode.SelectedIndex), &HFFFFFFUI, Font2)
                     End If
                 Case 3
                     Select Case ModeDistance
                         Case 1
-                            DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 1, TmpMsg(CBoxClickMode.SelectedIndex), &HFFFFFFUI, Font2)
+                            DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 1, TmpMsg(CBoxClickMode.SelectedIndex), &HFFFFFFUI, Font2)
                         Case 2
-                            DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 1, TmpMsg(CBoxClickMode.SelectedIndex + 1), &HFFFFFFUI, Font2)
+                            DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 1, TmpMsg(CBoxClickMode.SelectedIndex + 1), &HFFFFFFUI, Font2)
                         Case 3
-                            DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 1, TmpMsg(CBoxClickMode.SelectedIndex + 2), &HFFFFFFUI, Font2)
+                            DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 1, TmpMsg(CBoxClickMode.SelectedIndex + 2), &HFFFFFFUI, Font2)
                     End Select
                 Case 4
-                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 1, TmpMsg(CBoxClickMode.SelectedIndex + 2), &HFFFFFFUI, Font2)
+                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 1, TmpMsg(CBoxClickMode.SelectedIndex + 2), &HFFFFFFUI, Font2)
             End Select
-            DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 25, "弾道情報", &HFFFFFFUI, Font2)
+            DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 25, "弾道情報", &HFFFFFFUI, Font2)
             If FlagCMforCalc = False Then
                 If FlagBMHit = True Then    '着弾している場合、射程と着弾点を計算して表示する
-                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 37, "射程:" & (DownRange * 0.001).ToString("0.000") & "km", &HFFFFFFUI, Font2)
-                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 85, "着弾点", &HFFFFFFUI, Font2)
-                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 97, GetWorldGeoPos(CnvVecFtoD(VtxBMTrajectory(VtxBMTrajectory.Length - 1).pos), 1).Lat, &HFFFFFFUI, Font2)
-                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 109, GetWorldGeoPos(CnvVecFtoD(VtxBMTrajectory(VtxBMTrajectory.Length - 1).pos), 1).Lon, &HFFFFFFUI, Font2)
+                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 37, "射程:" & (DownRange * 0.001).ToString("0.000") & "km", &HFFFFFFUI, Font2)
+                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 85, "着弾点", &HFFFFFFUI, Font2)
+                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 97, GetWorldGeoPos(CnvVecFtoD(VtxBMTrajectory(VtxBMTrajectory.Length - 1).pos), 1).Lat, &HFFFFFFUI, Font2)
+                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 109, GetWorldGeoPos(CnvVecFtoD(VtxBMTrajectory(VtxBMTrajectory.Length - 1).pos), 1).Lon, &HFFFFFFUI, Font2)
                 Else
-                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 37, "射程:N/A", &HFFFFFFUI, Font2)
+                    DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 37, "射程:N/A", &HFFFFFFUI, Font2)
                 End If
-                DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 49, "高度:" & ((VSizeD(VtxTrajectTop) - RADIUS) * 0.001).ToString("0.000") & "km", &HFFFFFFUI, Font2)
-                DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - 120 + 61, "飛翔時間:" & FlightTime.ToString("0.0") & "秒", &HFFFFFFUI, Font2)
+                DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 49, "高度:" & ((VSizeD(VtxTrajectTop) - RADIUS) * 0.001).ToString("0.000") & "km", &HFFFFFFUI, Font2)
+                DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 61, "飛翔時間:" & FlightTime.ToString("0.0") & "秒", &HFFFFFFUI, Font2)
             End If
-            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 25, "中心の位置", &HFFFFFFUI, Font2)
-            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 37, GetWorldGeoPos(PosGaze, 1).Lat, &HFFFFFFUI, Font2)
-            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 49, GetWorldGeoPos(PosGaze, 1).Lon, &HFFFFFFUI, Font2)
-            DxLibDLL.DX.DrawStringToHandle(230, MiniMap.Size.Height - 120 + 25, "マウスカーソルの位置", &HFFFFFFUI, Font2)
+            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 25, "中心の位置", &HFFFFFFUI, Font2)
+            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 37, GetWorldGeoPos(PosGaze, 1).Lat, &HFFFFFFUI, Font2)
+            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 49, GetWorldGeoPos(PosGaze, 1).Lon, &HFFFFFFUI, Font2)
+            DxLibDLL.DX.DrawStringToHandle(230, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 25, "マウスカーソルの位置", &HFFFFFFUI, Font2)
             If PosCursor3D.x <> 0.0# Or PosCursor3D.y <> 0.0# Or PosCursor3D.z <> 0.0# Then
-                DxLibDLL.DX.DrawStringToHandle(230, MiniMap.Size.Height - 120 + 37, GetWorldGeoPos(PosCursor3D, 1).Lat, &HFFFFFFUI, Font2)
-                DxLibDLL.DX.DrawStringToHandle(230, MiniMap.Size.Height - 120 + 49, GetWorldGeoPos(PosCursor3D, 1).Lon, &HFFFFFFUI, Font2)
+                DxLibDLL.DX.DrawStringToHandle(230, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 37, GetWorldGeoPos(PosCursor3D, 1).Lat, &HFFFFFFUI, Font2)
+                DxLibDLL.DX.DrawStringToHandle(230, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 49, GetWorldGeoPos(PosCursor3D, 1).Lon, &HFFFFFFUI, Font2)
             End If
-            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 85, "始点から終点までの方位と距離", &HFFFFFFUI, Font2)
+            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 85, "始点から終点までの方位と距離", &HFFFFFFUI, Font2)
             If CBoxClickMode.SelectedIndex = 3 Then
                 If ModeDistance <> DISTANCE_NOPOS Then
                     Select Case ModeDistance
                         Case 2
                             If PosCursor3D.x <> 0.0# Or PosCursor3D.y <> 0.0# Or PosCursor3D.z <> 0.0# Then
-                                DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 97, "方位:" & (GetDirectionFrom1to2(VtxMeasure(0), VtxMeasure(1)) * R2D).ToString("0.0") & "度", &HFFFFFFUI, Font2)
-                                DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 109, "距離:" & (GetDownrangeBetween2Pnt(VtxMeasure(0), VtxMeasure(1)) * 0.001).ToString("0.0") & "km", &HFFFFFFUI, Font2)
+                                DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 97, "方位:" & (GetDirectionFrom1to2(VtxMeasure(0), VtxMeasure(1)) * R2D).ToString("0.0") & "度", &HFFFFFFUI, Font2)
+                                DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 109, "距離:" & (GetDownrangeBetween2Pnt(VtxMeasure(0), VtxMeasure(1)) * 0.001).ToString("0.0") & "km", &HFFFFFFUI, Font2)
                             End If
                         Case 3
-                            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 97, "方位:" & (GetDirectionFrom1to2(VtxMeasure(0), VtxMeasure(1)) * R2D).ToString("0.0") & "度", &HFFFFFFUI, Font2)
-                            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - 120 + 109, "距離:" & (GetDownrangeBetween2Pnt(VtxMeasure(0), VtxMeasure(1)) * 0.001).ToString("0.0") & "km", &HFFFFFFUI, Font2)
+                            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 97, "方位:" & (GetDirectionFrom1to2(VtxMeasure(0), VtxMeasure(1)) * R2D).ToString("0.0") & "度", &HFFFFFFUI, Font2)
+                            DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 109, "距離:" & (GetDownrangeBetween2Pnt(VtxMeasure(0), VtxMeasure(1)) * 0.001).ToString("0.0") & "km", &HFFFFFFUI, Font2)
                     End Select
                 End If
             End If

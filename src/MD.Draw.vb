@@ -42,7 +42,7 @@ Partial Public Class MD
         Dim VtxGND As DX.VECTOR_D
         Dim ScreenCenter As System.Drawing.Point
         Dim i As Long
-        Dim Rem1, Rem2, Rem3, Rem4 As Long
+        Dim InfoLeft, InfoTop, StripLeft, StripTop As Long
         Dim Z, X As Integer
         Dim VtxPntT1, VtxPntT2, VtxPntT3, VtxPntT4, VtxPntT5, VtxPntT6, VtxPntT7 As DX.VECTOR_D
         Dim AngcamVBuf As Double
@@ -495,37 +495,37 @@ Partial Public Class MD
                 Case DRAWAREA_SIM
                     DX.DrawBox(0, (FormSim.DispWindow.Size.Height - HEIGHT_INFOAREA_SIM), FormSim.DispWindow.Size.Width, FormSim.DispWindow.Size.Height, COLOR_GRAY, MD_TRUE)
                     DX.DrawBox((FormSim.DispWindow.Size.Width - WIDTH_INFOAREA_SIM), 0, FormSim.DispWindow.Size.Width, FormSim.DispWindow.Size.Height, COLOR_GRAY, MD_TRUE)
-                    ' Rem1 is the left edge of the right panel and Rem4 the top of the bottom
+                    ' InfoLeft is the left edge of the right panel and StripTop the top of the bottom
                     ' panel; the text rows below are offsets from them.
-                    Rem1 = (FormSim.DispWindow.Size.Width - WIDTH_INFOAREA_SIM) + 1
-                    Rem2 = 1
-                    Rem3 = 1
-                    Rem4 = (FormSim.DispWindow.Size.Height - HEIGHT_INFOAREA_SIM) + 1
+                    InfoLeft = (FormSim.DispWindow.Size.Width - WIDTH_INFOAREA_SIM) + 1
+                    InfoTop = 1
+                    StripLeft = 1
+                    StripTop = (FormSim.DispWindow.Size.Height - HEIGHT_INFOAREA_SIM) + 1
                 Case DRAWAREA_REPLAY
                     DX.DrawBox(0, (FormReplay.DispWindow.Size.Height - HEIGHT_INFOAREA_SIM), FormReplay.DispWindow.Size.Width, FormReplay.DispWindow.Size.Height, COLOR_GRAY, MD_TRUE)
                     DX.DrawBox((FormReplay.DispWindow.Size.Width - WIDTH_INFOAREA_SIM), 0, FormReplay.DispWindow.Size.Width, FormReplay.DispWindow.Size.Height, COLOR_GRAY, MD_TRUE)
-                    Rem1 = (FormReplay.DispWindow.Size.Width - WIDTH_INFOAREA_SIM) + 1
-                    Rem2 = 1
-                    Rem3 = 1
-                    Rem4 = (FormReplay.DispWindow.Size.Height - HEIGHT_INFOAREA_SIM) + 1
+                    InfoLeft = (FormReplay.DispWindow.Size.Width - WIDTH_INFOAREA_SIM) + 1
+                    InfoTop = 1
+                    StripLeft = 1
+                    StripTop = (FormReplay.DispWindow.Size.Height - HEIGHT_INFOAREA_SIM) + 1
             End Select
 
             Select Case DrawParam.ModeDistance
                 Case DISTANCE_NOPOS
                     ' Prompts sit one strip height above the bottom panel.
-                    DX.DrawString(1, Rem4 - HEIGHT_INFOAREA_SIM, "地球を左クリック又は右クリックメニューで始点を指定", COLOR_WHITE)
+                    DX.DrawString(1, StripTop - HEIGHT_INFOAREA_SIM, "地球を左クリック又は右クリックメニューで始点を指定", COLOR_WHITE)
                 Case DISTANCE_POS1
-                    DX.DrawString(1, Rem4 - HEIGHT_INFOAREA_SIM, "地球を左クリック又は右クリックメニューで終点を指定", COLOR_WHITE)
+                    DX.DrawString(1, StripTop - HEIGHT_INFOAREA_SIM, "地球を左クリック又は右クリックメニューで終点を指定", COLOR_WHITE)
                     If Not (DrawParam.VtxMeasure(1).x = 0 And DrawParam.VtxMeasure(1).y = 0 And DrawParam.VtxMeasure(1).z = 0) Then
                         ' Bearing in degrees, 0 to 360, from the first point toward the second,
                         ' and great-circle distance on the mean-radius sphere.
-                        DX.DrawString(1, Rem4 - 40, "方位:" & (R2D * GetDirectionFrom1to2(DrawParam.VtxMeasure(0), DrawParam.VtxMeasure(1))).ToString("0.0") & "度", COLOR_WHITE)
-                        DX.DrawString(1, Rem4 - 20, "距離:" & (0.001 * GetDownrangeBetween2Pnt(DrawParam.VtxMeasure(0), DrawParam.VtxMeasure(1))).ToString("0.000") & "km", COLOR_WHITE)
+                        DX.DrawString(1, StripTop - 40, "方位:" & (R2D * GetDirectionFrom1to2(DrawParam.VtxMeasure(0), DrawParam.VtxMeasure(1))).ToString("0.0") & "度", COLOR_WHITE)
+                        DX.DrawString(1, StripTop - 20, "距離:" & (0.001 * GetDownrangeBetween2Pnt(DrawParam.VtxMeasure(0), DrawParam.VtxMeasure(1))).ToString("0.000") & "km", COLOR_WHITE)
                     End If
                 Case DISTANCE_POS2
-                    DX.DrawString(1, Rem4 - HEIGHT_INFOAREA_SIM, "地球を左クリックで始点と終点をリセット", COLOR_WHITE)
-                    DX.DrawString(1, Rem4 - 40, "方位:" & (R2D * GetDirectionFrom1to2(DrawParam.VtxMeasure(0), DrawParam.VtxMeasure(1))).ToString("0.0") & "度", COLOR_WHITE)
-                    DX.DrawString(1, Rem4 - 20, "距離:" & (0.001 * GetDownrangeBetween2Pnt(DrawParam.VtxMeasure(0), DrawParam.VtxMeasure(1))).ToString("0.000") & "km", COLOR_WHITE)
+                    DX.DrawString(1, StripTop - HEIGHT_INFOAREA_SIM, "地球を左クリックで始点と終点をリセット", COLOR_WHITE)
+                    DX.DrawString(1, StripTop - 40, "方位:" & (R2D * GetDirectionFrom1to2(DrawParam.VtxMeasure(0), DrawParam.VtxMeasure(1))).ToString("0.0") & "度", COLOR_WHITE)
+                    DX.DrawString(1, StripTop - 20, "距離:" & (0.001 * GetDownrangeBetween2Pnt(DrawParam.VtxMeasure(0), DrawParam.VtxMeasure(1))).ToString("0.000") & "km", COLOR_WHITE)
             End Select
 
             '**************************************
@@ -534,176 +534,176 @@ Partial Public Class MD
             'BallisticMissile
             'SetName
 
-            DX.DrawStringToHandle(Rem1, Rem2, "標的ミサイル", COLOR_YELLOW, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop, "標的ミサイル", COLOR_YELLOW, Font2)
             ' IdxBM must be a BMINDEX value, 0 to 7.
-            DX.DrawStringToHandle(Rem1, Rem2 + 12, "名称:" & BMName(DrawParam.IdxBM), COLOR_YELLOW, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 12, "名称:" & BMName(DrawParam.IdxBM), COLOR_YELLOW, Font2)
             'SetPos
-            DX.DrawStringToHandle(Rem1, Rem2 + 24, "位置:" & GetWorldGeoPos(DrawParam.StatBM.pos, GEOPOSMODE_LV2).Lat, COLOR_YELLOW, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 36, "　　 " & GetWorldGeoPos(DrawParam.StatBM.pos, GEOPOSMODE_LV2).Lon, COLOR_YELLOW, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 24, "位置:" & GetWorldGeoPos(DrawParam.StatBM.pos, GEOPOSMODE_LV2).Lat, COLOR_YELLOW, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 36, "　　 " & GetWorldGeoPos(DrawParam.StatBM.pos, GEOPOSMODE_LV2).Lon, COLOR_YELLOW, Font2)
             ' Altitude is the distance from the centre minus RADIUS, not height above the model's
             ' terrain.
-            DX.DrawStringToHandle(Rem1, Rem2 + 48, "高度:" & (0.001 * (VSizeD(DrawParam.StatBM.pos) - RADIUS)).ToString("0.000") & "km", COLOR_YELLOW, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 48, "高度:" & (0.001 * (VSizeD(DrawParam.StatBM.pos) - RADIUS)).ToString("0.000") & "km", COLOR_YELLOW, Font2)
             'SetVlc
-            DX.DrawStringToHandle(Rem1, Rem2 + HEIGHT_INFOAREA_SIM, "速度:" & (0.001 * VSizeD(DrawParam.StatBM.vecv)).ToString("0.000") & "km/s", COLOR_YELLOW, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 60, "速度:" & (0.001 * VSizeD(DrawParam.StatBM.vecv)).ToString("0.000") & "km/s", COLOR_YELLOW, Font2)
             'SetHDG
-            DX.DrawStringToHandle(Rem1, Rem2 + 72, "針路:" & (R2D * CalcArgAgainstSurface(DrawParam.StatBM.pos, DrawParam.StatBM.hdg).argh).ToString("0.000") & "度", COLOR_YELLOW, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 84, "仰角:" & (R2D * CalcArgAgainstSurface(DrawParam.StatBM.pos, DrawParam.StatBM.hdg).argv).ToString("0.000") & "度", COLOR_YELLOW, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 72, "針路:" & (R2D * CalcArgAgainstSurface(DrawParam.StatBM.pos, DrawParam.StatBM.hdg).argh).ToString("0.000") & "度", COLOR_YELLOW, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 84, "仰角:" & (R2D * CalcArgAgainstSurface(DrawParam.StatBM.pos, DrawParam.StatBM.hdg).argv).ToString("0.000") & "度", COLOR_YELLOW, Font2)
 
             'IntelliMissile
             'SetName
-            DX.DrawStringToHandle(Rem1, Rem2 + 108, "迎撃ミサイル", COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 108, "迎撃ミサイル", COLOR_CYAN, Font2)
             ' HEIGHT_INFOAREA_MINIMAP serves here as a 120-pixel row offset.
-            DX.DrawStringToHandle(Rem1, Rem2 + HEIGHT_INFOAREA_MINIMAP, "名称:" & IMName(DrawParam.IdxIM), COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 120, "名称:" & IMName(DrawParam.IdxIM), COLOR_CYAN, Font2)
             ' IdxTypeIM must be an IMTYPE value, 0 to 2.
-            DX.DrawStringToHandle(Rem1, Rem2 + 132, "タイプ:" & IMTypeName(DrawParam.IdxTypeIM), COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 132, "タイプ:" & IMTypeName(DrawParam.IdxTypeIM), COLOR_CYAN, Font2)
             'SetPos
-            DX.DrawStringToHandle(Rem1, Rem2 + 144, "位置:" & GetWorldGeoPos(DrawParam.StatIM.pos, GEOPOSMODE_LV2).Lat, COLOR_CYAN, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 156, "　   " & GetWorldGeoPos(DrawParam.StatIM.pos, GEOPOSMODE_LV2).Lon, COLOR_CYAN, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 168, "高度:" & (0.001 * (VSizeD(DrawParam.StatIM.pos) - RADIUS)).ToString("0.000") & "km", COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 144, "位置:" & GetWorldGeoPos(DrawParam.StatIM.pos, GEOPOSMODE_LV2).Lat, COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 156, "　   " & GetWorldGeoPos(DrawParam.StatIM.pos, GEOPOSMODE_LV2).Lon, COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 168, "高度:" & (0.001 * (VSizeD(DrawParam.StatIM.pos) - RADIUS)).ToString("0.000") & "km", COLOR_CYAN, Font2)
             'SetVlc
-            DX.DrawStringToHandle(Rem1, Rem2 + 180, "速度:" & (0.001 * DrawParam.StatIM.v).ToString("0.000") & "km/s", COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 180, "速度:" & (0.001 * DrawParam.StatIM.v).ToString("0.000") & "km/s", COLOR_CYAN, Font2)
             'SetHDG
-            DX.DrawStringToHandle(Rem1, Rem2 + 192, "針路:" & (R2D * CalcArgAgainstSurface(DrawParam.StatIM.pos, DrawParam.StatIM.hdg).argh).ToString("0.000") & "度", COLOR_CYAN, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 204, "仰角:" & (R2D * CalcArgAgainstSurface(DrawParam.StatIM.pos, DrawParam.StatIM.hdg).argv).ToString("0.000") & "度", COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 192, "針路:" & (R2D * CalcArgAgainstSurface(DrawParam.StatIM.pos, DrawParam.StatIM.hdg).argh).ToString("0.000") & "度", COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 204, "仰角:" & (R2D * CalcArgAgainstSurface(DrawParam.StatIM.pos, DrawParam.StatIM.hdg).argv).ToString("0.000") & "度", COLOR_CYAN, Font2)
 
             'SetRadarPos
-            DX.DrawStringToHandle(Rem1, Rem2 + 228, "自己レーダー", COLOR_CYAN, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 240, "位置:" & GetWorldGeoPos(DrawParam.VtxRDR(0), GEOPOSMODE_LV2).Lat, COLOR_CYAN, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 252, "　　 " & GetWorldGeoPos(DrawParam.VtxRDR(0), GEOPOSMODE_LV2).Lon, COLOR_CYAN, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 264, "標高:" & (0.001 * (VSizeD(DrawParam.VtxRDR(0)) - RADIUS)).ToString("0.000") & "km", COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 228, "自己レーダー", COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 240, "位置:" & GetWorldGeoPos(DrawParam.VtxRDR(0), GEOPOSMODE_LV2).Lat, COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 252, "　　 " & GetWorldGeoPos(DrawParam.VtxRDR(0), GEOPOSMODE_LV2).Lon, COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 264, "標高:" & (0.001 * (VSizeD(DrawParam.VtxRDR(0)) - RADIUS)).ToString("0.000") & "km", COLOR_CYAN, Font2)
             ' RDRange is in metres.
-            DX.DrawStringToHandle(Rem1, Rem2 + 276, "探知距離:" & (0.001 * DrawParam.RDRange(0)).ToString("0") & "km", COLOR_CYAN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 276, "探知距離:" & (0.001 * DrawParam.RDRange(0)).ToString("0") & "km", COLOR_CYAN, Font2)
             If DrawParam.FlagFound(0) Then
-                DX.DrawStringToHandle(Rem1, Rem2 + 288, "探知状態:探知", COLOR_CYAN, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 288, "探知状態:探知", COLOR_CYAN, Font2)
             Else
-                DX.DrawStringToHandle(Rem1, Rem2 + 288, "探知状態:未探知", COLOR_CYAN, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 288, "探知状態:未探知", COLOR_CYAN, Font2)
             End If
 
 
-            DX.DrawStringToHandle(Rem1, Rem2 + 312, "外部レーダー", COLOR_YGREEN, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 312, "外部レーダー", COLOR_YGREEN, Font2)
             If DrawParam.ControlMode <> CONTROLMODE_DIRECT Then
                 'SetRadarPos
-                DX.DrawStringToHandle(Rem1, Rem2 + 324, "位置:" & GetWorldGeoPos(DrawParam.VtxRDR(1), GEOPOSMODE_LV2).Lat, COLOR_YGREEN, Font2)
-                DX.DrawStringToHandle(Rem1, Rem2 + 336, "　　 " & GetWorldGeoPos(DrawParam.VtxRDR(1), GEOPOSMODE_LV2).Lon, COLOR_YGREEN, Font2)
-                DX.DrawStringToHandle(Rem1, Rem2 + 348, "標高:" & (0.001 * (VSizeD(DrawParam.VtxRDR(1)) - RADIUS)).ToString("0.000") & "km", COLOR_YGREEN, Font2)
-                DX.DrawStringToHandle(Rem1, Rem2 + 360, "探知距離:" & (0.001 * DrawParam.RDRange(1)).ToString("0") & "km", COLOR_YGREEN, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 324, "位置:" & GetWorldGeoPos(DrawParam.VtxRDR(1), GEOPOSMODE_LV2).Lat, COLOR_YGREEN, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 336, "　　 " & GetWorldGeoPos(DrawParam.VtxRDR(1), GEOPOSMODE_LV2).Lon, COLOR_YGREEN, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 348, "標高:" & (0.001 * (VSizeD(DrawParam.VtxRDR(1)) - RADIUS)).ToString("0.000") & "km", COLOR_YGREEN, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 360, "探知距離:" & (0.001 * DrawParam.RDRange(1)).ToString("0") & "km", COLOR_YGREEN, Font2)
                 If DrawParam.FlagFound(1) Then
-                    DX.DrawStringToHandle(Rem1, Rem2 + 372, "探知状態:探知", COLOR_YGREEN, Font2)
+                    DX.DrawStringToHandle(InfoLeft, InfoTop + 372, "探知状態:探知", COLOR_YGREEN, Font2)
                 Else
-                    DX.DrawStringToHandle(Rem1, Rem2 + 372, "探知状態:未探知", COLOR_YGREEN, Font2)
+                    DX.DrawStringToHandle(InfoLeft, InfoTop + 372, "探知状態:未探知", COLOR_YGREEN, Font2)
                 End If
             End If
 
-            DX.DrawStringToHandle(Rem1, Rem2 + 396, "予想着弾点", COLOR_ORANGE, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 396, "予想着弾点", COLOR_ORANGE, Font2)
             If Not (DrawParam.VtxBMTgt.x = 0 And DrawParam.VtxBMTgt.y = 0 And DrawParam.VtxBMTgt.z = 0) Then
                 'VtxTgt
-                DX.DrawStringToHandle(Rem1, Rem2 + 408, "位置:" & GetWorldGeoPos(DrawParam.VtxBMTgt, GEOPOSMODE_LV2).Lat, COLOR_ORANGE, Font2)
-                DX.DrawStringToHandle(Rem1, Rem2 + 420, "     " & GetWorldGeoPos(DrawParam.VtxBMTgt, GEOPOSMODE_LV2).Lon, COLOR_ORANGE, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 408, "位置:" & GetWorldGeoPos(DrawParam.VtxBMTgt, GEOPOSMODE_LV2).Lat, COLOR_ORANGE, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 420, "     " & GetWorldGeoPos(DrawParam.VtxBMTgt, GEOPOSMODE_LV2).Lon, COLOR_ORANGE, Font2)
             End If
 
-            DX.DrawStringToHandle(Rem1, Rem2 + 444, "予想迎撃点", COLOR_LRED, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 444, "予想迎撃点", COLOR_LRED, Font2)
             If Not (DrawParam.VtxEngPnt.x = 0 And DrawParam.VtxEngPnt.y = 0 And DrawParam.VtxEngPnt.z = 0) Then
                 'VtxEngPnt
-                DX.DrawStringToHandle(Rem1, Rem2 + 456, "位置:" & GetWorldGeoPos(DrawParam.VtxEngPnt, GEOPOSMODE_LV2).Lat, COLOR_LRED, Font2)
-                DX.DrawStringToHandle(Rem1, Rem2 + 468, "     " & GetWorldGeoPos(DrawParam.VtxEngPnt, GEOPOSMODE_LV2).Lon, COLOR_LRED, Font2)
-                DX.DrawStringToHandle(Rem1, Rem2 + 480, "高度:" & (0.001 * (VSizeD(DrawParam.VtxEngPnt) - RADIUS)).ToString("0.000") & "km", COLOR_LRED, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 456, "位置:" & GetWorldGeoPos(DrawParam.VtxEngPnt, GEOPOSMODE_LV2).Lat, COLOR_LRED, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 468, "     " & GetWorldGeoPos(DrawParam.VtxEngPnt, GEOPOSMODE_LV2).Lon, COLOR_LRED, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 480, "高度:" & (0.001 * (VSizeD(DrawParam.VtxEngPnt) - RADIUS)).ToString("0.000") & "km", COLOR_LRED, Font2)
             End If
 
             'PosCam
-            DX.DrawStringToHandle(Rem1, Rem2 + 504, "カメラ", COLOR_WHITE, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 516, "位置:" & GetWorldGeoPos(DrawParam.PosCam, GEOPOSMODE_LV2).Lat, COLOR_WHITE, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 528, "     " & GetWorldGeoPos(DrawParam.PosCam, GEOPOSMODE_LV2).Lon, COLOR_WHITE, Font2)
-            DX.DrawStringToHandle(Rem1, Rem2 + 540, "高度:" & (0.001 * (VSizeD(DrawParam.PosCam) - RADIUS)).ToString("0.000") & "km", COLOR_WHITE, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 504, "カメラ", COLOR_WHITE, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 516, "位置:" & GetWorldGeoPos(DrawParam.PosCam, GEOPOSMODE_LV2).Lat, COLOR_WHITE, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 528, "     " & GetWorldGeoPos(DrawParam.PosCam, GEOPOSMODE_LV2).Lon, COLOR_WHITE, Font2)
+            DX.DrawStringToHandle(InfoLeft, InfoTop + 540, "高度:" & (0.001 * (VSizeD(DrawParam.PosCam) - RADIUS)).ToString("0.000") & "km", COLOR_WHITE, Font2)
             'DistToLook
             If DrawParam.CamMode = CAMMODE_ROT Then
-                DX.DrawStringToHandle(Rem1, Rem2 + 552, "注視点まで:" & (0.001 * VSizeD(VSubD(DrawParam.PosGaze, DrawParam.PosCam))).ToString("0.000") & "km", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(InfoLeft, InfoTop + 552, "注視点まで:" & (0.001 * VSizeD(VSubD(DrawParam.PosGaze, DrawParam.PosCam))).ToString("0.000") & "km", COLOR_WHITE, Font2)
             End If
 
             If DrawParam.FlagAutoFire Then
-                DX.DrawStringToHandle(1, Rem4, "発射モード:オート", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(1, StripTop, "発射モード:オート", COLOR_WHITE, Font2)
             Else
-                DX.DrawStringToHandle(1, Rem4, "発射モード:マニュアル", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(1, StripTop, "発射モード:マニュアル", COLOR_WHITE, Font2)
             End If
 
             'Mode
             Select Case DrawParam.ControlMode
                 Case CONTROLMODE_DIRECT
-                    DX.DrawStringToHandle(1, Rem4 + 12, "管制モード:直接管制", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(1, StripTop + 12, "管制モード:直接管制", COLOR_WHITE, Font2)
                 Case CONTROLMODE_LOR
-                    DX.DrawStringToHandle(1, Rem4 + 12, "管制モード:LOR", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(1, StripTop + 12, "管制モード:LOR", COLOR_WHITE, Font2)
                 Case CONTROLMODE_EOR
-                    DX.DrawStringToHandle(1, Rem4 + 12, "管制モード:EOR", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(1, StripTop + 12, "管制モード:EOR", COLOR_WHITE, Font2)
             End Select
 
             If DrawParam.FlagCM Then
-                DX.DrawStringToHandle(1, Rem4 + 24, "巡航ミサイルモード:ON", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(1, StripTop + 24, "巡航ミサイルモード:ON", COLOR_WHITE, Font2)
             Else
-                DX.DrawStringToHandle(1, Rem4 + 24, "巡航ミサイルモード:OFF", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(1, StripTop + 24, "巡航ミサイルモード:OFF", COLOR_WHITE, Font2)
             End If
 
             If DrawParam.FlagAB Then
-                DX.DrawStringToHandle(1, Rem4 + 36, "空気抵抗:あり", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(1, StripTop + 36, "空気抵抗:あり", COLOR_WHITE, Font2)
             Else
-                DX.DrawStringToHandle(1, Rem4 + 36, "空気抵抗:なし", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(1, StripTop + 36, "空気抵抗:なし", COLOR_WHITE, Font2)
             End If
 
             If DrawParam.FlagEarthRot Then
-                DX.DrawStringToHandle(1, Rem4 + 48, "自転の影響:あり", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(1, StripTop + 48, "自転の影響:あり", COLOR_WHITE, Font2)
             Else
-                DX.DrawStringToHandle(1, Rem4 + 48, "自転の影響:なし", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(1, StripTop + 48, "自転の影響:なし", COLOR_WHITE, Font2)
             End If
 
             'Status
-            DX.DrawStringToHandle(171, Rem4, "現在の状況:" & SimStat(DrawParam.SimStat), COLOR_WHITE, Font2)
+            DX.DrawStringToHandle(171, StripTop, "現在の状況:" & SimStat(DrawParam.SimStat), COLOR_WHITE, Font2)
             DistMissile = VSizeD(VSubD(DrawParam.StatBM.pos, DrawParam.StatIM.pos))
 
             If DrawParam.StatIM.flaglaunch Then
-                DX.DrawStringToHandle(171, Rem4 + 12, "誘導状態:" & GuideStat(DrawParam.StatIM.guidestat), COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(171, StripTop + 12, "誘導状態:" & GuideStat(DrawParam.StatIM.guidestat), COLOR_WHITE, Font2)
                 ' Below CAM_DIST_MIN_MAP (1000 m) the separation is shown in metres.
                 If DistMissile < CAM_DIST_MIN_MAP Then
-                    DX.DrawStringToHandle(171, Rem4 + 24, "ミサイル間の距離:" & DistMissile.ToString("0.000") & "m", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(171, StripTop + 24, "ミサイル間の距離:" & DistMissile.ToString("0.000") & "m", COLOR_WHITE, Font2)
                 Else
-                    DX.DrawStringToHandle(171, Rem4 + 24, "ミサイル間の距離:" & (0.001 * DistMissile).ToString("0.000") & "km", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(171, StripTop + 24, "ミサイル間の距離:" & (0.001 * DistMissile).ToString("0.000") & "km", COLOR_WHITE, Font2)
                 End If
                 ' The interceptor's velocity is rebuilt as hdg * v, because IMStat keeps only a
                 ' direction and a speed while BMStat keeps a vector.
-                DX.DrawStringToHandle(171, Rem4 + 36, "ミサイル間の相対速度:" & (0.001 * VSizeD(VSubD(DrawParam.StatBM.vecv, VScaleD(DrawParam.StatIM.hdg, DrawParam.StatIM.v)))).ToString("0.000") & "km/s", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(171, StripTop + 36, "ミサイル間の相対速度:" & (0.001 * VSizeD(VSubD(DrawParam.StatBM.vecv, VScaleD(DrawParam.StatIM.hdg, DrawParam.StatIM.v)))).ToString("0.000") & "km/s", COLOR_WHITE, Font2)
                 ' A zero-length velocity makes VGetCosD return NaN, which passes its clamp, so the
                 ' angle is left blank in that case.
                 If Not (Double.IsInfinity(Math.Acos(VGetCosD(DrawParam.StatBM.vecv, VScaleD(DrawParam.StatIM.hdg, DrawParam.StatIM.v)))) Or Double.IsNaN(Math.Acos(VGetCosD(DrawParam.StatBM.vecv, VScaleD(DrawParam.StatIM.hdg, DrawParam.StatIM.v))))) Then
-                    DX.DrawStringToHandle(171, Rem4 + 48, "ミサイル同士の交差角度:" & (R2D * Math.Acos(VGetCosD(DrawParam.StatBM.vecv, VScaleD(DrawParam.StatIM.hdg, DrawParam.StatIM.v)))).ToString("0.000") & "度", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(171, StripTop + 48, "ミサイル同士の交差角度:" & (R2D * Math.Acos(VGetCosD(DrawParam.StatBM.vecv, VScaleD(DrawParam.StatIM.hdg, DrawParam.StatIM.v)))).ToString("0.000") & "度", COLOR_WHITE, Font2)
                 Else
-                    DX.DrawStringToHandle(171, Rem4 + 48, "ミサイル同士の交差角度:", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(171, StripTop + 48, "ミサイル同士の交差角度:", COLOR_WHITE, Font2)
                 End If
-                DX.DrawStringToHandle(411, Rem4, "標的ミサイルの角速度:" & (R2D * (DrawParam.AngularV)).ToString("0.000") & "度/s", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(411, StripTop, "標的ミサイルの角速度:" & (R2D * (DrawParam.AngularV)).ToString("0.000") & "度/s", COLOR_WHITE, Font2)
                 ' Required turn rate = CNav times the target's angular rate, as in proportional
                 ' navigation.
-                DX.DrawStringToHandle(411, Rem4 + 12, "迎撃ミサイルの必要旋回速度:" & (DrawParam.CNav * R2D * DrawParam.AngularV).ToString("0.000") & "度/s", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(411, StripTop + 12, "迎撃ミサイルの必要旋回速度:" & (DrawParam.CNav * R2D * DrawParam.AngularV).ToString("0.000") & "度/s", COLOR_WHITE, Font2)
                 If Not (Double.IsInfinity(DrawParam.MaxTurnIM) Or Double.IsNaN(DrawParam.MaxTurnIM)) Then
                     ' MaxTurnIM is per DT2 step; DT2_INVERSE converts it to degrees per second.
-                    DX.DrawStringToHandle(411, Rem4 + 24, "迎撃ミサイルの最大旋回速度:" & (DrawParam.MaxTurnIM * R2D * DT2_INVERSE).ToString("0.000") & "度/s", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(411, StripTop + 24, "迎撃ミサイルの最大旋回速度:" & (DrawParam.MaxTurnIM * R2D * DT2_INVERSE).ToString("0.000") & "度/s", COLOR_WHITE, Font2)
                 Else
-                    DX.DrawStringToHandle(411, Rem4 + 24, "迎撃ミサイルの最大旋回速度:", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(411, StripTop + 24, "迎撃ミサイルの最大旋回速度:", COLOR_WHITE, Font2)
                 End If
                 ' DistNearest is a squared distance: 1,000,000 m^2 is the 1000 m switch between
                 ' metre and km display.
                 If DrawParam.DistNearest <= 1000000 Then
-                    DX.DrawStringToHandle(411, Rem4 + 36, "ミサイル間の最接近距離:" & Math.Sqrt(DrawParam.DistNearest).ToString("0.000") & "m", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(411, StripTop + 36, "ミサイル間の最接近距離:" & Math.Sqrt(DrawParam.DistNearest).ToString("0.000") & "m", COLOR_WHITE, Font2)
                 Else
-                    DX.DrawStringToHandle(411, Rem4 + 36, "ミサイル間の最接近距離:" & (0.001 * Math.Sqrt(DrawParam.DistNearest)).ToString("0.000") & "km", COLOR_WHITE, Font2)
+                    DX.DrawStringToHandle(411, StripTop + 36, "ミサイル間の最接近距離:" & (0.001 * Math.Sqrt(DrawParam.DistNearest)).ToString("0.000") & "km", COLOR_WHITE, Font2)
                 End If
                 ' HitThreshSq is also squared; its square root is the hit radius in metres.
-                DX.DrawStringToHandle(411, Rem4 + 48, "命中判定:" & Math.Sqrt(DrawParam.HitThreshSq).ToString("0.0") & "m", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(411, StripTop + 48, "命中判定:" & Math.Sqrt(DrawParam.HitThreshSq).ToString("0.0") & "m", COLOR_WHITE, Font2)
             End If
 
             '時間
-            DX.DrawStringToHandle(Rem1, Rem4, "現在時刻:" & (DrawParam.TimeCount * DT2).ToString("0.0") & "秒", COLOR_WHITE, Font2)
+            DX.DrawStringToHandle(InfoLeft, StripTop, "現在時刻:" & (DrawParam.TimeCount * DT2).ToString("0.0") & "秒", COLOR_WHITE, Font2)
             If DrawParam.StatIM.flaglaunch Then
                 ' Engagement time counts DT2 steps since the interceptor launched.
-                DX.DrawStringToHandle(Rem1, Rem4 + 12, "交戦時間:" & (DT2 * (DrawParam.TimeCount - DrawParam.TimeIMLaunch)).ToString("0.0") & "秒", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(InfoLeft, StripTop + 12, "交戦時間:" & (DT2 * (DrawParam.TimeCount - DrawParam.TimeIMLaunch)).ToString("0.0") & "秒", COLOR_WHITE, Font2)
                 ' Time to hit assumes straight-line closing at the current relative speed; a
                 ' relative speed of zero prints infinity.
-                DX.DrawStringToHandle(Rem1, Rem4 + 24, "命中まで:" & (DistMissile / VSizeD(VSubD(DrawParam.StatBM.vecv, VScaleD(DrawParam.StatIM.hdg, DrawParam.StatIM.v)))).ToString("0.0") & "秒", COLOR_WHITE, Font2)
+                DX.DrawStringToHandle(InfoLeft, StripTop + 24, "命中まで:" & (DistMissile / VSizeD(VSubD(DrawParam.StatBM.vecv, VScaleD(DrawParam.StatIM.hdg, DrawParam.StatIM.v)))).ToString("0.0") & "秒", COLOR_WHITE, Font2)
             End If
 
             ' An all-zero cursor position means the cursor is off the Earth, so no box is drawn.
@@ -929,7 +929,7 @@ Partial Public Class MD
             Heading.argv = Heading.argv * R2D
 
             'set startAngleOfheading
-            StartAngHV = Math.Ceiling(Heading.argh - (CDbl(RightsideOfArea2) / CDbl(2 * SpaceOfMinorLineX)))
+            StartAngHV = Math.Ceiling(Heading.argh - (RightsideOfArea2 / (2 * SpaceOfMinorLineX)))
             ' StartAngHV is the first whole degree at or to the right of the tape's left end, and
             ' LeftPosHdgUpSide is its pixel x, at SpaceOfMinorLineX pixels per degree. With
             ' heading 10.3, 20 px per degree and a 750 px tape, the tape spans ±18.75 degrees and
@@ -980,7 +980,7 @@ Partial Public Class MD
 
             If FlagVerticalDisp Then
                 'set startAngleOfPitch
-                StartAngHV = CInt(Math.Ceiling(Heading.argv - (CDbl(TopsideOfArea) / CDbl(2 * SpaceOfMinorLineX))))
+                StartAngHV = CInt(Math.Ceiling(Heading.argv - (TopsideOfArea / (2 * SpaceOfMinorLineX))))
                 ' RightsideOfArea1 is the y of the lowest pitch tick. Higher pitch moves up the
                 ' screen, so ticks are stepped upward from there.
                 RightsideOfArea1 = Int(-SpaceOfMinorLineX * StartAngHV + YCenter + (SpaceOfMinorLineX * Heading.argv + 0.5))

@@ -26,42 +26,42 @@ Partial Public Class MD
         VRotQ.y = (Axis.y * tmp2)
         VRotQ.z = (Axis.z * tmp2)
 
-        Dim VSDPtr1 As New DOUBLE4
-        VSDPtr1.w = Pnt.x * VRotQ.x + VRotQ.y * Pnt.y + VRotQ.z * Pnt.z
-        VSDPtr1.x = Pnt.x * VRotQ.w - VRotQ.y * Pnt.z + VRotQ.z * Pnt.y
-        VSDPtr1.y = Pnt.y * VRotQ.w - VRotQ.z * Pnt.x + VRotQ.x * Pnt.z
-        VSDPtr1.z = Pnt.z * VRotQ.w - VRotQ.x * Pnt.y + VRotQ.y * Pnt.x
+        Dim Product As New DOUBLE4
+        Product.w = Pnt.x * VRotQ.x + VRotQ.y * Pnt.y + VRotQ.z * Pnt.z
+        Product.x = Pnt.x * VRotQ.w - VRotQ.y * Pnt.z + VRotQ.z * Pnt.y
+        Product.y = Pnt.y * VRotQ.w - VRotQ.z * Pnt.x + VRotQ.x * Pnt.z
+        Product.z = Pnt.z * VRotQ.w - VRotQ.x * Pnt.y + VRotQ.y * Pnt.x
 
-        VRotQD.x = (VRotQ.x * VSDPtr1.w + VSDPtr1.x * VRotQ.w + (VSDPtr1.y * VRotQ.z - VSDPtr1.z * VRotQ.y))
-        VRotQD.y = (VRotQ.y * VSDPtr1.w + VSDPtr1.y * VRotQ.w + (VSDPtr1.z * VRotQ.x - VSDPtr1.x * VRotQ.z))
-        VRotQD.z = (VRotQ.z * VSDPtr1.w + VSDPtr1.z * VRotQ.w + (VSDPtr1.x * VRotQ.y - VSDPtr1.y * VRotQ.x))
+        VRotQD.x = (VRotQ.x * Product.w + Product.x * VRotQ.w + (Product.y * VRotQ.z - Product.z * VRotQ.y))
+        VRotQD.y = (VRotQ.y * Product.w + Product.y * VRotQ.w + (Product.z * VRotQ.x - Product.x * VRotQ.z))
+        VRotQD.z = (VRotQ.z * Product.w + Product.z * VRotQ.w + (Product.x * VRotQ.y - Product.y * VRotQ.x))
 
         Return (VRotQD)
     End Function
 
     Public Shared Function VAddD(ByVal VCT1 As DX.VECTOR_D, ByVal VCT2 As DX.VECTOR_D) As DX.VECTOR_D
-        Dim VADDD_Add As DX.VECTOR_D
-        VADDD_Add.x = VCT1.x + VCT2.x
-        VADDD_Add.y = VCT1.y + VCT2.y
-        VADDD_Add.z = VCT1.z + VCT2.z
-        Return VADDD_Add
+        Dim Sum As DX.VECTOR_D
+        Sum.x = VCT1.x + VCT2.x
+        Sum.y = VCT1.y + VCT2.y
+        Sum.z = VCT1.z + VCT2.z
+        Return Sum
 
     End Function
 
     Public Shared Function VSubD(ByVal VCT1 As DX.VECTOR_D, ByVal VCT2 As DX.VECTOR_D) As DX.VECTOR_D
-        Dim VSUBD_Sub As DX.VECTOR_D
-        VSUBD_Sub.x = VCT1.x - VCT2.x
-        VSUBD_Sub.y = VCT1.y - VCT2.y
-        VSUBD_Sub.z = VCT1.z - VCT2.z
-        Return (VSUBD_Sub)
+        Dim Difference As DX.VECTOR_D
+        Difference.x = VCT1.x - VCT2.x
+        Difference.y = VCT1.y - VCT2.y
+        Difference.z = VCT1.z - VCT2.z
+        Return (Difference)
     End Function
 
     Public Shared Function VScaleD(ByVal VCT1 As DX.VECTOR_D, ByVal k As Double) As DX.VECTOR_D
-        Dim VSCALED_Scale As DX.VECTOR_D
-        VSCALED_Scale.x = k * VCT1.x
-        VSCALED_Scale.y = k * VCT1.y
-        VSCALED_Scale.z = k * VCT1.z
-        Return (VSCALED_Scale)
+        Dim Scaled As DX.VECTOR_D
+        Scaled.x = k * VCT1.x
+        Scaled.y = k * VCT1.y
+        Scaled.z = k * VCT1.z
+        Return (Scaled)
     End Function
 
     Public Shared Function VSizeD(ByVal VCT1 As DX.VECTOR_D) As Double
@@ -78,30 +78,30 @@ Partial Public Class MD
     ''' </summary>
     Public Shared Function VNormD(ByVal VCT1 As DX.VECTOR_D) As DX.VECTOR_D
 
-        Dim dPtr As DX.VECTOR_D
+        Dim Normalized As DX.VECTOR_D
         Dim DBuf As Double
 
         DBuf = Math.Sqrt(VCT1.x * VCT1.x + VCT1.y * VCT1.y + VCT1.z * VCT1.z)
         If DBuf <> 0 Then
-            dPtr.x = VCT1.x / DBuf
-            dPtr.y = VCT1.y / DBuf
-            dPtr.z = VCT1.z / DBuf
+            Normalized.x = VCT1.x / DBuf
+            Normalized.y = VCT1.y / DBuf
+            Normalized.z = VCT1.z / DBuf
         Else
-            dPtr.x = 0
-            dPtr.y = 0
-            dPtr.z = 0
+            Normalized.x = 0
+            Normalized.y = 0
+            Normalized.z = 0
         End If
 
-        Return (dPtr)
+        Return (Normalized)
 
     End Function
 
     Public Shared Function VGetD(ByVal A As Double, ByVal B As Double, ByVal C As Double) As DX.VECTOR_D
-        Dim VGetD_Add As DX.VECTOR_D
-        VGetD_Add.x = A
-        VGetD_Add.y = B
-        VGetD_Add.z = C
-        Return VGetD_Add
+        Dim Vector As DX.VECTOR_D
+        Vector.x = A
+        Vector.y = B
+        Vector.z = C
+        Return Vector
     End Function
 
     Public Shared Function VDotD(ByVal VCT1 As DX.VECTOR_D, ByVal VCT2 As DX.VECTOR_D) As Double
@@ -110,12 +110,12 @@ Partial Public Class MD
     End Function
 
     Public Shared Function VCrossD(ByVal VCT1 As DX.VECTOR_D, ByVal VCT2 As DX.VECTOR_D) As DX.VECTOR_D
-        Dim VCROSSD_Cross As DX.VECTOR_D
-        VCROSSD_Cross.x = VCT1.y * VCT2.z - VCT1.z * VCT2.y
-        VCROSSD_Cross.y = VCT1.z * VCT2.x - VCT1.x * VCT2.z
-        VCROSSD_Cross.z = VCT1.x * VCT2.y - VCT1.y * VCT2.x
+        Dim Cross As DX.VECTOR_D
+        Cross.x = VCT1.y * VCT2.z - VCT1.z * VCT2.y
+        Cross.y = VCT1.z * VCT2.x - VCT1.x * VCT2.z
+        Cross.z = VCT1.x * VCT2.y - VCT1.y * VCT2.x
 
-        Return VCROSSD_Cross
+        Return Cross
     End Function
 
     ''' <summary>
@@ -201,8 +201,8 @@ Partial Public Class MD
         Lm = VGetD(-Math.Cos(Argv) * Math.Cos(Argh), RADIUS + Math.Sin(Argv), Math.Cos(Argv) * Math.Sin(Argh))
 
         Lw = VRotQD(VRotQD(L0, VGetD(0, 0, 1), -(PI_HALF - WC.argv)), VGetD(0, 1, 0), -WC.argh)
-        Dim VCalcLaunchVec2 As DX.VECTOR_D = (VRotQD(VRotQD(Lm, VGetD(0, 0, 1), -(PI_HALF - WC.argv)), VGetD(0, 1, 0), -WC.argh))
-        CalcLaunchVec = VNormD(VSubD(VCalcLaunchVec2, Lw))
+        Dim LmRotated As DX.VECTOR_D = (VRotQD(VRotQD(Lm, VGetD(0, 0, 1), -(PI_HALF - WC.argv)), VGetD(0, 1, 0), -WC.argh))
+        CalcLaunchVec = VNormD(VSubD(LmRotated, Lw))
 
     End Function
 
@@ -223,20 +223,20 @@ Partial Public Class MD
     ''' is 0.
     ''' </summary>
     Public Shared Function CalcArgForVec(ByVal InV As DX.VECTOR_D) As HEADING
-        Dim VecMinimized As DX.VECTOR_D
-        Dim reduection As Double
+        Dim UnitV As DX.VECTOR_D
+        Dim LengthXZ As Double
 
-        VecMinimized = VNormD(InV)
-        reduection = Math.Sqrt((VecMinimized.x ^ 2) + (VecMinimized.z ^ 2))
+        UnitV = VNormD(InV)
+        LengthXZ = Math.Sqrt((UnitV.x ^ 2) + (UnitV.z ^ 2))
 
-        CalcArgForVec.argv = Math.Asin(VecMinimized.y)
+        CalcArgForVec.argv = Math.Asin(UnitV.y)
 
-        If VecMinimized.x = 0 And VecMinimized.z = 0 Then
+        If UnitV.x = 0 And UnitV.z = 0 Then
             CalcArgForVec.argh = 0
-        ElseIf VecMinimized.z >= 0 Then
-            CalcArgForVec.argh = Math.Acos(VecMinimized.x / reduection)
+        ElseIf UnitV.z >= 0 Then
+            CalcArgForVec.argh = Math.Acos(UnitV.x / LengthXZ)
         Else
-            CalcArgForVec.argh = (-Math.Acos(VecMinimized.x / reduection))
+            CalcArgForVec.argh = (-Math.Acos(UnitV.x / LengthXZ))
         End If
 
     End Function

@@ -296,14 +296,10 @@ Partial Public Class MD
     ''' </summary>
     Public Const DETAIL_RDR_SPHERE As Long = 20
     Public Const DETAIL_BETWEEN2PNT As Long = 1000
-    ''' <summary>
-    ''' Also the fixed 120-pixel row offset of the interceptor name in the Sim/Replay info panel, so
-    ''' changing it moves that row.
-    ''' </summary>
     Public Const HEIGHT_INFOAREA_MINIMAP As Long = 120
     ''' <summary>
-    ''' Besides the height of the bottom info strip, it is the 60-pixel row offset of the target
-    ''' speed line and of the distance-mode prompt.
+    ''' The height of the bottom info strip; the distance-mode prompts sit one strip height above
+    ''' it.
     ''' </summary>
     Public Const HEIGHT_INFOAREA_SIM As Long = 60
     Public Const WIDTH_INFOAREA_SIM As Long = 150
