@@ -105,11 +105,11 @@ Partial Public Class FormReplay
             FileClose(FileNo)
         End Try
 
-        CBoxMoveMode.SelectedIndex = 0
+        CBoxMoveMode.SelectedIndex = GAZE_MOVE_LATLON
         MD.GazeMoveMode = 0
-        CBoxDRStd.SelectedIndex = 0
+        CBoxDRStd.SelectedIndex = DIRECTION_DIRECTION
         CBoxDRStd.Enabled = False
-        CBoxMoveSpeed.SelectedIndex = 2
+        CBoxMoveSpeed.SelectedIndex = GAZESPEED_2
 
         ' The view's controls as the run was set, as FormSim_Load sets them: no external radar in
         ' direct control, and only the acceleration boxes of the run's forces (none in CM mode).

@@ -21,10 +21,10 @@ Partial Public Class FormReplay
     ''' camera and gaze, updates the measurement points and draws one frame.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim i, j As Long
+        Dim i, IdxTarget As Long
         Dim MData1 As New MD.MData
         Dim temp_vec As New DX.VECTOR_D
-        Dim TgtCmp As Long
+        Dim IdxCam As Long
         Dim SpeedR As Long
         Dim TimeF As Long
 
@@ -141,37 +141,37 @@ Partial Public Class FormReplay
         Label13.Text = "時刻：" + (ReplayRecord(TimeCountNow).TimeCount * DT2).ToString("0.0") + "秒"
 
         If RButtonCam1.Checked Then
-            TgtCmp = 0
+            IdxCam = 0
         ElseIf RButtonCam2.Checked Then
-            TgtCmp = 1
+            IdxCam = 1
         ElseIf RButtonCam3.Checked Then
-            TgtCmp = 2
+            IdxCam = 2
         ElseIf RButtonCam4.Checked Then
-            TgtCmp = 3
+            IdxCam = 3
         ElseIf RButtonCam5.Checked Then
-            TgtCmp = 4
+            IdxCam = 4
         Else
-            TgtCmp = 5
+            IdxCam = 5
         End If
 
         If RButtonGaze1.Checked Then
-            j = 0
+            IdxTarget = 0
         ElseIf RButtonGaze2.Checked Then
-            j = 1
+            IdxTarget = 1
         ElseIf RButtonGaze3.Checked Then
-            j = 2
+            IdxTarget = 2
         ElseIf RButtonGaze4.Checked Then
-            j = 3
+            IdxTarget = 3
         ElseIf RButtonGaze5.Checked Then
-            j = 4
+            IdxTarget = 4
         ElseIf RButtonGaze6.Checked Then
-            j = 5
+            IdxTarget = 5
         Else
-            j = 6
+            IdxTarget = 6
         End If
 
         MD.GazeMoveMode = CBoxMoveMode.SelectedIndex
-        Select Case j '注視点
+        Select Case IdxTarget '注視点
             Case 0 '自由設定
                 ' Other gaze modes overwrite MD.PosGaze, so the free gaze point is restored from
                 ' its own backup each tick. The first tick is the exception, since nothing has
@@ -202,14 +202,14 @@ Partial Public Class FormReplay
                 MD.RotateGazePnt()
         End Select
 
-        MD.GraphParam.GazeMode = j
+        MD.GraphParam.GazeMode = IdxTarget
 
         ' Camera choice 5 has no case here, so PosCam keeps its last value.
-        Select Case TgtCmp '対地カメラ位置指定
+        Select Case IdxCam '対地カメラ位置指定
             Case 0 '対地カメラモード1,視線方向指定
                 ' With CBoxDRStd at index 1 the camera is oriented along a vehicle heading;
                 ' otherwise it is oriented toward north at the gaze point.
-                If CBoxDRStd.Enabled = True And CBoxDRStd.SelectedIndex = 1 Then
+                If CBoxDRStd.Enabled = True And CBoxDRStd.SelectedIndex = DIRECTION_HEADING Then
                     If RButtonGaze2.Checked = True Then
                         temp_vec = MD.GraphParam.StatIM.hdg
                     Else
@@ -231,7 +231,7 @@ Partial Public Class FormReplay
                 MD.PosCam = MD.GraphParam.VtxRDR(1)
 
         End Select
-        MD.GraphParam.CamMode = TgtCmp
+        MD.GraphParam.CamMode = IdxCam
 
         If MD.GraphParam.CamMode = MD.CAMMODE_ROT Then
             TrackBarZoom.Enabled = True
@@ -384,7 +384,7 @@ Partial Public Class FormReplay
             ' 20 G at a v of 1000 gives 1.96e-6. Boost uses G1. After boost, IM type 0 uses G3
             ' while flagkw is set and G2 otherwise, and other types always use G2.
             MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG1 * MD.GRAVITY * MD.DT2 / ReplayRecord(TimeCountNow).StatIM.v
-        ElseIf MD.IMType(ReplaySetting.CBoxIMSelect) = 0 Then
+        ElseIf MD.IMType(ReplaySetting.CBoxIMSelect) = MD.IMTYPE_SM3 Then
             If ReplayRecord(TimeCountNow).StatIM.flagkw Then
                 MD.GraphParam.MaxTurnIM = ReplaySetting.IMTurnG3 * MD.GRAVITY * MD.DT2 / ReplayRecord(TimeCountNow).StatIM.v
             Else
@@ -535,7 +535,7 @@ Partial Public Class FormReplay
         If RButtonCam1.Checked = True And RButtonGaze1.Checked = True Then
 
         Else
-            CBoxMoveMode.SelectedIndex = 0
+            CBoxMoveMode.SelectedIndex = GAZE_MOVE_LATLON
             MD.GazeMoveMode = CBoxMoveMode.SelectedIndex
         End If
 

@@ -146,7 +146,7 @@ Partial Public Class FormSim
         RButtonGaze1.Checked = False Then
             ' Outside Cam1 with Gaze1, the move mode is forced back to index 0. A real index
             ' change also raises SelectedIndexChanged, which runs the mode 0 reset.
-            CBoxMoveMode.SelectedIndex = 0
+            CBoxMoveMode.SelectedIndex = GAZE_MOVE_LATLON
             MD.GazeMoveMode = CBoxMoveMode.SelectedIndex
         End If
     End Sub

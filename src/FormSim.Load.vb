@@ -92,7 +92,7 @@ Partial Public Class FormSim
         CalcParam.TurnG3IM = GRAVITY * NudArray(NUDINDEX_IMKWG).value * DT2 'IM旋回加速度3(0.01Gを換算）
         CalcParam.SKRange = NudArray(NUDINDEX_IMSRANGE).Value * 1000 'IMレーダーの探知範囲(km単位を換算）
         CalcParam.SKSight = NudArray(NUDINDEX_IMSSIGHT).Value * D2R 'IMレーダーの視野角（度単位をラジアンへ換算）
-        If IMType(FormStart.CBoxIM.SelectedIndex) <> 2 Then
+        If IMType(FormStart.CBoxIM.SelectedIndex) <> IMTYPE_PAC3 Then
             ' Both branches add the same offset, so SKAlt stays on one scale either way; with type
             ' 2 the entered altitude is ignored.
             CalcParam.SKAlt = NudArray(NUDINDEX_IMSALT).value * 1000 + RADIUS 'IMの高度（m単位に変換）
@@ -321,10 +321,10 @@ Partial Public Class FormSim
         '視線移動モードコンボボックスの設定を初期化
         CBoxMoveMode.SelectedIndex = GazeMoveMode
 
-        CBoxDRStd.SelectedIndex = 0
+        CBoxDRStd.SelectedIndex = DIRECTION_DIRECTION
         CBoxDRStd.Enabled = False
 
-        CBoxMoveSpeed.SelectedIndex = 2
+        CBoxMoveSpeed.SelectedIndex = GAZESPEED_2
 
         If CalcParam.ControlMode = CONTROLMODE_DIRECT Then
             RButtonCam5.Enabled = False
@@ -348,7 +348,7 @@ Partial Public Class FormSim
         RButtonGaze7.Enabled = False
 
         ' This overrides the earlier selection, so GazeMoveMode is always 0 after load.
-        CBoxMoveMode.SelectedIndex = 0
+        CBoxMoveMode.SelectedIndex = GAZE_MOVE_LATLON
         GazeMoveMode = CBoxMoveMode.SelectedIndex
         AngCHGaze = 0
         AngCVGaze = 0

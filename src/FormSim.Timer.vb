@@ -188,7 +188,7 @@ Partial Public Class FormSim
             Case 0
                 ' The missile heading is used only when the gaze follows the IM or the BM.
                 ' Otherwise the vector comes from CalcLaunchVec at the gaze point.
-                If CBoxDRStd.Enabled = True And CBoxDRStd.SelectedIndex = 1 Then
+                If CBoxDRStd.Enabled = True And CBoxDRStd.SelectedIndex = DIRECTION_HEADING Then
                     If RButtonGaze2.Checked = True Then
                         VecLaunchGaze = CalcResult.StatIM.hdg 'IM位置の進行方向
                     ElseIf RButtonGaze3.Checked = True Then

@@ -9,8 +9,8 @@ Partial Public Class FormStart
     End Sub
     Private Sub CBoxBMPhase_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxBMPhase.SelectedIndexChanged
         ' A non-zero phase forces target type 7. Going back to phase 0 unchecks CHKBoxCruise.
-        If Me.CBoxBMPhase.SelectedIndex <> 0 Then
-            Me.CBoxBM.SelectedIndex = 7
+        If Me.CBoxBMPhase.SelectedIndex <> PHASE_BOOST Then
+            Me.CBoxBM.SelectedIndex = BMINDEX_CST
         Else
             Me.CHKBoxCruise.Checked = False
         End If
@@ -19,8 +19,8 @@ Partial Public Class FormStart
         ' Setting phase 1 here fires the phase handler, which sets type 7 again. NudArray(NUDINDEX_BMLA)
         ' stays locked while the box is checked.
         If Me.CHKBoxCruise.Checked Then
-            Me.CBoxBM.SelectedIndex = 7
-            Me.CBoxBMPhase.SelectedIndex = 1
+            Me.CBoxBM.SelectedIndex = BMINDEX_CST
+            Me.CBoxBMPhase.SelectedIndex = PHASE_MIDCOURSE
             NudArray(NUDINDEX_BMLA).Enabled = False
         Else
             NudArray(NUDINDEX_BMLA).enabled = True
@@ -41,7 +41,7 @@ Partial Public Class FormStart
     Private Sub CBoxClickMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBoxClickMode.SelectedIndexChanged
         ' Only click mode 3 measures distance. Leaving it turns measuring off and disables the
         ' context menu.
-        If Me.CBoxClickMode.SelectedIndex <> 3 Then
+        If Me.CBoxClickMode.SelectedIndex <> CLICKMODE_DISTANCE Then
             ModeDistance = DISTANCE_NOMODE
             Me.ContextMenuStrip1.Enabled = False
         Else
@@ -74,10 +74,10 @@ Partial Public Class FormStart
                 'IM打上位置,IM射点
                 lat = (NudArray(NUDINDEX_IMLAT1).Value + NudArray(NUDINDEX_IMLAT2).value / 60) * D2R
                 lon = (NudArray(NUDINDEX_IMLON1).value + NudArray(NUDINDEX_IMLON2).value / 60) * D2R
-                If Me.CBoxIMLat.SelectedIndex = 1 Then
+                If Me.CBoxIMLat.SelectedIndex = CBOXINDEX_LAT_SOUTH Then
                     lat = -lat
                 End If
-                If Me.CBoxIMLon.SelectedIndex = 1 Then
+                If Me.CBoxIMLon.SelectedIndex = CBOXINDEX_LON_WEST Then
                     lon = -lon
                 End If
                 VtxIMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244)
@@ -89,15 +89,15 @@ Partial Public Class FormStart
                 'BM打上位置,BM射点
                 lat = (NudArray(NUDINDEX_BMLAT1).Value + NudArray(NUDINDEX_BMLAT2).value / 60) * D2R
                 lon = (NudArray(NUDINDEX_BMLON1).value + NudArray(NUDINDEX_BMLON2).value / 60) * D2R
-                If Me.CBoxBMLat.SelectedIndex = 1 Then
+                If Me.CBoxBMLat.SelectedIndex = CBOXINDEX_LAT_SOUTH Then
                     lat = -lat
                 End If
-                If Me.CBoxBMLon.SelectedIndex = 1 Then
+                If Me.CBoxBMLon.SelectedIndex = CBOXINDEX_LON_WEST Then
                     lon = -lon
                 End If
                 ' Phase 0 puts the target on the surface radius. Any other phase adds NudArray(NUDINDEX_BMALT)
                 ' scaled by 1000, e.g. 12 adds 12000.
-                If Me.CBoxBMPhase.SelectedIndex = 0 Then
+                If Me.CBoxBMPhase.SelectedIndex = PHASE_BOOST Then
                     VtxBMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244)
                 Else
                     VtxBMIni = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(NUDINDEX_BMALT).Value)
@@ -106,10 +106,10 @@ Partial Public Class FormStart
                 'IM迎撃開始位置,IM迎撃可能範囲
                 lat = (NudArray(NUDINDEX_RDLAT1).value + NudArray(NUDINDEX_RDLAT2).value / 60) * D2R
                 lon = (NudArray(NUDINDEX_RDLON1).value + NudArray(NUDINDEX_RDLON2).value / 60) * D2R
-                If Me.CBoxRDLat.SelectedIndex = 1 Then
+                If Me.CBoxRDLat.SelectedIndex = CBOXINDEX_LAT_SOUTH Then
                     lat = -lat
                 End If
-                If Me.CBoxRDLon.SelectedIndex = 1 Then
+                If Me.CBoxRDLon.SelectedIndex = CBOXINDEX_LON_WEST Then
                     lon = -lon
                 End If
                 VtxRDR(1) = CalcPosFromLatLon(lat, lon, 6371000.889927244 + 1000 * NudArray(NUDINDEX_RDALT).value)
@@ -131,51 +131,51 @@ Partial Public Class FormStart
                         ' The sign goes to the combo box (0 for non-negative, 1 for negative),
                         ' matching how SetObjPosFromNUD negates the value when index 1 is chosen.
                         If Head.argv >= 0.0# Then
-                            Me.CBoxIMLat.SelectedIndex = 0
+                            Me.CBoxIMLat.SelectedIndex = CBOXINDEX_LAT_NORTH
                         Else
-                            Me.CBoxIMLat.SelectedIndex = 1
+                            Me.CBoxIMLat.SelectedIndex = CBOXINDEX_LAT_SOUTH
                         End If
                         NudArray(NUDINDEX_IMLON1).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
                         NudArray(NUDINDEX_IMLON2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(NUDINDEX_IMLON1).value)))
                         If Head.argh >= 0.0# Then
-                            Me.CBoxIMLon.SelectedIndex = 0
+                            Me.CBoxIMLon.SelectedIndex = CBOXINDEX_LON_EAST
                         Else
-                            Me.CBoxIMLon.SelectedIndex = 1
+                            Me.CBoxIMLon.SelectedIndex = CBOXINDEX_LON_WEST
                         End If
                     Case 1
                         NudArray(NUDINDEX_BMLAT1).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
                         NudArray(NUDINDEX_BMLAT2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(NUDINDEX_BMLAT1).value)))
                         If Head.argv >= 0.0# Then
-                            Me.CBoxBMLat.SelectedIndex = 0
+                            Me.CBoxBMLat.SelectedIndex = CBOXINDEX_LAT_NORTH
                         Else
-                            Me.CBoxBMLat.SelectedIndex = 1
+                            Me.CBoxBMLat.SelectedIndex = CBOXINDEX_LAT_SOUTH
                         End If
                         NudArray(NUDINDEX_BMLON1).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
                         NudArray(NUDINDEX_BMLON2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(NUDINDEX_BMLON1).value)))
                         If Head.argh >= 0.0# Then
-                            Me.CBoxBMLon.SelectedIndex = 0
+                            Me.CBoxBMLon.SelectedIndex = CBOXINDEX_LON_EAST
                         Else
-                            Me.CBoxBMLon.SelectedIndex = 1
+                            Me.CBoxBMLon.SelectedIndex = CBOXINDEX_LON_WEST
                         End If
                     Case 2
                         ' The radar position is not taken from a click while interceptor control
                         ' index 0 is selected.
-                        If Me.CBoxIMControl.SelectedIndex = 0 Then
+                        If Me.CBoxIMControl.SelectedIndex = CONTROLMODE_DIRECT Then
                             Exit Select
                         End If
                         NudArray(NUDINDEX_RDLAT1).value = CInt(Math.Truncate(GetAbs(Head.argv * R2D)))
                         NudArray(NUDINDEX_RDLAT2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argv * R2D) - NudArray(NUDINDEX_RDLAT1).value)))
                         If Head.argv >= 0.0# Then
-                            Me.CBoxRDLat.SelectedIndex = 0
+                            Me.CBoxRDLat.SelectedIndex = CBOXINDEX_LAT_NORTH
                         Else
-                            Me.CBoxRDLat.SelectedIndex = 1
+                            Me.CBoxRDLat.SelectedIndex = CBOXINDEX_LAT_SOUTH
                         End If
                         NudArray(NUDINDEX_RDLON1).value = CInt(Math.Truncate(GetAbs(Head.argh * R2D)))
                         NudArray(NUDINDEX_RDLON2).value = CInt(Math.Truncate(60 * (GetAbs(Head.argh * R2D) - NudArray(NUDINDEX_RDLON1).value)))
                         If Head.argh >= 0.0# Then
-                            Me.CBoxRDLon.SelectedIndex = 0
+                            Me.CBoxRDLon.SelectedIndex = CBOXINDEX_LON_EAST
                         Else
-                            Me.CBoxRDLon.SelectedIndex = 1
+                            Me.CBoxRDLon.SelectedIndex = CBOXINDEX_LON_WEST
                         End If
                     Case 3
                         ' ModeDistance 0 means distance mode is off, so clicks do nothing.

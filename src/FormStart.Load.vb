@@ -240,19 +240,19 @@ Partial Public Class FormStart
 
 
         '初期選択項目設定
-        CBoxIM.SelectedIndex = 0
-        CBoxIMLat.SelectedIndex = 0
-        CBoxIMLon.SelectedIndex = 0
-        CBoxBM.SelectedIndex = 2
-        CBoxBMLat.SelectedIndex = 0
-        CBoxBMLon.SelectedIndex = 0
-        CBoxRDLat.SelectedIndex = 0
-        CBoxRDLon.SelectedIndex = 0
-        CBoxIMLaunch.SelectedIndex = 0
-        CBoxIMControl.SelectedIndex = 0
-        CBoxMoveMode.SelectedIndex = 0
-        CBoxClickMode.SelectedIndex = 0
-        CBoxMoveSpeed.SelectedIndex = 2
+        CBoxIM.SelectedIndex = IMINDEX_SM31A
+        CBoxIMLat.SelectedIndex = CBOXINDEX_LAT_NORTH
+        CBoxIMLon.SelectedIndex = CBOXINDEX_LON_EAST
+        CBoxBM.SelectedIndex = BMINDEX_NDN
+        CBoxBMLat.SelectedIndex = CBOXINDEX_LAT_NORTH
+        CBoxBMLon.SelectedIndex = CBOXINDEX_LON_EAST
+        CBoxRDLat.SelectedIndex = CBOXINDEX_LAT_NORTH
+        CBoxRDLon.SelectedIndex = CBOXINDEX_LON_EAST
+        CBoxIMLaunch.SelectedIndex = LAUNCHMODE_MANUAL
+        CBoxIMControl.SelectedIndex = CONTROLMODE_DIRECT
+        CBoxMoveMode.SelectedIndex = GAZE_MOVE_LATLON
+        CBoxClickMode.SelectedIndex = CLICKMODE_SETIM
+        CBoxMoveSpeed.SelectedIndex = GAZESPEED_2
 
         '視線移動速度の最大値設定
         For i As Long = 0 To 4

@@ -346,9 +346,9 @@ Partial Public Class FormStart
     ''' </summary>
     Private Sub ButtonReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReset.Click
         '初期化
-        CBoxIM.SelectedIndex = 0
-        CBoxIMLat.SelectedIndex = 0
-        CBoxIMLon.SelectedIndex = 0
+        CBoxIM.SelectedIndex = IMINDEX_SM31A
+        CBoxIMLat.SelectedIndex = CBOXINDEX_LAT_NORTH
+        CBoxIMLon.SelectedIndex = CBOXINDEX_LON_EAST
         ' Only the launch, radar, target and hit-threshold fields are reset here. Indices 5 to 16,
         ' 19 to 21 and 36 to 43 keep their current values.
         NudArray(NUDINDEX_IMLAT1).value = 33 'IM着弾地点緯度
@@ -357,11 +357,11 @@ Partial Public Class FormStart
         NudArray(NUDINDEX_IMLON2).value = 0 'IM着弾地点経度
         NudArray(NUDINDEX_IMHA).value = 0 'IM発射方向方位角
         NudArray(NUDINDEX_IMLA).value = 90 'IM発射方向迎角
-        CBoxIMLaunch.SelectedIndex = 0
-        CBoxIMControl.SelectedIndex = 0
+        CBoxIMLaunch.SelectedIndex = LAUNCHMODE_MANUAL
+        CBoxIMControl.SelectedIndex = CONTROLMODE_DIRECT
         NudArray(NUDINDEX_RDRANGE1).value = 1000 'レーダー最大探知距離
-        CBoxRDLat.SelectedIndex = 0
-        CBoxRDLon.SelectedIndex = 0
+        CBoxRDLat.SelectedIndex = CBOXINDEX_LAT_NORTH
+        CBoxRDLon.SelectedIndex = CBOXINDEX_LON_EAST
         NudArray(NUDINDEX_RDLAT1).value = 31 'レーダー設置場所緯度
         NudArray(NUDINDEX_RDLAT2).value = 42 'レーダー設置場所緯度
         NudArray(NUDINDEX_RDLON1).value = 129 'レーダー設置場所経度
@@ -369,9 +369,9 @@ Partial Public Class FormStart
         NudArray(NUDINDEX_RDALT).value = 0.6 'レーダー設置場所高度
         NudArray(NUDINDEX_RDRANGE2).value = 2000 'レーダー走査距離
         NudArray(NUDINDEX_RDCALC).value = 60 'レーダー処理時間
-        CBoxBM.SelectedIndex = 2
-        CBoxBMLat.SelectedIndex = 0
-        CBoxBMLon.SelectedIndex = 0
+        CBoxBM.SelectedIndex = BMINDEX_NDN
+        CBoxBMLat.SelectedIndex = CBOXINDEX_LAT_NORTH
+        CBoxBMLon.SelectedIndex = CBOXINDEX_LON_EAST
         NudArray(NUDINDEX_BMLAT1).value = 40 'BM発射地点緯度
         NudArray(NUDINDEX_BMLAT2).value = 0 'BM発射地点緯度
         NudArray(NUDINDEX_BMLON1).value = 126 'BM発射地点経度
@@ -380,7 +380,7 @@ Partial Public Class FormStart
         NudArray(NUDINDEX_BMVLC).value = 3000 'BM発射速度
         NudArray(NUDINDEX_BMHA).value = 105.6 'BM発射方向方位角
         NudArray(NUDINDEX_BMLA).value = 6.9 'BM発射方向迎角
-        CBoxBMPhase.SelectedIndex = 0
+        CBoxBMPhase.SelectedIndex = PHASE_BOOST
         CHKBoxCruise.Checked = False
         CHKBoxDrag.Checked = True
         CHKBoxRotation.Checked = True

@@ -16,16 +16,16 @@ Partial Public Class FormStart
             ' run first. For example, 35.5° gives 35 degrees and 30 minutes.
             NudArray(NUDINDEX_IMLAT2).Value = CInt(Truncate(60 * (GetAbs(.argv * R2D) - NudArray(NUDINDEX_IMLAT1).Value)))
             If .argv >= 0 Then
-                CBoxIMLat.SelectedIndex = 0
+                CBoxIMLat.SelectedIndex = CBOXINDEX_LAT_NORTH
             Else
-                CBoxIMLat.SelectedIndex = 1
+                CBoxIMLat.SelectedIndex = CBOXINDEX_LAT_SOUTH
             End If
             NudArray(NUDINDEX_IMLON1).Value = CInt(Truncate(GetAbs(.argh * R2D)))
             NudArray(NUDINDEX_IMLON2).Value = CInt(Truncate(60 * (GetAbs(.argh * R2D) - NudArray(NUDINDEX_IMLON1).Value)))
             If .argh >= 0 Then
-                CBoxIMLon.SelectedIndex = 0
+                CBoxIMLon.SelectedIndex = CBOXINDEX_LON_EAST
             Else
-                CBoxIMLon.SelectedIndex = 1
+                CBoxIMLon.SelectedIndex = CBOXINDEX_LON_WEST
             End If
         End With
         SetObjPosFromNUD(0)
@@ -42,16 +42,16 @@ Partial Public Class FormStart
             NudArray(NUDINDEX_BMLAT1).Value = CInt(Truncate(GetAbs(.argv * R2D)))
             NudArray(NUDINDEX_BMLAT2).Value = CInt(Truncate(60 * (GetAbs(.argv * R2D) - NudArray(NUDINDEX_BMLAT1).Value)))
             If .argv >= 0 Then
-                CBoxBMLat.SelectedIndex = 0
+                CBoxBMLat.SelectedIndex = CBOXINDEX_LAT_NORTH
             Else
-                CBoxBMLat.SelectedIndex = 1
+                CBoxBMLat.SelectedIndex = CBOXINDEX_LAT_SOUTH
             End If
             NudArray(NUDINDEX_BMLON1).Value = CInt(Truncate(GetAbs(.argh * R2D)))
             NudArray(NUDINDEX_BMLON2).Value = CInt(Truncate(60 * (GetAbs(.argh * R2D) - NudArray(NUDINDEX_BMLON1).Value)))
             If .argh >= 0 Then
-                CBoxBMLon.SelectedIndex = 0
+                CBoxBMLon.SelectedIndex = CBOXINDEX_LON_EAST
             Else
-                CBoxBMLon.SelectedIndex = 1
+                CBoxBMLon.SelectedIndex = CBOXINDEX_LON_WEST
             End If
         End With
         SetObjPosFromNUD(1)
@@ -69,16 +69,16 @@ Partial Public Class FormStart
                 NudArray(NUDINDEX_RDLAT1).Value = CInt(Truncate(GetAbs(.argv * R2D)))
                 NudArray(NUDINDEX_RDLAT2).Value = CInt(Truncate(60 * (GetAbs(.argv * R2D) - NudArray(NUDINDEX_RDLAT1).Value)))
                 If .argv >= 0 Then
-                    CBoxRDLat.SelectedIndex = 0
+                    CBoxRDLat.SelectedIndex = CBOXINDEX_LAT_NORTH
                 Else
-                    CBoxRDLat.SelectedIndex = 1
+                    CBoxRDLat.SelectedIndex = CBOXINDEX_LAT_SOUTH
                 End If
                 NudArray(NUDINDEX_RDLON1).Value = CInt(Truncate(GetAbs(.argh * R2D)))
                 NudArray(NUDINDEX_RDLON2).Value = CInt(Truncate(60 * (GetAbs(.argh * R2D) - NudArray(NUDINDEX_RDLON1).Value)))
                 If .argh >= 0 Then
-                    CBoxRDLon.SelectedIndex = 0
+                    CBoxRDLon.SelectedIndex = CBOXINDEX_LON_EAST
                 Else
-                    CBoxRDLon.SelectedIndex = 1
+                    CBoxRDLon.SelectedIndex = CBOXINDEX_LON_WEST
                 End If
             End If
         End With

@@ -34,9 +34,9 @@ Partial Public Class FormStart
         ' other types keep 13 and 16.
         If CBoxIM.SelectedIndex <= 4 Then
             For K = 5 To 21
-                If IMType(CBoxIM.SelectedIndex) = 0 Then
+                If IMType(CBoxIM.SelectedIndex) = IMTYPE_SM3 Then
                     If K <> 17 Then NudArray(K).Value = IMIniSetting(CBoxIM.SelectedIndex, K - 5)
-                ElseIf IMType(CBoxIM.SelectedIndex) = 1 Then
+                ElseIf IMType(CBoxIM.SelectedIndex) = IMTYPE_THAAD Then
                     If K <> 13 And K <> 17 Then NudArray(K).Value = IMIniSetting(CBoxIM.SelectedIndex, K - 5)
                 Else
                     If K <> 13 And K <> 16 And K <> 17 Then NudArray(K).Value = IMIniSetting(CBoxIM.SelectedIndex, K - 5)
@@ -55,11 +55,11 @@ Partial Public Class FormStart
                 End If
             Next
         Else
-            If IMType(CBoxIM.SelectedIndex) = 0 Then
+            If IMType(CBoxIM.SelectedIndex) = IMTYPE_SM3 Then
                 For K = 5 To 21
                     NudArray(K).Enabled = True
                 Next
-            ElseIf IMType(CBoxIM.SelectedIndex) = 1 Then
+            ElseIf IMType(CBoxIM.SelectedIndex) = IMTYPE_THAAD Then
                 For K = 5 To 21
                     If K <> 13 Then
                         NudArray(K).enabled = True
@@ -89,7 +89,7 @@ Partial Public Class FormStart
             Next
             CHKBoxCruise.Checked = False
             CBoxBMPhase.Enabled = False
-            CBoxBMPhase.SelectedIndex = 0
+            CBoxBMPhase.SelectedIndex = PHASE_BOOST
             For K = 34 To 43
                 NudArray(K).Enabled = False
             Next
@@ -97,7 +97,7 @@ Partial Public Class FormStart
             CBoxBMPhase.Enabled = True
             ' Phase 0 locks inputs 34 and 35. Other phases lock 39 and 40, or, with CHKBoxCruise on,
             ' leave only 34 and 35 editable.
-            If CBoxBMPhase.SelectedIndex = 0 Then
+            If CBoxBMPhase.SelectedIndex = PHASE_BOOST Then
                 For K = 34 To 43
                     If K <> 34 And K <> 35 Then
                         NudArray(K).enabled = True
@@ -203,7 +203,7 @@ Partial Public Class FormStart
         ' and the cursor readouts all test for it.
         PosCursor3D = GetWorldPosFrom3DEarth(0, GetMousePosition())
 
-        If CBoxClickMode.SelectedIndex = 3 Then
+        If CBoxClickMode.SelectedIndex = CLICKMODE_DISTANCE Then
             If PosCursor3D.x <> 0.0# Or PosCursor3D.y <> 0.0# Or PosCursor3D.z <> 0.0# Then
                 ContextMenuStrip1.Enabled = True
                 Select Case ModeDistance
@@ -256,7 +256,7 @@ Partial Public Class FormStart
                 End Select
                 ' This is placed after the Select so it overrides it, because in control mode 0
                 ' the external radar is not in use.
-                If CBoxIMControl.SelectedIndex = 0 Then
+                If CBoxIMControl.SelectedIndex = CONTROLMODE_DIRECT Then
                     外部レーダーの位置を始点にするToolStripMenuItem.Enabled = False
                     外部レーダーの位置を終点にするToolStripMenuItem.Enabled = False
                     終点に外部レーダーを配置ToolStripMenuItem.Enabled = False
@@ -266,7 +266,7 @@ Partial Public Class FormStart
             End If
         End If
 
-        If CBoxClickMode.SelectedIndex = 3 And ModeDistance = DISTANCE_POS1 Then
+        If CBoxClickMode.SelectedIndex = CLICKMODE_DISTANCE And ModeDistance = DISTANCE_POS1 Then
             ' While the end point is being picked, it follows the cursor unless
             ' FlagMeasureContext(1) is set, so the great circle and the readouts update live.
             If FlagMeasureContext(1) = False Then VtxMeasure(1) = PosCursor3D
@@ -319,7 +319,7 @@ Partial Public Class FormStart
                             If J < Nvtl(0) Then DrawLine3DD(VtxRDSphere(0, K, J), VtxRDSphere(0, K, J + 1), GetColor(0, 255, 255))
                         Next
                     Next
-                    If CBoxIMControl.SelectedIndex <> 0 Then
+                    If CBoxIMControl.SelectedIndex <> CONTROLMODE_DIRECT Then
                         For J = 0 To Nvtl(1)
                             For K = 0 To 19
                                 If J <> 0 And J <> Nvtl(1) Then
@@ -349,7 +349,7 @@ Partial Public Class FormStart
                 End If
                 DrawCircle3D(VtxBMIni, PosCam, PosGaze, 1, &HFFFF00, 0)
                 DrawCircle3D(VtxRDR(0), PosCam, PosGaze, 1, &HFFFF, 0)
-                If CBoxIMControl.SelectedIndex <> 0 Then DrawCircle3D(VtxRDR(1), PosCam, PosGaze, 1, &HFF00, 0)
+                If CBoxIMControl.SelectedIndex <> CONTROLMODE_DIRECT Then DrawCircle3D(VtxRDR(1), PosCam, PosGaze, 1, &HFF00, 0)
                 If CHKBoxGuide.Checked = True Then DrawGuide3D(0.1, GazeMoveMode)
 
                 DrawCross3D(PosGaze, PosCam, PosGaze, &HFFFFFF, 0)
@@ -375,7 +375,7 @@ Partial Public Class FormStart
                     ' (giving 3, 4 or 5), and mode 4 uses 6.
                     DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 1, TmpMsg(CBoxClickMode.SelectedIndex), &HFFFFFFUI, Font2)
                 Case 2
-                    If CBoxIMControl.SelectedIndex <> 0 Then
+                    If CBoxIMControl.SelectedIndex <> CONTROLMODE_DIRECT Then
                         DxLibDLL.DX.DrawStringToHandle(1, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 1, TmpMsg(CBoxClickMode.SelectedIndex), &HFFFFFFUI, Font2)
                     End If
                 Case 3
@@ -412,7 +412,7 @@ Partial Public Class FormStart
                 DxLibDLL.DX.DrawStringToHandle(230, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 49, GetWorldGeoPos(PosCursor3D, 1).Lon, &HFFFFFFUI, Font2)
             End If
             DxLibDLL.DX.DrawStringToHandle(115, MiniMap.Size.Height - HEIGHT_INFOAREA_MINIMAP + 85, "始点から終点までの方位と距離", &HFFFFFFUI, Font2)
-            If CBoxClickMode.SelectedIndex = 3 Then
+            If CBoxClickMode.SelectedIndex = CLICKMODE_DISTANCE Then
                 If ModeDistance <> DISTANCE_NOPOS Then
                     Select Case ModeDistance
                         Case 2
