@@ -57,7 +57,7 @@ Partial Public Class FormReplay
                 .FlagAB = ReplaySetting.CHKBoxAeroBrake
                 .FlagEarthRot = ReplaySetting.CHKBoxEarthRot
                 .ControlMode = ReplaySetting.CBoxControlModeSelect
-                .FlagAutoFire = (ReplaySetting.CBoxIMFireSelect = 1)
+                .FlagAutoFire = (ReplaySetting.CBoxIMFireSelect = MD.LAUNCHMODE_AUTO)
                 .CNav = ReplaySetting.IMCNAV
                 .HitThreshSq = ReplaySetting.HitThreshold ^ 2
                 .VtxIMIni = ReplayRecord(0).StatIM.pos
@@ -73,9 +73,9 @@ Partial Public Class FormReplay
                 ' the external one at its set point and height; the shells by CalcRDSphere.
                 Dim Lat As Double = (ReplaySetting.RDLat1 + ReplaySetting.RDLat2 / 60) * MD.D2R
                 Dim Lon As Double = (ReplaySetting.RDLon1 + ReplaySetting.RDLon2 / 60) * MD.D2R
-                If ReplaySetting.CBoxRDLatSelect = 1 Then Lat = -Lat
-                If ReplaySetting.CBoxRDLonSelect = 1 Then Lon = -Lon
-                MD.VtxRDR(0) = MD.VRotQD(.VtxIMIni, MD.GetVerticalVectorD(.VtxIMIni), 1.5696121111474856E-06)
+                If ReplaySetting.CBoxRDLatSelect = MD.CBOXINDEX_LAT_SOUTH Then Lat = -Lat
+                If ReplaySetting.CBoxRDLonSelect = MD.CBOXINDEX_LON_WEST Then Lon = -Lon
+                MD.VtxRDR(0) = MD.VRotQD(.VtxIMIni, MD.GetVerticalVectorD(.VtxIMIni), MD.LOCATION_RDRS)
                 MD.VtxRDR(1) = MD.CalcPosFromLatLon(Lat, Lon, 6371000.889927244 + 1000 * ReplaySetting.RDAlt)
                 .RDRange = {1000.0 * ReplaySetting.RDRange1, If(.ControlMode <> CONTROLMODE_DIRECT, 1000.0 * ReplaySetting.RDRange2, 0)}
                 MD.CalcRDSphere(.RDRange)
@@ -106,7 +106,7 @@ Partial Public Class FormReplay
         End Try
 
         CBoxMoveMode.SelectedIndex = GAZE_MOVE_LATLON
-        MD.GazeMoveMode = 0
+        MD.GazeMoveMode = MD.GAZE_MOVE_LATLON
         CBoxDRStd.SelectedIndex = DIRECTION_DIRECTION
         CBoxDRStd.Enabled = False
         CBoxMoveSpeed.SelectedIndex = GAZESPEED_2

@@ -514,7 +514,7 @@ Partial Public Class FormReplay
     Private Sub CBoxMoveMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBoxMoveMode.SelectedIndexChanged
         MD.GazeMoveMode = CBoxMoveMode.SelectedIndex
         ' Free-move mode starts from a north heading at the current gaze point.
-        If MD.GazeMoveMode = 0 Then '自由移動モードの初期化
+        If MD.GazeMoveMode = MD.GAZE_MOVE_LATLON Then '自由移動モードの初期化
             MD.AngCHCam = 0
             MD.GazeHdg = MD.CalcLaunchVec(MD.PosGaze, 0, 0) '指定地点から慣性向き真北
             MD.LatGaze = MD.CalcArgForVec(MD.PosGaze).argv * MD.R2D

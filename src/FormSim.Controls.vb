@@ -121,7 +121,7 @@ Partial Public Class FormSim
         MD.GazeMoveMode = CBoxMoveMode.SelectedIndex
 
         '追従視点移動モードがベクトル固定の場合は初期化
-        If MD.GazeMoveMode = 0 Then
+        If MD.GazeMoveMode = MD.GAZE_MOVE_LATLON Then
             MD.AngCHCam = 0
             MD.GazeHdg = MD.CalcLaunchVec(MD.PosGaze, 0, 0)
             ' R2D converts the radian angles from CalcArgForVec into degrees.

@@ -30,7 +30,7 @@ Partial Public Class FormStart
         GazeMoveMode = Me.CBoxMoveMode.SelectedIndex
         ' Mode 0 clears the roll and resets the heading, then recomputes the gaze latitude and
         ' longitude from PosGaze.
-        If GazeMoveMode = 0 Then
+        If GazeMoveMode = GAZE_MOVE_LATLON Then
             'レベルバンクス（機体制御）にする場合
             AngCHCam = 0.0#
             GazeHdg = CalcLaunchVec(PosGaze, 0.0#, 0.0#)
@@ -84,7 +84,7 @@ Partial Public Class FormStart
                 Dim Vector As VECTOR_D = GetVerticalVectorD(VtxIMIni)
                 ' VtxRDR(0) follows the interceptor, so changing the interceptor fields moves it
                 ' as well.
-                VtxRDR(0) = VRotQD(VtxIMIni, Vector, 1.5696121111474856E-06)
+                VtxRDR(0) = VRotQD(VtxIMIni, Vector, LOCATION_RDRS)
             Case 1
                 'BM打上位置,BM射点
                 lat = (NudArray(NUDINDEX_BMLAT1).Value + NudArray(NUDINDEX_BMLAT2).value / 60) * D2R
